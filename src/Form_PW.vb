@@ -1,0 +1,14 @@
+Public Class Form_PW
+    ''' <summary>
+    ''' Stays "c" unless OK is pressed. Hide keeps the form, so Result stays readable.
+    ''' </summary>
+    Public Result As String = "c"
+    Private Sub OK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles but_OK.Click
+        Me.Result = "ok"
+        Me.Hide()
+    End Sub
+    Private Sub Cancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles but_Abbrechen.Click
+        Me.Result = "c"
+        Me.Hide()
+    End Sub
+End Class

@@ -1,0 +1,54 @@
+Partial Class Form_Woche
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents DataGridViewTextBoxColumn32 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn33 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents lbl_Sa As System.Windows.Forms.Label
+    Friend WithEvents DGV_So As System.Windows.Forms.DataGridView
+    Friend WithEvents DataGridViewTextBoxColumn40 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn41 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn42 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents lbl_So As System.Windows.Forms.Label
+    Friend WithEvents but_Morgen As System.Windows.Forms.Button
+    Friend WithEvents but_Gestern As System.Windows.Forms.Button
+    Friend WithEvents but_Heute As System.Windows.Forms.Button
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents ContextMenuStrip_Aufgaben As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents ÄndernToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ÄndernToolStripMenuItem As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents NeuAnlegenToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents LöschenToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents AktiveAufgabenUEToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents AktuelleAufgabenALLEToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents AlleAufgabenToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents lbl_MoRe As System.Windows.Forms.Label
+    Friend WithEvents PanelMo As System.Windows.Forms.Panel
+    Friend WithEvents PanelFr As System.Windows.Forms.Panel
+    Friend WithEvents PanelDo As System.Windows.Forms.Panel
+    Friend WithEvents PanelMi As System.Windows.Forms.Panel
+    Friend WithEvents PanelDi As System.Windows.Forms.Panel
+    Friend WithEvents PanelSa As System.Windows.Forms.Panel
+    Friend WithEvents PanelSo As System.Windows.Forms.Panel
+    Friend WithEvents lbl_FrRe As System.Windows.Forms.Label
+    Friend WithEvents lbl_DoRe As System.Windows.Forms.Label
+    Friend WithEvents lbl_MiRe As System.Windows.Forms.Label
+    Friend WithEvents lbl_DiRe As System.Windows.Forms.Label
+    Friend WithEvents lbl_SaRe As System.Windows.Forms.Label
+    Friend WithEvents lbl_SoRe As System.Windows.Forms.Label
+    Friend WithEvents CMS_Mo As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents Mo_Aendern As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents Mo_NEU As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Mo_Loeschen As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents DGV_Mo As System.Windows.Forms.DataGridView
+    Friend WithEvents CMS_Di As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents Di_Aendern As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator3 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents Di_NEU As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Di_Loeschen As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CMS_Mi As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents Mi_Aendern As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator4 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents Mi_NEU As System.Windows.Forms.ToolStripMenuItem
+End Class

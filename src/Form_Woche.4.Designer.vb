@@ -1,0 +1,51 @@
+Partial Class Form_Woche
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Mi_Loeschen As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CMS_Do As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents Do_Aendern As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator5 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents Do_NEU As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Do_Loeschen As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CMS_Fr As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents Fr_Aendern As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator6 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents Fr_NEU As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Fr_Loeschen As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CMS_Sa As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents Sa_Aendern As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator7 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents Sa_NEU As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Sa_Loeschen As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CMS_So As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents So_Aendern As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator8 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents So_NEU As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents So_Loeschen As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents HelpProvider1 As System.Windows.Forms.HelpProvider
+    Friend WithEvents fr_Erledigt As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents do_erledigt As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents AufgErledigt As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mi_erledigt As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mo_Erledigt As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents di_Erledigt As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents sa_erledigt As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents so_erledigt As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ImageList1 As System.Windows.Forms.ImageList
+    Friend WithEvents ToolStripSeparator9 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents AufgabenDerWocheAnzeigenToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents DataGridViewTextBoxColumn4 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn5 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn6 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents mo_TSMI_TloeschAerhalten As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents fr_TSMI_TloeschAerhalten As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents do_TSMI_TloeschAerhalten As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mi_TSMI_TloeschAerhalten As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents di_TSMI_TloeschAerhalten As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents sa_TSMI_TloeschAerhalten As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents so_TSMI_TloeschAerhalten As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents fr_TSMI_TagVerschieben As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents do_TSMI_TagVerschieben As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mi_TSMI_TagVerschieben As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mo_TSMI_TagVerschieben As System.Windows.Forms.ToolStripMenuItem
+End Class
