@@ -34,7 +34,7 @@ Public Class Class_User
         sPrivs = ""
         With winPrincipal.Identity.Name
             sUser = .Substring(.IndexOf("\") + 1)
-            sMachine = .Substring(0, .IndexOf("\"))
+            sMachine = .Substring(0, Math.Max(.IndexOf("\"), 0))
         End With
 
         uPrivs = User_LogInState()

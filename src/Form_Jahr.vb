@@ -279,6 +279,10 @@ Public Class Form_Jahr
         f.Close()
         f.Dispose()
     End Sub
+    Private Sub but_Heute_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        M_Prog.AktDatum = Today
+        MitJahrFuellen()
+    End Sub
     Private Sub but_morgen_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles but_morgen.Click
         M_Prog.AktDatum = M_Prog.AktDatum.AddYears(1)
         ' Stepping past the upper year limit is undone, and AktDatum keeps its previous year.

@@ -169,7 +169,7 @@ Public Class Form_Jahrestage
 
             ' Only a result of "c" skips reloading the table; every other result refreshes the
             ' grid from the database.
-            If .result <> "c" Then
+            If .get_result <> "c" Then
 
                 oJT.DT_aus_DB_Aktualisieren()
 

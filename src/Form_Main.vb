@@ -987,7 +987,7 @@ Public Class Form_Main
         fMyTimer = New Form_Erinnern
         TimerFormListe.Add(fMyTimer)
         fMyTimer.ShowDialog(Me)
-        If fMyTimer.result = "c" Then
+        If fMyTimer.get_result = "c" Then
             TimerFormListe.Remove(fMyTimer)
         End If
     End Sub

@@ -102,7 +102,7 @@ Option Explicit On
         Me.com_Tag.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.com_Tag.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.com_Tag.FormattingEnabled = True
-        Me.com_Tag.Items.AddRange(New Object() {"1", "2", "3", "4", "5", "6", "7", "8", "9", "10", "11", "12", "13", "14", "15", "16", "17", "18", "19", "20", "21", "22", "23", "24", "25", "26", "27", "28", "29", "30"})
+        Me.com_Tag.Items.AddRange(New Object() {"1", "2", "3", "4", "5", "6", "7", "8", "9", "10", "11", "12", "13", "14", "15", "16", "17", "18", "19", "20", "21", "22", "23", "24", "25", "26", "27", "28", "29", "30", "31"})
         Me.com_Tag.Location = New System.Drawing.Point(5, 22)
         Me.com_Tag.MaxDropDownItems = 30
         Me.com_Tag.Name = "com_Tag"

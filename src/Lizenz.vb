@@ -1,11 +1,7 @@
 Option Strict Off
 Option Explicit On
 
-''' <summary>
-''' The library is only loaded on the first call to one of these functions, so a missing sevLock.dll
-''' fails at that call rather than at program start.
-''' </summary>
-Module Lizenz
+Partial Module Lizenz
 	
 	'--- Benutzerdefinierte Fehlercodes 1-99
 	Enum eErrorCode
@@ -33,6 +29,8 @@ Module Lizenz
 		ErrorCode_NoUserData
 		ErrorCode_DeleteFile
 		ErrorCode_Unknown = 99
+		ErrorCode_Noerror = 0
+		ErrorCode_SystemDateChanged = 7
 	End Enum
 	
 	''' <summary>
@@ -47,42 +45,11 @@ Module Lizenz
 		UserCity = 4
 		UserOtherInfo = 5
 		UserKey = 9
+		UserExtension = 6
+		UserDate = 7
 	End Enum
 	
 	
-	Declare Function sevLock_Init Lib "sevLock.dll" Alias "Init" (ByRef sUserName As String, ByRef sOrganization As String, ByRef sLicenseKey As String) As Integer
-	Declare Function sevLock_VerifyDLL Lib "sevLock.dll" Alias "VerifyDLL" () As String
-	Declare Function sevLock_StartUp Lib "sevLock.dll" Alias "StartUp" (ByRef sAppID As String) As Integer
-	Declare Function sevLock_AppID Lib "sevLock.dll" Alias "AppID" () As String
-	Declare Function sevLock_InstallDate Lib "sevLock.dll" Alias "InstallDate" () As String
-	Declare Function sevLock_StartedCount Lib "sevLock.dll" Alias "StartedCount" () As Integer
-	Declare Function sevLock_DaysUsed Lib "sevLock.dll" Alias "DaysUsed" () As Integer
-	Declare Function sevLock_LastRunDate Lib "sevLock.dll" Alias "LastRunDate" () As String
-	Declare Function sevLock_IsRegistered Lib "sevLock.dll" Alias "IsRegistered" () As Integer
-	Declare Function sevLock_HasExpired Lib "sevLock.dll" Alias "HasExpired" () As Integer
-	Declare Function sevLock_SetExpired Lib "sevLock.dll" Alias "SetExpired" (ByVal nExpired As Integer) As Integer
-	Declare Function sevLock_GetUserData Lib "sevLock.dll" Alias "GetUserData" (ByVal nData As eUserData) As String
-	Declare Function sevLock_SetUserData Lib "sevLock.dll" Alias "SetUserData" (ByVal nData As eUserData, ByRef sData As String) As Integer
-	''' <summary>
-	''' The native integer is read straight into eErrorCode, so a code without a member here still
-	''' arrives as its bare number.
-	''' </summary>
-	Declare Function sevLock_LastErrorCode Lib "sevLock.dll" Alias "LastErrorCode" () As eErrorCode
-	Declare Function sevLock_Version Lib "sevLock.dll" Alias "Version" () As String
-	Declare Function sevLock_CheckKey Lib "sevLock.dll" Alias "CheckKey" (ByRef sKey As String) As Integer
-	Declare Function sevLock_SaveUserData Lib "sevLock.dll" Alias "SaveUserData" () As Integer
-	Declare Function sevLock_ReadKeyFile Lib "sevLock.dll" Alias "ReadKeyFile" (ByRef sFile As String, ByVal bDeleteFile As Integer) As Integer
-	Declare Function sevLock_WriteKeyFile Lib "sevLock.dll" Alias "WriteKeyFile" (ByRef sFile As String) As Integer
-	Declare Sub sevLock_ReadUserData Lib "sevLock.dll" Alias "ReadUserData" ()
-	Declare Function sevLock_RemoveData Lib "sevLock.dll" Alias "RemoveData" (ByVal nOption As Integer) As Integer
-	Declare Function sevLock_ResetData Lib "sevLock.dll" Alias "ResetData" (ByVal nData As Integer, ByVal nMaxRestart As Integer) As Integer
-	Declare Function sevLock_CreateNewKey Lib "sevLock.dll" Alias "CreateNewKey" (ByRef sAppID As String) As String
-	Declare Function sevLock_EnumMacAddresses Lib "sevLock.dll" Alias "EnumMacAddresses" () As Integer
-	Declare Function sevLock_MacAddress Lib "sevLock.dll" Alias "MacAddress" (ByVal nIndex As Integer) As String
-	Declare Function sevLock_MacAdapter Lib "sevLock.dll" Alias "MacAdapter" (ByVal nIndex As Integer) As String
-	''' <summary>
-	''' The exported entry point is VolumeSerialNumber, and Alias maps it to this name.
-	''' </summary>
-	Declare Function sevLock_VolumeID Lib "sevLock.dll" Alias "VolumeSerialNumber" (ByRef sDriveLetter As String) As String
+	' Die Funktionen der Schutz-DLL (sevLock.dll) stehen in stubs/sevLock.vb.
 	' ++++++++++++++++++++ end of seven lock software command binding ++++++++++++++++++++
 End Module

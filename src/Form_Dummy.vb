@@ -1,0 +1,3 @@
+Public Class Form_Dummy
+
+End Class
