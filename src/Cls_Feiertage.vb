@@ -153,6 +153,8 @@ Public Class Cls_Feiertage
         y = 2001
         ' The holiday name is the key the calculator uses to select its rule.
         FTDat = KalBerE.Get_BerechneterFeiertag(dr("txt_Feiertag").ToString, y)
+        ' Ein unbekannter Name ergibt Date.MinValue: dann gibt es nichts einzutragen.
+        If FTDat = Date.MinValue Then Exit Sub
 
         ' Years are walked from 2001 onward. Dates before VonDatum are skipped, and the loop ends
         ' at the first date after BisDatum.

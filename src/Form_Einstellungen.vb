@@ -170,9 +170,9 @@ Public Class Form_Einstellungen
             Lbl_DBPfadAktuell.Text = M_Prog.oDB.Get_DBPfadDatei
         End If
 
-        'Pfad Benutzerdatenbank aus Registry lesen
+        'Pfad Benutzerdatenbank aus organizer.ini lesen
         Try
-            regWert = Class_Registry.Aus_Registry_lesen(True, "dbpath")
+            regWert = New Class_Datei().INIRead(IO.Path.Combine(New IO.DirectoryInfo(My.Computer.FileSystem.SpecialDirectories.CurrentUserApplicationData).Parent.FullName, "organizer.ini"), "Pfade", "DBPfad", "")
             lbl_PfadDatenbank.Text = CStr(IIf(regWert Is Nothing, "", CStr(regWert)))
         Catch ex As Exception
             class_Fehler.Fehler(ex)
@@ -474,7 +474,7 @@ wt1:    If lbl_PfadDatenbank.Text <> alt Then
         If Ant = DialogResult.No Then Exit Sub
 
         Try
-            Class_Registry.In_Registry_schreiben(True, "dbpath", "")
+            Call New Class_Datei().INIWrite(IO.Path.Combine(New IO.DirectoryInfo(My.Computer.FileSystem.SpecialDirectories.CurrentUserApplicationData).Parent.FullName, "organizer.ini"), "Pfade", "DBPfad", "")
             lbl_PfadDatenbank.Text = ""
         Catch ex As UnauthorizedAccessException
             class_Fehler.Fehler(ex, "Fehler beim Speichern. Möglicherweise besitzen Sie keine Administratorenrechte.")
@@ -625,7 +625,7 @@ t1:     If Lizenz.sevLock_IsRegistered = 0 Then 'Testversion
             ' The copy of the current database goes into the folder of the chosen backup. It keeps
             ' the current file name and extension with a time stamp appended before the extension.
             Dim copyDBPdfDatei As String = IO.Path.Combine(IO.Path.GetDirectoryName(neueDBPdfDatei), _
-                                                           IO.Path.GetFileNameWithoutExtension(alteDBPdfDatei) & String.Format("{0:-yyy-MM-dd-hh-mm-ss}", Now) & _
+                                                           IO.Path.GetFileNameWithoutExtension(alteDBPdfDatei) & String.Format("{0:-yyy-MM-dd-HH-mm-ss}", Now) & _
                                                            IO.Path.GetExtension(alteDBPdfDatei))
 
             ' The current file is copied away first, so a wrong choice can still be undone. Both

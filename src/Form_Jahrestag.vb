@@ -90,6 +90,7 @@ Public Class Form_Jahrestag
             txt_Name.Tag = .Name
             comsArt.Tag = .Art
             dat_Datum.Tag = .Datum
+            Me.id_Adresse = .Adresse
         End With
 
         oForm.TagToSTE()
@@ -117,6 +118,7 @@ Public Class Form_Jahrestag
             If oVal IsNot Nothing And IsDBNull(oVal) = False Then
                 If IsDate(oVal) = True Then
                     Me.dat_Datum.Tag = CDate(oVal)
+                    Me.dat_Datum.Value = CDate(oVal)
                     Me.comsArt.Text = "Geburtstag"
                 Else
                     dat_Datum.Tag = Date.MinValue 'aufgrund validierung ist dies nötig, wg. schliessen der form über xbutton

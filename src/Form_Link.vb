@@ -4,8 +4,8 @@ Public Class Form_Link
     Public ID As Guid                           '//Übergabe und Rückgabewert
 
     Private AenderArt As Char
-    Private oForm As Class_Fenster
-    Private oLi As cLinks
+    Private oForm As New Class_Fenster(Me)
+    Private oLi As New cLinks
     Private id_Projekt As Guid
 
 
@@ -22,6 +22,7 @@ Public Class Form_Link
         AenderArt = AenderArt_
         id_Projekt = ID_Projekt1
         MailLink = MailLink1
+        MailID = ID_
         oForm.FormStarten()
 
         DatenLesen()

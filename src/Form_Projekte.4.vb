@@ -221,7 +221,7 @@ Partial Public Class Form_Projekte
 
     End Sub
 
-    Private Sub DGV_NOTIZEN_CellMouseDown(ByVal sender As Object, ByVal e As DataGridViewCellMouseEventArgs)
+    Private Sub DGV_NOTIZEN_CellMouseDown(ByVal sender As Object, ByVal e As DataGridViewCellMouseEventArgs) Handles DGV_NOTIZEN.CellMouseDown
 
         If e.Button = MouseButtons.Right Then
             Try
@@ -325,7 +325,7 @@ Partial Public Class Form_Projekte
     End Sub
 
     ''' <summary>
-    ''' Makes the selected main project active again and reloads its tasks, links and notes. Does
+    ''' Makes the selected main project active again and reloads its tasks, links, notes and persons. Does
     ''' nothing if no main project is selected, and any error is swallowed.
     ''' </summary>
     Private Sub but_TeilprojAbwaehlen_Click(sender As Object, e As EventArgs) Handles TeilprojekteAbwählenToolStripMenuItem.Click, but_abwählen.Click
@@ -341,6 +341,7 @@ Partial Public Class Form_Projekte
             Aufgaben_einlesen()
             Links_einlesen()
             Notizen_einlesen()
+            PERSONEN_einlesen()
 
             labelUEBSPR.Text = DGV_PR.SelectedRows(0).Cells("txt_Projekt").Value
 

@@ -86,7 +86,7 @@ Partial Public Class Form_RegisterierungsFrage
         End If
         Lizenz = Nothing
 
-        If Not sevLock_StartUp(PRNr) Then
+        If sevLock_StartUp(PRNr) = 0 Then
             ErrCode = sevLock_LastErrorCode()
             If ErrCode = eErrorCode.ErrorCode_SystemDateChanged Then
                 MessageBox.Show("Systemdatum wurde verändert. Verlängerung fehlgeschlagen.", "Fehlerhinweis", MessageBoxButtons.OK, MessageBoxIcon.Error)

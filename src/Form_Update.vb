@@ -47,7 +47,7 @@ Public Class Form_Update
             System.IO.File.Delete(System.IO.Path.Combine(My.Computer.FileSystem.SpecialDirectories.Temp, "update.ini"))
         End If
         Try
-            My.Computer.Network.DownloadFile("https://www.elrador.de/software/download/update.ini", System.IO.Path.Combine(My.Computer.FileSystem.SpecialDirectories.Temp, "update.ini"), "", "", False, 3000, True)
+            My.Computer.Network.DownloadFile(My.Settings.DownloadPfad & "update.ini", System.IO.Path.Combine(My.Computer.FileSystem.SpecialDirectories.Temp, "update.ini"), "", "", False, 3000, True)
         Catch ex As Exception
 
         End Try

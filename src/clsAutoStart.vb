@@ -4,7 +4,7 @@ Friend Class clsAutoStart
     Private m_AutoStart As Boolean
     Public Property AutoStart() As Boolean
         Get
-            Reg = Registry.CurrentUser.OpenSubKey("Software\Microsoft\Windows\CurrentVersion\Run", True)
+            Reg = Registry.CurrentUser.CreateSubKey("Software\Microsoft\Windows\CurrentVersion\Run")
             Dim StartUpKey As Object = Reg.GetValue(My.Application.Info.ProductName, "")
             Dim ID As Integer
             If Not StartUpKey Is Nothing AndAlso StartUpKey.ToString.Length <> 0 Then
@@ -28,10 +28,10 @@ Friend Class clsAutoStart
         End Get
         Set(ByVal value As Boolean)
             If value Then
-                Reg = Registry.CurrentUser.OpenSubKey("Software\Microsoft\Windows\CurrentVersion\Run", True)
+                Reg = Registry.CurrentUser.CreateSubKey("Software\Microsoft\Windows\CurrentVersion\Run")
                 Reg.SetValue(My.Application.Info.ProductName, Application.ExecutablePath)
             Else
-                Reg = Registry.CurrentUser.OpenSubKey("Software\Microsoft\Windows\CurrentVersion\Run", True)
+                Reg = Registry.CurrentUser.CreateSubKey("Software\Microsoft\Windows\CurrentVersion\Run")
                 ' Disabling leaves an empty value rather than removing it, and the getter reads an
                 ' empty value as off.
                 Reg.SetValue(My.Application.Info.ProductName, "")
