@@ -174,22 +174,6 @@ Public Class Form_Urlaub
             class_Fehler.Validierungsfehler(Dat_Letzter, 0, "bis", "der letzte Urlaubstag liegt vor dem ersten")
             Return False
         End If
-        ' Ein Tag der Kalenderliste kann nur einem Urlaub gehören
-        Dim cmd As New OleDb.OleDbCommand("SELECT Count(*) FROM Urlaub WHERE ID <> @ID AND dat_Erster <= @Bis AND dat_Letzter >= @Von", oDB.Conn)
-        cmd.Parameters.Add("@ID", OleDb.OleDbType.Guid).Value = oU.ID
-        cmd.Parameters.Add("@Bis", OleDb.OleDbType.Date).Value = Bis
-        cmd.Parameters.Add("@Von", OleDb.OleDbType.Date).Value = Von
-        Dim Anzahl As Integer
-        oDB.Conn.Open()
-        Try
-            Anzahl = CInt(cmd.ExecuteScalar())
-        Finally
-            oDB.Conn.Close()
-        End Try
-        If Anzahl > 0 Then
-            class_Fehler.Validierungsfehler(Dat_Erster, 0, "von", "der Zeitraum überschneidet sich mit einem anderen Urlaub")
-            Return False
-        End If
         Return True
     End Function
 
