@@ -40,6 +40,14 @@ Namespace Global.ADOX
             Return l
         End Function
 
+        ''' <summary>The name at a position, or the given name in its stored case.</summary>
+        Friend Shared Function Eintrag(ByVal Namen As List(Of String), ByVal Index As Object) As String
+            If Not TypeOf Index Is String Then Return Namen(CInt(Index))
+            Dim i As Integer = Namen.FindIndex(Function(n) String.Equals(n, CStr(Index), StringComparison.OrdinalIgnoreCase))
+            If i < 0 Then Throw New ArgumentException("'" & CStr(Index) & "' ist nicht vorhanden.")
+            Return Namen(i)
+        End Function
+
     End Class
 
     Public Class Tables
@@ -61,16 +69,9 @@ Namespace Global.ADOX
             End Get
         End Property
 
-        ''' <summary>By position or by name (any case).</summary>
         Default Public ReadOnly Property Item(ByVal Index As Object) As Table
             Get
-                Dim l As List(Of String) = Namen()
-                If TypeOf Index Is String Then
-                    Dim i As Integer = l.FindIndex(Function(n) String.Equals(n, CStr(Index), StringComparison.OrdinalIgnoreCase))
-                    If i < 0 Then Throw New ArgumentException("Die Tabelle '" & CStr(Index) & "' ist nicht vorhanden.")
-                    Return New Table(_Cat, l(i))
-                End If
-                Return New Table(_Cat, l(CInt(Index)))
+                Return New Table(_Cat, Catalog.Eintrag(Namen, Index))
             End Get
         End Property
 
@@ -128,18 +129,9 @@ Namespace Global.ADOX
             End Get
         End Property
 
-        ''' <summary>By position or by name (any case).</summary>
         Default Public ReadOnly Property Item(ByVal Index As Object) As Column
             Get
-                Dim l As List(Of String) = Namen()
-                Dim i As Integer
-                If TypeOf Index Is String Then
-                    i = l.FindIndex(Function(n) String.Equals(n, CStr(Index), StringComparison.OrdinalIgnoreCase))
-                    If i < 0 Then Throw New ArgumentException("Die Spalte '" & CStr(Index) & "' ist nicht vorhanden.")
-                Else
-                    i = CInt(Index)
-                End If
-                Return New Column With {.Name = l(i)}
+                Return New Column With {.Name = Catalog.Eintrag(Namen, Index)}
             End Get
         End Property
 
