@@ -192,7 +192,7 @@ Public Class Form_Adressen
             Column = .Columns("jn__gef")
             Column.DisplayIndex = 7
             Column.Visible = False
-            Column.Width = 1
+            Column.Width = Column.MinimumWidth
             Column.DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleLeft
             Column.HeaderText = ""
             Column = Nothing

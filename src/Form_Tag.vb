@@ -334,7 +334,7 @@ Public Class Form_Tag
             With .Columns("byt_Farbe")
                 .DisplayIndex = 5
                 .Visible = False
-                .Width = 0
+                .Width = .MinimumWidth
                 .HeaderText = ""
             End With
 
