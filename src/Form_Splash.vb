@@ -3,7 +3,8 @@
 ''' </summary>
 Public Class Form_Splash
 
-    Private Schritt As Double = 0.1
+    Private Schritte As Integer = 1
+    Private Rest As Integer = 0
 
     Public Sub New()
         InitializeComponent()
@@ -20,15 +21,18 @@ Public Class Form_Splash
     ''' Blendet das Fenster in Anzahl Schritten zu je 50 ms aus und schließt es dann.
     ''' </summary>
     Public Sub Schliessen(ByVal Anzahl As Integer)
-        Schritt = 1 / Math.Max(Anzahl, 1)
+        Schritte = Math.Max(Anzahl, 1)
+        Rest = Schritte
         Timer1.Start()
     End Sub
 
     Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
-        If Me.Opacity > Schritt Then
-            Me.Opacity -= Schritt
+        Rest -= 1
+        If Rest > 0 Then
+            Me.Opacity = Rest / Schritte
         Else
             Timer1.Stop()
+            Me.Hide()
             Me.Close()
         End If
     End Sub
