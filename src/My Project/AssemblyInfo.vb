@@ -11,3 +11,4 @@ Imports System.Runtime.InteropServices
 
 <Assembly: AssemblyVersion("2.0.1.0")>
 <Assembly: AssemblyFileVersion("2.0.1.0")>
+<Assembly: System.Runtime.CompilerServices.InternalsVisibleTo("Organizer.Tests")>

@@ -1,0 +1,97 @@
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+''' <summary>
+''' Gemeinsame Umgebung der Tests: ein eigener Benutzerordner (XDG_CONFIG_HOME), eine frisch aus der
+''' Vorlage angelegte Datenbank über den Programmstart (DBank.ProgrammStart) und das Beantworten von Dialogen.
+''' </summary>
+Public Module Testumgebung
+
+    Private Ordner As String = ""
+
+    Public ReadOnly Property Benutzerordner As String
+        Get
+            If Ordner = "" Then
+                Ordner = Path.Combine(Path.GetTempPath, "organizer-tests-" & Process.GetCurrentProcess.Id)
+                Directory.CreateDirectory(Ordner)
+                Environment.SetEnvironmentVariable("XDG_CONFIG_HOME", Ordner)
+                Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("de-DE")
+            End If
+            Return Ordner
+        End Get
+    End Property
+
+    ''' <summary>Neue Datenbank aus der Vorlage, geöffnet wie beim Programmstart.</summary>
+    Public Sub NeueDatenbank()
+        Dim d As String = Benutzerordner
+        oDB.Conn.Close()
+        Dim Datei As String = Path.Combine(M_Prog.oDBank.StdDBpfad, "wkorg.mdb")
+        If File.Exists(Datei) Then File.Delete(Datei)
+        Assert.Equal(0, M_Prog.oDBank.ProgrammStart(Nothing))
+        Assert.NotEqual("", M_Prog.oDBank.DBName)
+        oDBTimer.Init(oDB.Get_DBDatei, oDB.Get_DBPfad, oDB.Get_wp)
+    End Sub
+
+    Public Function Wert(ByVal SQL As String) As Object
+        Return Class_DBCmd.DB_Scalar(SQL, oDB.Conn)
+    End Function
+
+    Public Sub Ausfuehren(ByVal SQL As String)
+        Class_DBCmd.db_ExecuteNonQuery(SQL, oDB.Conn)
+    End Sub
+
+End Module
+
+''' <summary>
+''' Beantwortet Dialoge, die der geprüfte Code öffnet: ein Timer auf dem Testthread sieht in den offenen
+''' Fenstern nach und handelt, sobald das erwartete erscheint (in der Nachrichtenschleife des Dialogs).
+''' </summary>
+Public Class Dialoge
+    Implements IDisposable
+
+    Private WithEvents Uhr As New Timer With {.Interval = 100}
+    Private Aufgaben As New List(Of Func(Of Form, Boolean))
+    Public Meldungen As New List(Of String)
+
+    Public Sub New()
+        Uhr.Start()
+    End Sub
+
+    ''' <summary>Handelt einmal am nächsten offenen Fenster vom Typ T.</summary>
+    Public Function Bei(Of T As Form)(ByVal Aktion As Action(Of T)) As Dialoge
+        Aufgaben.Add(Function(f As Form)
+                         If TypeOf f Is T AndAlso f.Visible Then Aktion(CType(f, T)) : Return True
+                         Return False
+                     End Function)
+        Return Me
+    End Function
+
+    ''' <summary>Beantwortet die nächste MessageBox mit Antwort und merkt sich ihren Text.</summary>
+    Public Function Meldung(ByVal Antwort As DialogResult) As Dialoge
+        Aufgaben.Add(Function(f As Form)
+                         If f.GetType.Name <> "MessageBoxForm" OrElse Not f.Visible Then Return False
+                         Meldungen.Add(CStr(f.GetType.GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f)))
+                         f.DialogResult = Antwort
+                         Return True
+                     End Function)
+        Return Me
+    End Function
+
+    Public ReadOnly Property Offen As Integer
+        Get
+            Return Aufgaben.Count
+        End Get
+    End Property
+
+    Private Sub Uhr_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles Uhr.Tick
+        If Aufgaben.Count = 0 Then Exit Sub
+        For Each f As Form In Application.OpenForms.Cast(Of Form).Reverse.ToList
+            If Aufgaben(0)(f) Then Aufgaben.RemoveAt(0) : Exit For
+        Next
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Uhr.Stop()
+        Uhr.Dispose()
+    End Sub
+
+End Class
