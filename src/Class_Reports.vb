@@ -230,8 +230,10 @@ Public Class Class_Reports
                 sDatei = My.Computer.FileSystem.GetTempFileName()
                 sDatei = System.IO.Path.GetDirectoryName(CStr(sDatei)) & "\" & System.IO.Path.GetFileNameWithoutExtension(CStr(sDatei)) & ".pdf"
                 rpt.ExportToPdf(sDatei)
-                ' Opens the PDF with whatever program Windows associates with .pdf.
-                Process.Start(sDatei)
+                ' Opens the PDF with whatever program Windows associates with .pdf. Mono's shell
+                ' execute tries to run the PDF itself ("Access denied") and never starts xdg-open, so
+                ' on Linux xdg-open gets the full path (GetFullPath turns the "\" into "/" under MONO_IOMAP=all).
+                If Environment.OSVersion.Platform = PlatformID.Unix Then Process.Start("xdg-open", """" & System.IO.Path.GetFullPath(CStr(sDatei)) & """") Else Process.Start(sDatei)
             Catch ex As Exception
                 ' Any failure while exporting or opening ends here with the same generic
                 ' message; the exception details are not shown.
@@ -532,7 +534,7 @@ Public Class Class_Reports
                 sDatei = My.Computer.FileSystem.GetTempFileName()
                 sDatei = System.IO.Path.GetDirectoryName(CStr(sDatei)) & "\" & System.IO.Path.GetFileNameWithoutExtension(CStr(sDatei)) & ".pdf"
                 rpt.ExportToPdf(sDatei)
-                Process.Start(sDatei)
+                If Environment.OSVersion.Platform = PlatformID.Unix Then Process.Start("xdg-open", """" & System.IO.Path.GetFullPath(CStr(sDatei)) & """") Else Process.Start(sDatei)
             Catch ex As Exception
                 MessageBox.Show("Fehler aufgetreten beim Erstellen der PDF-Datei", "")
             End Try
@@ -587,7 +589,7 @@ Public Class Class_Reports
                 sDatei = My.Computer.FileSystem.GetTempFileName()
                 sDatei = System.IO.Path.GetDirectoryName(CStr(sDatei)) & "\" & System.IO.Path.GetFileNameWithoutExtension(CStr(sDatei)) & ".pdf"
                 rpt.ExportToPdf(sDatei)
-                Process.Start(sDatei)
+                If Environment.OSVersion.Platform = PlatformID.Unix Then Process.Start("xdg-open", """" & System.IO.Path.GetFullPath(CStr(sDatei)) & """") Else Process.Start(sDatei)
             Catch ex As Exception
                 MessageBox.Show("Fehler aufgetreten beim Erstellen der PDF-Datei", "")
             End Try
@@ -640,7 +642,7 @@ Public Class Class_Reports
                 sDatei = My.Computer.FileSystem.GetTempFileName()
                 sDatei = System.IO.Path.GetDirectoryName(CStr(sDatei)) & "\" & System.IO.Path.GetFileNameWithoutExtension(CStr(sDatei)) & ".pdf"
                 rpt.ExportToPdf(sDatei)
-                Process.Start(sDatei)
+                If Environment.OSVersion.Platform = PlatformID.Unix Then Process.Start("xdg-open", """" & System.IO.Path.GetFullPath(CStr(sDatei)) & """") Else Process.Start(sDatei)
             Catch ex As Exception
                 MessageBox.Show("Fehler aufgetreten beim Erstellen der PDF-Datei", "")
             End Try
@@ -692,7 +694,7 @@ Public Class Class_Reports
                 sDatei = My.Computer.FileSystem.GetTempFileName()
                 sDatei = System.IO.Path.GetDirectoryName(CStr(sDatei)) & "\" & System.IO.Path.GetFileNameWithoutExtension(CStr(sDatei)) & ".pdf"
                 rpt.ExportToPdf(sDatei)
-                Process.Start(sDatei)
+                If Environment.OSVersion.Platform = PlatformID.Unix Then Process.Start("xdg-open", """" & System.IO.Path.GetFullPath(CStr(sDatei)) & """") Else Process.Start(sDatei)
             Catch ex As Exception
                 MessageBox.Show("Fehler aufgetreten beim Erstellen der PDF-Datei", "")
             End Try
@@ -746,7 +748,7 @@ Public Class Class_Reports
                 sDatei = My.Computer.FileSystem.GetTempFileName()
                 sDatei = System.IO.Path.GetDirectoryName(CStr(sDatei)) & "\" & System.IO.Path.GetFileNameWithoutExtension(CStr(sDatei)) & ".pdf"
                 rpt.ExportToPdf(sDatei)
-                Process.Start(sDatei)
+                If Environment.OSVersion.Platform = PlatformID.Unix Then Process.Start("xdg-open", """" & System.IO.Path.GetFullPath(CStr(sDatei)) & """") Else Process.Start(sDatei)
             Catch ex As Exception
                 MessageBox.Show("Fehler aufgetreten beim Erstellen der PDF-Datei", "")
             End Try
