@@ -28,24 +28,25 @@ Public Class Form_Exportauswahl
 
     Private Sub but_PDF1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles but_PDF1.Click
         Result = "pdf1"
-        ' Hiding keeps the form and its values readable after ShowDialog returns.
-        Me.Hide()
+        ' Setting DialogResult ends ShowDialog as Hide did and keeps the form and its values
+        ' readable; Mono re-enables the other windows only for a dialog closed this way.
+        Me.DialogResult = DialogResult.OK
     End Sub
     Private Sub but_PDF2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles but_PDF2.Click
         Result = "pdf2"
-        Me.Hide()
+        Me.DialogResult = DialogResult.OK
     End Sub
     Private Sub but_XLS1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles but_XLS1.Click
         Result = "xls1"
-        Me.Hide()
+        Me.DialogResult = DialogResult.OK
     End Sub
     Private Sub but_XLS2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles but_XLS2.Click
         Result = "xls2"
-        Me.Hide()
+        Me.DialogResult = DialogResult.OK
     End Sub
     Private Sub but_Abbrechen_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles but_Abbrechen.Click
         Result = "c"
-        Me.Hide()
+        Me.DialogResult = DialogResult.Cancel
     End Sub
     Public ReadOnly Property Get_Result() As String
         Get
