@@ -39,7 +39,7 @@ Partial Public Class Form_Projekte
                 .AutoSizeMode = DataGridViewAutoSizeColumnMode.Fill
             End With
 
-            With .Columns("txt_urlpfad")
+            With .Columns("txt_UrlPfad")
                 .DisplayIndex = 1
                 .Visible = False
                 .Width = 200
