@@ -17,9 +17,12 @@ Public Class Class_DBCmd
         If Not conn.State = ConnectionState.Open Then conn.Open()
         ' Opens a closed connection and always closes it afterwards, even one the caller had
         ' opened. Returns the number of affected rows.
-        iR = OleDbCmd.ExecuteNonQuery()
-        '--- Verbindung zur Datenbank schließen
-        If conn.State = ConnectionState.Open Then conn.Close()
+        Try
+            iR = OleDbCmd.ExecuteNonQuery()
+        Finally
+            '--- Verbindung zur Datenbank schließen
+            If conn.State = ConnectionState.Open Then conn.Close()
+        End Try
         Return iR
     End Function
 

@@ -119,8 +119,8 @@ Public Class Class_DB_aktualisieren
 
         'Success
         If DB_Version < DBVersion AndAlso Fehler = False Then
-            ' Fehler here holds what the steps left in it. DBAkt_1_2 and DBAkt_2_3 set it to False
-            ' on entry.
+            ' Fehler here holds what the steps left in it. After a failed step the later ones do
+            ' not run, so the stored version stays at the last step that succeeded.
             MessageBox.Show("Datenbankupdate wurde durchgeführt.", "Datenbankupdate", MessageBoxButtons.OK, MessageBoxIcon.Information)
         End If
 
@@ -321,7 +321,7 @@ Public Class Class_DB_aktualisieren
         Dim oADOX_Column As ADOX.Column
         Dim oCon As New ADODB.Connection
 
-        Fehler = False
+        If Fehler Then Exit Sub
 
         Try
             'Access über ADO Casten
@@ -388,6 +388,7 @@ Public Class Class_DB_aktualisieren
         Dim Trans As OleDbTransaction
         Dim tmpS As String
 
+        If Fehler Then Exit Sub
         oDB.Conn.Open()
 
         ' The CREATE and ALTER statements form one unit. Rollback undoes all of them, so the
@@ -505,6 +506,7 @@ Public Class Class_DB_aktualisieren
         Dim Trans As OleDb.OleDbTransaction
         Dim tmpS As String
 
+        If Fehler Then Exit Sub
         oDB.Conn.Open()
 
         Trans = oDB.Conn.BeginTransaction
@@ -581,6 +583,7 @@ Public Class Class_DB_aktualisieren
     ''' swallowed, so the version is still raised to 6.
     ''' </summary>
     Private Sub DBAkt_5_6()
+        If Fehler Then Exit Sub
         Try
             Try
                 Dim oFi As New Class_Datei

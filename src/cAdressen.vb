@@ -411,7 +411,7 @@ Public Class cAdressen
         Finally
             ' Closes the shared connection whether or not the read succeeded.
             M_Prog.oDB.Conn.Close()
-            sdr.Close()
+            If sdr IsNot Nothing Then sdr.Close()
         End Try
 
     End Sub

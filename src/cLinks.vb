@@ -102,7 +102,7 @@ Public Class cLinks
             class_Fehler.Fehler(ex, "cLinks > DatenLesenAusDB1")
         Finally
             oDB.Conn.Close()
-            RS.Close()
+            If RS IsNot Nothing Then RS.Close()
         End Try
     End Sub
     ''' <summary>

@@ -83,6 +83,8 @@ Public Class Dialoge
     End Property
 
     Private Sub Uhr_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles Uhr.Tick
+        ' Eine nicht erwartete MessageBox wird mit Abbrechen geschlossen und in Meldungen gemerkt: der Test scheitert, statt zu warten.
+        If Aufgaben.Count = 0 AndAlso Application.OpenForms.Cast(Of Form).Any(Function(f) f.GetType.Name = "MessageBoxForm" AndAlso f.Visible) Then Meldung(DialogResult.Cancel)
         If Aufgaben.Count = 0 Then Exit Sub
         For Each f As Form In Application.OpenForms.Cast(Of Form).Reverse.ToList
             If Aufgaben(0)(f) Then Aufgaben.RemoveAt(0) : Exit For
