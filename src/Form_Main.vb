@@ -1070,6 +1070,7 @@ Public Class Form_Main
         On Error Resume Next
 
         If boEnde = True Then
+            RemoveHandler Me.FormClosing, AddressOf Form_Main_FormClosing
             Application.Exit()
             Exit Sub
         End If
@@ -1151,6 +1152,8 @@ Public Class Form_Main
         beenden.ProgEnde_DB_Komprimieren_Sichern()
         beenden = Nothing
 
+        ' Application.Exit löst FormClosing erneut aus, unter Mono ohne Ende: dann nicht mehr hierher
+        RemoveHandler Me.FormClosing, AddressOf Form_Main_FormClosing
         Application.Exit()
     End Sub
 
