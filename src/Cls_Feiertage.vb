@@ -117,7 +117,7 @@ Public Class Cls_Feiertage
 
         End Try
 
-        fwarten.Ende()
+        If fwarten IsNot Nothing Then fwarten.Ende()
     End Sub
 
     Private Sub FTSelbstBerechnetEintragen(ByVal dr As DataRow, ByVal TR As OleDb.OleDbTransaction)
@@ -355,7 +355,7 @@ Public Class Cls_Feiertage
 
         End Try
 
-        fwarten.Ende()
+        If fwarten IsNot Nothing Then fwarten.Ende()
 
     End Sub
 End Class

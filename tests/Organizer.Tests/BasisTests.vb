@@ -432,18 +432,27 @@ Public Class BasisTests
     End Sub
 
     <Fact>
-    Public Sub LesenBeiOffenerVerbindungMeldetNurDenFehler()
+    Public Sub FehlerBeimLesenWerdenNurGemeldet()
         NeueDatenbank()
         Dim l As New cLinks With {.Text = "Link"}
         l.DatenSpeichernInDB("n")
         Dim a As New cAdressen With {.Name = "Adam"}
         a.DatenSpeichernInDB("n")
+        ' Der Kalender fehlt: schon das Leeren der Einträge scheitert, vor dem Wartefenster
+        Ausfuehren("UPDATE Daten SET txt_Text='Bayern' WHERE int_lfdNr=21")
+        Ausfuehren("ALTER TABLE Kalenderliste RENAME TO Kalender_alt")
         Using d As New Dialoge
+            d.Meldung(DialogResult.OK).Meldung(DialogResult.OK).Meldung(DialogResult.OK).Meldung(DialogResult.OK)
             oDB.Conn.Open()
             Call New cLinks().DatenLesenAusDB(l.ID)
             oDB.Conn.Open()
             Call New cAdressen().DatenLesenAusDB(a.ID)
-            Assert.Equal(2, d.Meldungen.Count)
+            Call New Cls_Feiertage().DatenVollstNeuEinlesenBeiBundeslandAenderung()
+            Ausfuehren("UPDATE Feiertage SET jn__geaendert=True")
+            Call New Cls_Feiertage().DatenUebernahmeInDB()
+            Assert.Equal(4, d.Meldungen.Count)
+            Assert.Contains("DatenVollstNeuEinlesenBeiBundeslandAenderung", d.Meldungen(2))
+            Assert.Contains("DatenuebernahmeInDB", d.Meldungen(3))
         End Using
         Assert.Equal(ConnectionState.Closed, oDB.Conn.State)
     End Sub
