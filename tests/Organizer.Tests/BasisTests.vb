@@ -168,7 +168,7 @@ Public Class BasisTests
             d.Meldung(DialogResult.OK).Meldung(DialogResult.OK).Meldung(DialogResult.OK)
             ' Modus 1 setzt das Kennwort; beide Verbindungen öffnen danach mit ihm
             Assert.True(oDB.RepairAndCompactDatabase(True, 1, "geheim"))
-            Assert.Equal(9, CInt(Class_DBCmd.DB_Scalar("SELECT COUNT(*) FROM Daten", oDBTimer.Conn)))
+            Assert.Equal(6, CInt(Class_DBCmd.DB_Scalar("SELECT lon_Zahl FROM Daten WHERE int_lfdNr=17", oDBTimer.Conn)))
             oDB.Init(oDB.Get_DBDatei, oDB.Get_DBPfad, "")
             Assert.Equal(2, oDB.Get_Fehler)
             oDB.Init(oDB.Get_DBDatei, oDB.Get_DBPfad, "geheim")
