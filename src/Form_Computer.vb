@@ -8,10 +8,10 @@ Public Class Form_Computer
     Dim exepfad As String
     ''' <summary>
     ''' Activated fires every time the dialog regains focus; flag_start limits data collection to
-    ''' the first activation. DoEvents lets the form and the "Bitte warten" label paint before the
-    ''' slow WMI queries block the UI thread.
+    ''' the first activation (or to Shown, where no window manager activates the dialog). DoEvents
+    ''' lets the form and the "Bitte warten" label paint before the slow WMI queries block the UI thread.
     ''' </summary>
-    Private Sub Form_Computer_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
+    Private Sub Form_Computer_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated, Me.Shown
         If flag_start = False Then
             Exit Sub
         End If

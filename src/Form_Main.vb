@@ -523,7 +523,7 @@ Public Class Form_Main
 
     Private Sub AktuelleInformationenTSMI_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AktuelleInformationenTSMI.Click
         Try
-            System.Diagnostics.Process.Start("http://www.kalender-software.example/software/organizer/mi_organizer_aktuell.htm")
+            If Environment.OSVersion.Platform = PlatformID.Unix Then System.Diagnostics.Process.Start("xdg-open", "http://www.kalender-software.example/software/organizer/mi_organizer_aktuell.htm") Else System.Diagnostics.Process.Start("http://www.kalender-software.example/software/organizer/mi_organizer_aktuell.htm")
         Catch ex As Exception
 
         End Try
@@ -531,7 +531,7 @@ Public Class Form_Main
 
     Private Sub HomepageAufrufenToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles HomepageAufrufenToolStripMenuItem.Click
         Try
-            System.Diagnostics.Process.Start("http://www.kalender-software.example")
+            If Environment.OSVersion.Platform = PlatformID.Unix Then System.Diagnostics.Process.Start("xdg-open", "http://www.kalender-software.example") Else System.Diagnostics.Process.Start("http://www.kalender-software.example")
         Catch ex As Exception
 
         End Try
@@ -1069,8 +1069,11 @@ Public Class Form_Main
         ' back on before the settings are written.
         On Error Resume Next
 
+        ' Mono's Application.Exit raises FormClosing again (.NET does not): the second call ends here
+        Static ImBeenden As Boolean
+        If ImBeenden Then Exit Sub
         If boEnde = True Then
-            Application.Exit()
+            ImBeenden = True : Application.Exit()
             Exit Sub
         End If
 
@@ -1151,7 +1154,7 @@ Public Class Form_Main
         beenden.ProgEnde_DB_Komprimieren_Sichern()
         beenden = Nothing
 
-        Application.Exit()
+        ImBeenden = True : Application.Exit()
     End Sub
 
     Private Sub HALTToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles HALTToolStripMenuItem.Click
