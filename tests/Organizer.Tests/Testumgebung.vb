@@ -39,6 +39,36 @@ Public Module Testumgebung
         Class_DBCmd.db_ExecuteNonQuery(SQL, oDB.Conn)
     End Sub
 
+    ''' <summary>
+    ''' Führt Aktion aus und gibt zurück, was das Programm dabei über xdg-open an den Desktop übergab
+    ''' (die Umgebungsvariable BROWSER leitet es in eine Datei); "" wenn nichts ankam.
+    ''' </summary>
+    Public Function AnDenDesktop(ByVal Aktion As Action) As String
+        Dim Datei As String = Path.Combine(Benutzerordner, "desktop.txt")
+        Dim Skript As String = Path.Combine(Benutzerordner, "browser.sh")
+        File.Delete(Datei)
+        File.WriteAllText(Skript, "echo ""$1"" >> '" & Datei & "'" & vbLf)
+        Environment.SetEnvironmentVariable("BROWSER", "sh " & Skript)
+        Environment.SetEnvironmentVariable("XDG_CURRENT_DESKTOP", Nothing)
+        Aktion()
+        For i As Integer = 1 To 100
+            If File.Exists(Datei) Then Return File.ReadAllText(Datei).Trim
+            Threading.Thread.Sleep(100)
+        Next
+        Return ""
+    End Function
+
+    ''' <summary>Im Dateidialog von Mono (Bei("DialogForm", …)) den Dateinamen eintragen und bestätigen.</summary>
+    Public Sub DateiEintragen(ByVal fd As Form, ByVal Datei As String)
+        Dim Felder As New List(Of Control) From {fd}
+        Dim i As Integer = 0
+        While i < Felder.Count
+            Felder.AddRange(Felder(i).Controls.Cast(Of Control)) : i += 1
+        End While
+        Felder.OfType(Of ComboBox).First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = Datei
+        CType(fd.AcceptButton, Button).PerformClick()
+    End Sub
+
 End Module
 
 ''' <summary>
@@ -61,6 +91,15 @@ Public Class Dialoge
         Aufgaben.Add(Function(f As Form)
                          If TypeOf f Is T AndAlso f.Visible Then Aktion(CType(f, T)) : Return True
                          Return False
+                     End Function)
+        Return Me
+    End Function
+
+    ''' <summary>Handelt einmal am nächsten offenen Fenster, dessen Typ so heißt (Monos Dateidialog "DialogForm", InputBox "Form").</summary>
+    Public Function Bei(ByVal Typname As String, ByVal Aktion As Action(Of Form)) As Dialoge
+        Aufgaben.Add(Function(f As Form)
+                         If f.GetType.Name <> Typname OrElse Not f.Visible Then Return False
+                         Aktion(f) : Return True
                      End Function)
         Return Me
     End Function
