@@ -192,7 +192,12 @@ Public Class Form_Adresse
 
 
     Private Sub but_eMail_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles but_eMail.Click
-        System.Diagnostics.Process.Start("mailto:" & txt_eMail.Text)
+        Try
+            System.Diagnostics.Process.Start("mailto:" & txt_eMail.Text)
+        Catch ex As System.ComponentModel.Win32Exception When Environment.OSVersion.Platform = PlatformID.Unix
+            ' Mono starts only programs; it finds xdg-open but does not call it for URLs and files.
+            System.Diagnostics.Process.Start("xdg-open", """mailto:" & txt_eMail.Text & """")
+        End Try
     End Sub
 
     Private Sub but_Url_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles but_Url.Click
@@ -207,6 +212,8 @@ Public Class Form_Adresse
         ' Hands the text to the shell's default handler. Any failure is only shown as a message.
         Try
             System.Diagnostics.Process.Start(txt_Url.Text)
+        Catch ex As System.ComponentModel.Win32Exception When Environment.OSVersion.Platform = PlatformID.Unix
+            System.Diagnostics.Process.Start("xdg-open", """" & txt_Url.Text & """")
         Catch ex As Exception
             MessageBox.Show(ex.Message)
         End Try
@@ -373,7 +380,7 @@ Public Class Form_Adresse
         End If
         oADR = Nothing
 
-        Me.Hide()
+        Me.Close()
     End Sub
 
     ''' <summary>
@@ -393,7 +400,7 @@ Public Class Form_Adresse
             DatenFromFormToObj()
             oADR.DatenSpeichernInDB(AenderArt)
             Result = AenderArt
-            Me.Hide()
+            Me.Close()
 
 
         End If
@@ -473,7 +480,7 @@ Public Class Form_Adresse
     Private Sub but_Abbrechen_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles but_Abbrechen.Click
         ' Nothing is saved. The caller sees "c".
         Result = "c"c
-        Me.Hide()
+        Me.Close()
     End Sub
 
     Private Sub But_infoKurzbezeichnung_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)

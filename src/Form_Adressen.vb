@@ -363,15 +363,16 @@ Public Class Form_Adressen
         End If
 
         Result = "ok"
-        ' Hide ends ShowDialog but keeps the form alive, so the caller can still read Get_Result,
-        ' Get_ResultID and get_resultname.
-        Me.Hide()
+        ' Close ends ShowDialog but keeps the modal form alive, so the caller can still read
+        ' Get_Result, Get_ResultID and get_resultname. (Hide would leave the other windows disabled
+        ' under Mono, which enables them again only when the dialog closes.)
+        Me.Close()
     End Sub
 
     Private Sub but_Abbrechen_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles but_Abbrechen.Click
         ' "c" tells the caller that nothing was chosen. ResultID keeps its previous value.
         Result = "c"
-        Me.Hide()
+        Me.Close()
     End Sub
 
     Private Sub RadioButton_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles rad_1.CheckedChanged, rad_2.CheckedChanged, rad_3.CheckedChanged, rad_4.CheckedChanged, rad_5.CheckedChanged, rad_6.CheckedChanged

@@ -131,6 +131,9 @@ Public Class Form_Link
     Private Sub but_Aufrufen_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles but_Aufrufen.Click
         Try
             Process.Start(txt_Link.Text) 'Programm starten
+        Catch ex As System.ComponentModel.Win32Exception When Environment.OSVersion.Platform = PlatformID.Unix
+            ' Mono starts only programs; it finds xdg-open but does not call it for URLs, files and folders.
+            Process.Start("xdg-open", """" & txt_Link.Text & """")
         Catch ex As Exception
             MessageBox.Show(ex.Message, "Fehler")
         End Try
@@ -172,9 +175,9 @@ Public Class Form_Link
             ID = oLi.ID
         End If
         oLi = Nothing
-        ' Hide instead of Close, so ShowDialog in Aufruf returns and the caller can still read
-        ' Result and ID.
-        Me.Hide()
+        ' Closing a modal form only hides it, so ShowDialog in Aufruf returns and the caller can
+        ' still read Result and ID.
+        Me.Close()
 
     End Sub
 
@@ -226,7 +229,7 @@ Public Class Form_Link
     Private Sub but_Abbrechen_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles but_Abbrechen.Click
         ' "c" marks a cancel; otherwise Result holds the mode that was saved ("n", "ä" or "l").
         Result = "c"
-        Me.Hide()
+        Me.Close()
     End Sub
 
     ''' <summary>

@@ -142,8 +142,8 @@ Public Class Form_Notiz
         End If
 
         oNZ = Nothing
-        ' Hide rather than Close, so the caller can still read ID and Get_Result.
-        Me.Hide()
+        ' Closing a modal form only hides it, so the caller can still read ID and Get_Result.
+        Me.Close()
     End Sub
 #Region " Validierung "
     Private Function Validierung() As Boolean
@@ -176,7 +176,7 @@ Public Class Form_Notiz
    
     Private Sub but_Abbrechen_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles But_Abbrechen.Click
         Result = "c"
-        Me.Hide()
+        Me.Close()
     End Sub
 
     Private Sub but_PDF_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles but_PDF.Click

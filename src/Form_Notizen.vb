@@ -136,6 +136,8 @@ Public Class Form_Notizen
             DV = oNZ.Get_DataView()
             DV.Sort = "txt_Stichwort"
             Me.DGV.DataSource = DV
+            ' Mono generates the columns anew for a new DataSource, so the grid is set up again.
+            DataGridView_Einrichten()
             ' The new DataView has no filter, so the current search term is applied again.
             DGV_Filtern()
             ' A new note only gets its ID from the dialog.

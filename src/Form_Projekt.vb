@@ -161,6 +161,7 @@ Public Class Form_Projekt
                 x = CInt(Class_DBCmd.DB_Scalar(sql, oDB.Conn))
                 If x > 0 Then
                     MessageBox.Show("Es sind noch Teilprojekte vorhanden." & vbNewLine & "Bitte löschen Sie diese zuerst.", "Projekt löschen", MessageBoxButtons.OK)
+                    Me.Close()
                     Return
                 End If
             End If
@@ -180,7 +181,7 @@ Public Class Form_Projekt
                 Else
                     Result = "c"
                     MessageBox.Show("Projekt wird nicht gelöscht, da weiterhin verbundene Aufgaben/Termine vorhanden sind.", "Projekt löschen")
-                    Me.Hide()
+                    Me.Close()
                     Return
                 End If
 
@@ -198,7 +199,7 @@ Public Class Form_Projekt
                 Else
                     Result = "c"
                     MessageBox.Show("Projekt wird nicht gelöscht, da weiterhin verbundene Dokumente/Programme/Urls vorhanden sind.", "Projekt löschen")
-                    Me.Hide()
+                    Me.Close()
                     Return
                 End If
             End If
@@ -220,7 +221,7 @@ Public Class Form_Projekt
                 End If
 
                 If Antwort2 = Windows.Forms.DialogResult.Cancel Then
-                    Me.Hide()
+                    Me.Close()
                     Exit Sub
                 End If
 
@@ -239,7 +240,7 @@ Public Class Form_Projekt
 
         oPR = Nothing
 
-        Me.Hide()
+        Me.Close()
     End Sub
 
     Private Sub but_Loeschen_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles but_Loeschen.Click
@@ -255,7 +256,7 @@ Public Class Form_Projekt
         oPR.DatenSpeichernInDB(CStr(AenderArt))
 
         Result = AenderArt
-        Me.Hide()
+        Me.Close()
     End Sub
     ''' <summary>
     ''' Stops at the first failed rule and returns False. A subproject must lie inside its parent:
@@ -313,7 +314,7 @@ Public Class Form_Projekt
 
     Private Sub but_Abbrechen_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles but_Abbrechen.Click
         Result = "c"
-        Me.Hide()
+        Me.Close()
     End Sub
 
     Private Sub But_infoKurzbezeichnung_Click(ByVal sender As Object, ByVal e As EventArgs)

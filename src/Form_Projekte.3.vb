@@ -102,7 +102,10 @@ Partial Public Class Form_Projekte
       dbT.Get_DataView.RowFilter = ""
 
       '--- DataGridView an die Datenquelle binden
+      ' Mono drops the columns when a grid gets a new DataSource: they are generated and set up again.
+      Me.DGV_ProjSub.AutoGenerateColumns = True
       Me.DGV_ProjSub.DataSource = DV
+      DataGridView_Subprojekte_Einrichten()
 
 
       '---- Zeilenselektion löschen
@@ -465,7 +468,10 @@ Partial Public Class Form_Projekte
       dbT.Get_DataView.RowFilter = ""
 
       '--- DataGridView an die Datenquelle binden
+      ' Mono drops the columns when a grid gets a new DataSource: they are generated and set up again.
+      Me.DGV_AUFGABEN.AutoGenerateColumns = True
       Me.DGV_AUFGABEN.DataSource = DV
+      DataGridView_AUFGABEN_Einrichten()
 
 
       '---- Zeilenselektion löschen
@@ -623,7 +629,10 @@ Partial Public Class Form_Projekte
 
 
       '--- DataGridView an die Datenquelle binden
+      ' Mono drops the columns when a grid gets a new DataSource: they are generated and set up again.
+      Me.DGV_Personen.AutoGenerateColumns = True
       Me.DGV_Personen.DataSource = DV
+      DataGridView_PERSONEN_Einrichten()
 
       '---- Zeilenselektion löschen
       Me.DGV_Personen.ClearSelection()

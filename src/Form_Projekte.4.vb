@@ -39,7 +39,7 @@ Partial Public Class Form_Projekte
                 .AutoSizeMode = DataGridViewAutoSizeColumnMode.Fill
             End With
 
-            With .Columns("txt_urlpfad")
+            With .Columns("txt_UrlPfad")
                 .DisplayIndex = 1
                 .Visible = False
                 .Width = 200
@@ -75,7 +75,10 @@ Partial Public Class Form_Projekte
         oDT_Links.DT_aus_DB_fuellen(sql)
         Dim NewDataView As DataView = oDT_Links.Get_DataView
         oDT_Links.Get_DataView.RowFilter = ""
+        ' Mono drops the columns when a grid gets a new DataSource: they are generated and set up again.
+        DGV_Links.AutoGenerateColumns = True
         DGV_Links.DataSource = NewDataView
+        DataGridView_LINKS_Einrichten()
         DGV_Links.ClearSelection()
 
         ' Only expands the section, never collapses it, so an empty result leaves the section as
@@ -127,6 +130,9 @@ Partial Public Class Form_Projekte
             ' Opens the stored URL or path with its default handler. With no row selected,
             ' SelectedRows(0) throws, and the error is shown as a message.
             Process.Start(DGV_Links.SelectedRows(0).Cells("txt_UrlPfad").Value)
+        Catch ex As System.ComponentModel.Win32Exception When Environment.OSVersion.Platform = PlatformID.Unix
+            ' Mono starts only programs; it finds xdg-open but does not call it for URLs, files and folders.
+            Process.Start("xdg-open", """" & DGV_Links.SelectedRows(0).Cells("txt_UrlPfad").Value & """")
         Catch ex As Exception
             MessageBox.Show(ex.Message, "Fehler")
             Exit Sub
@@ -245,7 +251,10 @@ Partial Public Class Form_Projekte
 
         Dim NewDataView As DataView = oDT_Notiz.Get_DataView
         oDT_Notiz.Get_DataView.RowFilter = ""
+        ' Mono drops the columns when a grid gets a new DataSource: they are generated and set up again.
+        DGV_NOTIZEN.AutoGenerateColumns = True
         DGV_NOTIZEN.DataSource = NewDataView
+        DataGridView_NOTIZEN_Einrichten()
         DGV_NOTIZEN.ClearSelection()
 
         If DGV_NOTIZEN.RowCount > 0 Then LayoutControlGroupNotizen.Expanded = True

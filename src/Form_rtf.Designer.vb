@@ -22,7 +22,7 @@ Partial Class Form_rtf
     'Das Bearbeiten mit dem Code-Editor ist nicht möglich.
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
-        Me._MyRichtTextBox = New System.Windows.Forms.RichTextBox()
+        Me._MyRichtTextBox = New RtfTextBox()
         Me._MyToolBar = New System.Windows.Forms.ToolStrip()
         Me.TSB_Fett = New System.Windows.Forms.ToolStripButton()
         Me.TSB_Kursiv = New System.Windows.Forms.ToolStripButton()

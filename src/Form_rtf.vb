@@ -3,11 +3,11 @@
 ''' </summary>
 Public Class Form_rtf
 
-    Private _MyRichtTextBox As RichTextBox
+    Private _MyRichtTextBox As RtfTextBox
     Private _MyToolBar As ToolStrip
     Private _Sichtbar As Boolean = False
 
-    Public ReadOnly Property MyRichtTextBox() As RichTextBox
+    Public ReadOnly Property MyRichtTextBox() As RtfTextBox
         Get
             Return _MyRichtTextBox
         End Get
@@ -93,5 +93,33 @@ Public Class Form_rtf
             _MyRichtTextBox.SelectionAlignment = HorizontalAlignment.Left
         End If
     End Sub
+
+    ''' <summary>
+    ''' RichTextBox mit zwei Ausgleichen für Mono: dessen Rtf schreibt hinter die letzte Zeile ein \par zu
+    ''' viel (jedes Speichern und Öffnen brächte eine Leerzeile mehr), und das Anlegen des Handles legt eine
+    ''' vorher geänderte Schrift über den ganzen Text, so dass ein schon gesetztes Rtf seine Formatierung verlöre.
+    ''' </summary>
+    Public Class RtfTextBox
+        Inherits RichTextBox
+
+        Private Shared ReadOnly Mono As Boolean = Type.GetType("Mono.Runtime") IsNot Nothing
+
+        Public Shadows Property Rtf() As String
+            Get
+                Dim s As String = MyBase.Rtf
+                If Mono AndAlso s.Contains("\par") Then s = s.Remove(s.LastIndexOf("\par"), 4)
+                Return s
+            End Get
+            Set(ByVal value As String)
+                MyBase.Rtf = value
+            End Set
+        End Property
+
+        Protected Overrides Sub OnHandleCreated(ByVal e As System.EventArgs)
+            Dim Vorher As String = If(Mono, Rtf, Nothing)
+            MyBase.OnHandleCreated(e)
+            If Mono Then Rtf = Vorher
+        End Sub
+    End Class
 
 End Class
