@@ -19,7 +19,11 @@ Partial Public Class Form_Projekte
         ' by name. Swapping these two calls would leave the column lookups empty.
         DataGridView_PROJEKTE_Einrichten()
 
+        ' Mono selects the first project while binding it, and binding its subprojects here would
+        ' select the first of them and make it active; jnHP keeps them out as on the first display.
+        jnHP = True
         Subprojekte_einlesen()
+        jnHP = False
         DataGridView_Subprojekte_Einrichten()
 
         Aufgaben_einlesen()

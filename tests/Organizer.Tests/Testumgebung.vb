@@ -59,7 +59,8 @@ Public Class Dialoge
     ''' <summary>Handelt einmal am nächsten offenen Fenster vom Typ T.</summary>
     Public Function Bei(Of T As Form)(ByVal Aktion As Action(Of T)) As Dialoge
         Aufgaben.Add(Function(f As Form)
-                         If TypeOf f Is T AndAlso f.Visible Then Aktion(CType(f, T)) : Return True
+                         ' Erst nach dem Tick ausgeführt, damit der Timer in einem Dialog, den die Aktion öffnet, weiterläuft.
+                         If TypeOf f Is T AndAlso f.Visible Then f.BeginInvoke(Sub() Aktion(CType(f, T))) : Return True
                          Return False
                      End Function)
         Return Me
