@@ -115,12 +115,10 @@ Public Class AdressenTests
             f.rad_3.PerformClick()
             d.Bei(Of Form_Adresse)(Sub(a)
                                        a.txt_Name.Text = "Zeta"
-                                       a.dat_GebDat.Checked = False
                                        a.but_OK.PerformClick()
                                    End Sub)
             f.but_Neu.PerformClick()
             Assert.Equal(1, CInt(Wert("SELECT byt_Gruppe FROM Adressen WHERE txt_Name='Zeta'")))
-            Assert.True(IsDBNull(Wert("SELECT dat_GebDat FROM Adressen WHERE txt_Name='Zeta'")))
             Assert.Equal("Zeta ", f.DGV_AD.SelectedRows(0).Cells("Name").Value)
             ' Der Dialog gibt die übrigen Fenster wieder frei
             Assert.True(f.Enabled)
@@ -139,6 +137,8 @@ Public Class AdressenTests
                                    End Sub)
             Handler(f, "DGV_VP_CellDoubleClick", f.DGV_AD, New DataGridViewCellEventArgs(0, 0))
             Assert.Equal("Ulm", Wert("SELECT txt_Ort FROM Adressen"))
+            ' ohne Geburtsdatum bleibt es leer
+            Assert.True(IsDBNull(Wert("SELECT dat_GebDat FROM Adressen")))
             Assert.Equal("Ulm", f.DGV_AD.SelectedRows(0).Cells("txt_Ort").Value)
             Assert.True(f.Enabled)
         End Using
@@ -281,11 +281,10 @@ Public Class AdressenTests
         NeueDatenbank()
         Dim Protokoll As String = XdgOpen()
         Dim ID As Guid = Adresse("Maier", "Anna", "Stuttgart", 0)
-        Dialog(ID, "ä"c, Sub(a)
-                              a.but_eMail.PerformClick()
-                              a.but_Url.PerformClick()
-                              a.but_Abbrechen.PerformClick()
-                          End Sub).Dispose()
+        Using d As New Dialoge
+            d.Meldung(DialogResult.OK)
+            Dialog(ID, "ä"c, Sub(a) a.but_eMail.PerformClick(), Sub(a) a.but_Url.PerformClick(), Sub(a) a.but_Abbrechen.PerformClick()).Dispose()
+        End Using
         Assert.Equal({"mailto:anna@example.org", "http://example.org/anna"}, Geoeffnet(Protokoll, 2).OrderByDescending(Function(s) s))
     End Sub
 

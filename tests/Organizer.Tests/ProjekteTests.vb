@@ -20,7 +20,6 @@ Public Class ProjekteTests
         Dim f As New Form_Projekte
         f.Show()
         Application.DoEvents()
-        Waehle(f.DGV_PR, A)
         Return f
     End Function
 
@@ -36,7 +35,7 @@ Public Class ProjekteTests
     <Fact>
     Public Sub ProjektWaehlenZeigtSeineTeileUndDieGitterBehaltenIhreSpalten()
         Daten()
-        Dim B As Guid = Projekt("B")
+        Dim B As Guid = Neu("INSERT INTO Projekte (ID, txt_Projekt, dat_Start, dat_Ende) VALUES ({0}, 'B', #6/1/2026#, #12/31/2026#)")
         Using f As Form_Projekte = Ansicht()
             Assert.Equal("1,1,1,1,1", Zeilen(f))
             Waehle(f.DGV_PR, B)
@@ -248,7 +247,8 @@ Public Class ProjekteTests
     Public Sub LinkOeffnenGehtAnDenDesktop()
         Daten()
         Dim Protokoll As String = XdgOpen()
-        Using f As Form_Projekte = Ansicht()
+        Using f As Form_Projekte = Ansicht(), d As New Dialoge
+            d.Meldung(DialogResult.OK)
             f.DGV_Links.Rows(0).Selected = True
             f.TSMI_Link_aufrufen.PerformClick()
         End Using
@@ -468,7 +468,7 @@ Public Class NotizenUndLinksTests
                                     Felder.Add(l.txt_sText.Text)
                                     l.but_Aufrufen.PerformClick()
                                     l.but_Abbrechen.PerformClick()
-                                End Sub)
+                                End Sub).Meldung(DialogResult.OK)
             f.Aufruf(Guid.Empty, "n"c, Guid.Empty)
         End Using
         Assert.Equal({Datei, "plan"}, Felder)
