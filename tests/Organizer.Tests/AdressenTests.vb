@@ -114,9 +114,9 @@ Public Class AdressenTests
         Using f As Form_Adressen = Liste(), d As New Dialoge
             f.rad_3.PerformClick()
             d.Bei(Of Form_Adresse)(Sub(a)
-                                       a.txt_Name.Text = "Zeta"
-                                       a.but_OK.PerformClick()
-                                   End Sub)
+                a.txt_Name.Text = "Zeta"
+                a.but_OK.PerformClick()
+            End Sub)
             f.but_Neu.PerformClick()
             Assert.Equal(1, CInt(Wert("SELECT byt_Gruppe FROM Adressen WHERE txt_Name='Zeta'")))
             Assert.Equal("Zeta ", f.DGV_AD.SelectedRows(0).Cells("Name").Value)
@@ -132,9 +132,9 @@ Public Class AdressenTests
         Using f As Form_Adressen = Liste(), d As New Dialoge
             f.DGV_AD.Rows(0).Selected = True
             d.Bei(Of Form_Adresse)(Sub(a)
-                                       a.txt_Ort.Text = "Ulm"
-                                       a.but_OK.PerformClick()
-                                   End Sub)
+                a.txt_Ort.Text = "Ulm"
+                a.but_OK.PerformClick()
+            End Sub)
             Handler(f, "DGV_VP_CellDoubleClick", f.DGV_AD, New DataGridViewCellEventArgs(0, 0))
             Assert.Equal("Ulm", Wert("SELECT txt_Ort FROM Adressen"))
             ' ohne Geburtsdatum bleibt es leer
@@ -173,9 +173,9 @@ Public Class AdressenTests
         NeueDatenbank()
         Dim ID As Guid = Adresse("Maier", "Anna", "Stuttgart", 0)
         Using f As Form_Adressen = Auswahl(Sub(a)
-                                               a.DGV_AD.Rows(0).Selected = True
-                                               Handler(a, "DGV_VP_CellDoubleClick", a.DGV_AD, New DataGridViewCellEventArgs(0, 0))
-                                           End Sub)
+            a.DGV_AD.Rows(0).Selected = True
+            Handler(a, "DGV_VP_CellDoubleClick", a.DGV_AD, New DataGridViewCellEventArgs(0, 0))
+        End Sub)
             Assert.Equal("ok", f.Get_Result)
             Assert.Equal(ID, f.Get_ResultID)
             Assert.Equal("Maier Anna", f.get_resultname)

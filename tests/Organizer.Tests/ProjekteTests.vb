@@ -74,9 +74,9 @@ Public Class ProjekteTests
         Daten()
         Using f As Form_Projekte = Ansicht(), d As New Dialoge
             d.Bei(Of Form_Projekt)(Sub(p)
-                                       p.txt_Projekt.Text = "Neu"
-                                       p.but_OK.PerformClick()
-                                   End Sub)
+                p.txt_Projekt.Text = "Neu"
+                p.but_OK.PerformClick()
+            End Sub)
             f.but_ProjektNeu.PerformClick()
             Assert.Equal("Neu", f.DGV_PR.SelectedRows(0).Cells("txt_Projekt").Value)
             Assert.True(f.Enabled)
@@ -91,22 +91,22 @@ Public Class ProjekteTests
         Dim Fett As Boolean
         Using f As Form_Projekte = Ansicht(), d As New Dialoge
             d.Bei(Of Form_Projekt)(Sub(p)
-                                       Handler(p, "LabelZielsetzung_Click", Nothing, EventArgs.Empty)
-                                       Leiste.Add(p.Form_rtfZiel.MyToolBar.Visible)
-                                       p.Form_rtfZiel.MyRichtTextBox.Text = "Ziel fett"
-                                       p.Form_rtfZiel.MyRichtTextBox.Select(5, 4)
-                                       p.Form_rtfZiel.TSB_Fett.PerformClick()
-                                       Handler(p, "LabelZielsetzung_Click", Nothing, EventArgs.Empty)
-                                       Leiste.Add(p.Form_rtfZiel.MyToolBar.Visible)
-                                       p.txt_Projekt.Text = "A2"
-                                       p.but_OK.PerformClick()
-                                   End Sub)
+                Handler(p, "LabelZielsetzung_Click", Nothing, EventArgs.Empty)
+                Leiste.Add(p.Form_rtfZiel.MyToolBar.Visible)
+                p.Form_rtfZiel.MyRichtTextBox.Text = "Ziel fett"
+                p.Form_rtfZiel.MyRichtTextBox.Select(5, 4)
+                p.Form_rtfZiel.TSB_Fett.PerformClick()
+                Handler(p, "LabelZielsetzung_Click", Nothing, EventArgs.Empty)
+                Leiste.Add(p.Form_rtfZiel.MyToolBar.Visible)
+                p.txt_Projekt.Text = "A2"
+                p.but_OK.PerformClick()
+            End Sub)
             d.Bei(Of Form_Projekt)(Sub(p)
-                                       p.Form_rtfZiel.MyRichtTextBox.Select(5, 4)
-                                       Fett = p.Form_rtfZiel.MyRichtTextBox.SelectionFont.Bold
-                                       Leiste.Add(p.Form_rtfZiel.MyRichtTextBox.Text = "Ziel fett")
-                                       p.but_OK.PerformClick()
-                                   End Sub)
+                p.Form_rtfZiel.MyRichtTextBox.Select(5, 4)
+                Fett = p.Form_rtfZiel.MyRichtTextBox.SelectionFont.Bold
+                Leiste.Add(p.Form_rtfZiel.MyRichtTextBox.Text = "Ziel fett")
+                p.but_OK.PerformClick()
+            End Sub)
             Handler(f, "DGV_PR_CellDoubleClick", f.DGV_PR, New DataGridViewCellEventArgs(1, 0))
             Dim Gespeichert As Object = Wert("SELECT txt_Zielsetzung FROM Projekte WHERE txt_Projekt='A2'")
             Handler(f, "DGV_PR_CellDoubleClick", f.DGV_PR, New DataGridViewCellEventArgs(1, 0))
@@ -159,13 +159,47 @@ Public Class ProjekteTests
         Daten()
         Using f As Form_Projekte = Ansicht(), d As New Dialoge
             d.Bei(Of Form_Projekt)(Sub(p)
-                                       p.txt_Projekt.Text = "S2"
-                                       p.but_OK.PerformClick()
-                                   End Sub)
+                p.txt_Projekt.Text = "S2"
+                p.but_OK.PerformClick()
+            End Sub)
             f.TSMI_PrSub_Neu.PerformClick()
             Assert.Equal("A ► S2", f.labelUEBSPR.Text)
         End Using
         Assert.Equal(1, Anzahl("Projekte WHERE txt_Projekt='S2' AND ID__idProjektUeber=" & G(A)))
+    End Sub
+
+    <Fact>
+    Public Sub TeilprojektPerDoppelklickAendern()
+        Daten()
+        Using f As Form_Projekte = Ansicht(), d As New Dialoge
+            Waehle(f.DGV_ProjSub, S)
+            d.Bei(Of Form_Projekt)(Sub(p)
+                p.txt_Projekt.Text = "S2"
+                p.but_OK.PerformClick()
+            End Sub)
+            Handler(f, "DGV_PROJSUB_CellDoubleClick", f.DGV_ProjSub, New DataGridViewCellEventArgs(1, 0))
+            Assert.Equal("A ► S2", f.labelUEBSPR.Text)
+        End Using
+        Assert.Equal("S2", Wert("SELECT txt_Projekt FROM Projekte WHERE ID=" & G(S)))
+    End Sub
+
+    <Fact>
+    Public Sub AufgabeAendernUndLoeschen()
+        Daten()
+        Using f As Form_Projekte = Ansicht(), d As New Dialoge
+            f.DGV_AUFGABEN.Rows(0).Selected = True
+            d.Bei(Of Form_Termin)(Sub(t)
+                t.txt_Text.Text = "TA2"
+                t.but_OK.PerformClick()
+            End Sub)
+            f.AufTerm_Bearbeiten.PerformClick()
+            Assert.Equal("TA2", f.DGV_AUFGABEN.Rows(0).Cells("txt_Text").Value)
+            f.DGV_AUFGABEN.Rows(0).Selected = True
+            d.Bei(Of Form_Termin)(Sub(t) t.but_OK.PerformClick())
+            f.AufTerm_Loeschen.PerformClick()
+            Assert.Equal(0, f.DGV_AUFGABEN.Rows.Count)
+        End Using
+        Assert.Equal(0, Anzahl("AufTerm WHERE ID__Projekt=" & G(A)))
     End Sub
 
     <Fact>
@@ -174,14 +208,14 @@ Public Class ProjekteTests
         Dim Offen As Boolean
         Using f As Form_Projekte = Ansicht(), d As New Dialoge
             d.Bei(Of Form_Projekt)(Sub(p)
-                                       p.txt_Projekt.Text = "S2"
-                                       p.Dat_Ende.Value = New Date(2027, 1, 1)
-                                       p.but_OK.PerformClick()
-                                   End Sub)
+                p.txt_Projekt.Text = "S2"
+                p.Dat_Ende.Value = New Date(2027, 1, 1)
+                p.but_OK.PerformClick()
+            End Sub)
             d.Bei(Of Form_Projekt)(Sub(p)
-                                       Offen = True
-                                       p.but_Abbrechen.PerformClick()
-                                   End Sub)
+                Offen = True
+                p.but_Abbrechen.PerformClick()
+            End Sub)
             f.TSMI_PrSub_Neu.PerformClick()
         End Using
         Assert.True(Offen)
@@ -193,13 +227,13 @@ Public Class ProjekteTests
         Daten()
         Using f As Form_Projekte = Ansicht(), d As New Dialoge
             d.Bei(Of Form_Adressen)(Sub(a)
-                                        a.DGV_AD.Rows(0).Selected = True
-                                        a.but_Wahl.PerformClick()
-                                    End Sub)
+                a.DGV_AD.Rows(0).Selected = True
+                a.but_Wahl.PerformClick()
+            End Sub)
             d.Bei(Of Form_Rollenwahl)(Sub(r)
-                                          r.ComboBox1.Text = "Projektleiter"
-                                          r.but_schliessen.PerformClick()
-                                      End Sub)
+                r.ComboBox1.Text = "Projektleiter"
+                r.but_schliessen.PerformClick()
+            End Sub)
             f.TSMI_PersonHinzu.PerformClick()
             Assert.Equal(2, f.DGV_Personen.Rows.Count)
             Assert.True(f.Enabled)
@@ -214,9 +248,9 @@ Public Class ProjekteTests
         Using f As Form_Projekte = Ansicht(), d As New Dialoge
             f.DGV_Personen.Rows(0).Selected = True
             d.Bei(Of Form_Adresse)(Sub(a)
-                                       Name = a.txt_Name.Text
-                                       a.but_Abbrechen.PerformClick()
-                                   End Sub)
+                Name = a.txt_Name.Text
+                a.but_Abbrechen.PerformClick()
+            End Sub)
             f.TSMI_AdresseAnzeigen.PerformClick()
             f.DGV_Personen.Rows(0).Selected = True
             f.TSMI_AdresseEntfernen.PerformClick()
@@ -232,10 +266,10 @@ Public Class ProjekteTests
         Daten()
         Using f As Form_Projekte = Ansicht(), d As New Dialoge
             d.Bei(Of Form_Link)(Sub(l)
-                                    l.txt_Link.Text = "/tmp/plan.txt"
-                                    l.txt_sText.Text = "Plan"
-                                    l.but_OK.PerformClick()
-                                End Sub)
+                l.txt_Link.Text = "/tmp/plan.txt"
+                l.txt_sText.Text = "Plan"
+                l.but_OK.PerformClick()
+            End Sub)
             f.TSMI_Links_Neu.PerformClick()
             Assert.Equal(2, f.DGV_Links.Rows.Count)
             Assert.True(f.Enabled)
@@ -274,10 +308,10 @@ Public Class ProjekteTests
         Using f As Form_Projekte = Ansicht(), d As New Dialoge
             Waehle(f.DGV_ProjSub, S)
             d.Bei(Of Form_Notiz)(Sub(n)
-                                     Vorgabe = n.txt_Stichwort.Text
-                                     n.txt_Stichwort.Text &= "Skizze"
-                                     n.but_OK.PerformClick()
-                                 End Sub)
+                Vorgabe = n.txt_Stichwort.Text
+                n.txt_Stichwort.Text &= "Skizze"
+                n.but_OK.PerformClick()
+            End Sub)
             f.TSMI_Notiz_Neu.PerformClick()
             Assert.Equal(1, f.DGV_NOTIZEN.Rows.Count)
             Assert.True(f.Enabled)
@@ -367,23 +401,23 @@ Public Class NotizenUndLinksTests
         Dim Leiste, Kursiv As Boolean
         Using f As Form_Notizen = Liste(), d As New Dialoge
             d.Bei(Of Form_Notiz)(Sub(n)
-                                     n.txt_Stichwort.Text = "Garten"
-                                     Handler(n, "LabelKlickFormat_Click", Nothing, EventArgs.Empty)
-                                     Leiste = n.Form_rtf1.MyToolBar.Visible
-                                     n.Form_rtf1.MyRichtTextBox.Text = "Rosen schneiden"
-                                     n.Form_rtf1.MyRichtTextBox.Select(0, 5)
-                                     n.Form_rtf1.TSB_Kursiv.PerformClick()
-                                     n.but_OK.PerformClick()
-                                 End Sub)
+                n.txt_Stichwort.Text = "Garten"
+                Handler(n, "LabelKlickFormat_Click", Nothing, EventArgs.Empty)
+                Leiste = n.Form_rtf1.MyToolBar.Visible
+                n.Form_rtf1.MyRichtTextBox.Text = "Rosen schneiden"
+                n.Form_rtf1.MyRichtTextBox.Select(0, 5)
+                n.Form_rtf1.TSB_Kursiv.PerformClick()
+                n.but_OK.PerformClick()
+            End Sub)
             f.but_Neu.PerformClick()
             Assert.Equal("Garten", f.DGV.SelectedRows(0).Cells("txt_Stichwort").Value)
             Assert.False(f.DGV.Columns("ID").Visible)
             Assert.False(f.DGV.Columns("jn__gef").Visible)
             d.Bei(Of Form_Notiz)(Sub(n)
-                                     n.Form_rtf1.MyRichtTextBox.Select(0, 5)
-                                     Kursiv = n.Form_rtf1.MyRichtTextBox.SelectionFont.Italic AndAlso n.Form_rtf1.MyRichtTextBox.Text = "Rosen schneiden"
-                                     n.But_Abbrechen.PerformClick()
-                                 End Sub)
+                n.Form_rtf1.MyRichtTextBox.Select(0, 5)
+                Kursiv = n.Form_rtf1.MyRichtTextBox.SelectionFont.Italic AndAlso n.Form_rtf1.MyRichtTextBox.Text = "Rosen schneiden"
+                n.But_Abbrechen.PerformClick()
+            End Sub)
             f.but_wahl.PerformClick()
         End Using
         Assert.True(Leiste)
@@ -396,9 +430,9 @@ Public Class NotizenUndLinksTests
         Using f As Form_Notizen = Liste(), d As New Dialoge
             f.txt_Suche.Text = "urlaub"
             d.Bei(Of Form_Notiz)(Sub(n)
-                                     n.txt_Stichwort.Text = "Urlaub Italien"
-                                     n.but_OK.PerformClick()
-                                 End Sub)
+                n.txt_Stichwort.Text = "Urlaub Italien"
+                n.but_OK.PerformClick()
+            End Sub)
             f.but_wahl.PerformClick()
             Assert.Equal("Urlaub Italien", f.DGV.SelectedRows(0).Cells("txt_Stichwort").Value)
             Assert.Equal(1, f.DGV.Rows.Count)
@@ -425,14 +459,14 @@ Public Class NotizenUndLinksTests
         Using d As New Dialoge, f As New Form_Link
             d.Bei(Of Form_Link)(Sub(l) l.but_OK.PerformClick())
             d.Bei(Of Form_Link)(Sub(l)
-                                    Fokus.Add(l.ActiveControl.Name)
-                                    l.txt_sText.Text = "Plan"
-                                    l.but_OK.PerformClick()
-                                End Sub)
+                Fokus.Add(l.ActiveControl.Name)
+                l.txt_sText.Text = "Plan"
+                l.but_OK.PerformClick()
+            End Sub)
             d.Bei(Of Form_Link)(Sub(l)
-                                    Fokus.Add(l.ActiveControl.Name)
-                                    l.but_Abbrechen.PerformClick()
-                                End Sub)
+                Fokus.Add(l.ActiveControl.Name)
+                l.but_Abbrechen.PerformClick()
+            End Sub)
             f.Aufruf(Guid.Empty, "n"c, Guid.Empty)
             Assert.Equal({"txt_sText", "txt_Link"}, Fokus)
             Assert.Equal("c"c, f.Result)
@@ -451,24 +485,24 @@ Public Class NotizenUndLinksTests
         Using d As New Dialoge, f As New Form_Link
             ' der Dialog beginnt im Ordner des eingetragenen Ziels (in einem großen Ordner verklemmt sich Monos Dialog)
             d.Bei(Of Form_Link)(Sub(l)
-                                    l.txt_Link.Text = Path.Combine(Ordner, "x")
-                                    l.but_DateiWaehlen.PerformClick()
-                                End Sub)
+                l.txt_Link.Text = Path.Combine(Ordner, "x")
+                l.but_DateiWaehlen.PerformClick()
+            End Sub)
             ' der Dateidialog von Mono: Dateiname eintragen und bestätigen
             d.Bei(Of Form)(Sub(fd)
-                               Dim Alle As New List(Of Control) From {fd}
-                               For i As Integer = 0 To 1000
-                                   If i < Alle.Count Then Alle.AddRange(Alle(i).Controls.Cast(Of Control))
-                               Next
-                               Alle.OfType(Of ComboBox).First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = Datei
-                               CType(fd.AcceptButton, Button).PerformClick()
-                           End Sub)
+                Dim Alle As New List(Of Control) From {fd}
+                For i As Integer = 0 To 1000
+                    If i < Alle.Count Then Alle.AddRange(Alle(i).Controls.Cast(Of Control))
+                Next
+                Alle.OfType(Of ComboBox).First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = Datei
+                CType(fd.AcceptButton, Button).PerformClick()
+            End Sub)
             d.Bei(Of Form_Link)(Sub(l)
-                                    Felder.Add(l.txt_Link.Text)
-                                    Felder.Add(l.txt_sText.Text)
-                                    l.but_Aufrufen.PerformClick()
-                                    l.but_Abbrechen.PerformClick()
-                                End Sub).Meldung(DialogResult.OK)
+                Felder.Add(l.txt_Link.Text)
+                Felder.Add(l.txt_sText.Text)
+                l.but_Aufrufen.PerformClick()
+                l.but_Abbrechen.PerformClick()
+            End Sub).Meldung(DialogResult.OK)
             f.Aufruf(Guid.Empty, "n"c, Guid.Empty)
         End Using
         Assert.Equal({Datei, "plan"}, Felder)
@@ -482,14 +516,14 @@ Public Class NotizenUndLinksTests
         Dim Felder As New List(Of String)
         Using d As New Dialoge, f As New Form_Link
             d.Bei(Of Form_Link)(Sub(l)
-                                    l.txt_Link.Text = Path.Combine(Ordner, "x")
-                                    l.but_PfadWaehlen.PerformClick()
-                                End Sub)
+                l.txt_Link.Text = Path.Combine(Ordner, "x")
+                l.but_PfadWaehlen.PerformClick()
+            End Sub)
             d.Bei(Of Form)(Sub(fd) CType(fd.AcceptButton, Button).PerformClick())
             d.Bei(Of Form_Link)(Sub(l)
-                                    Felder.Add(l.txt_Link.Text)
-                                    l.but_Abbrechen.PerformClick()
-                                End Sub)
+                Felder.Add(l.txt_Link.Text)
+                l.but_Abbrechen.PerformClick()
+            End Sub)
             f.Aufruf(Guid.Empty, "n"c, Guid.Empty)
         End Using
         Assert.Equal({Ordner}, Felder)
@@ -508,10 +542,10 @@ Public Class NotizenUndLinksTests
         File.Delete(Gestartet)
         Using d As New Dialoge
             d.Meldung(DialogResult.Yes).Bei(Of Form_Link)(Sub(l)
-                                                              l.txt_Link.Text = Programm
-                                                              l.txt_sText.Text = "Mail"
-                                                              l.but_OK.PerformClick()
-                                                          End Sub)
+                l.txt_Link.Text = Programm
+                l.txt_sText.Text = "Mail"
+                l.but_OK.PerformClick()
+            End Sub)
             Handler(fMain, "Buttons_EMails_Click", Nothing, EventArgs.Empty)
         End Using
         Assert.Equal(Programm, Wert("SELECT txt_UrlPfad FROM Links WHERE ID=" & MailID))
@@ -526,10 +560,10 @@ Public Class NotizenUndLinksTests
         Dim Vorher As String = ""
         Using e As New Form_Einstellungen, d As New Dialoge
             d.Bei(Of Form_Link)(Sub(l)
-                                    Vorher = l.txt_Link.Text
-                                    l.txt_Link.Text = "/usr/bin/neu"
-                                    l.but_OK.PerformClick()
-                                End Sub)
+                Vorher = l.txt_Link.Text
+                l.txt_Link.Text = "/usr/bin/neu"
+                l.but_OK.PerformClick()
+            End Sub)
             Handler(e, "But_Mail_neu_aend_Click", Nothing, EventArgs.Empty)
         End Using
         Assert.Equal("/usr/bin/alt", Vorher)
