@@ -1,6 +1,6 @@
 ''' <summary>
 ''' Hilfen für die Tests der Adressen, Projekte, Notizen und Links: Datensätze anlegen, private Handler
-''' aufrufen, das Hauptfenster (fMain) und ein Ersatz für xdg-open, der seine Argumente mitschreibt.
+''' aufrufen und das Hauptfenster (fMain).
 ''' </summary>
 Friend Module AdrHilfe
 
@@ -38,26 +38,6 @@ Friend Module AdrHilfe
             Dim m As New Form_Main
         End Using
     End Sub
-
-    ''' <summary>Legt ein xdg-open vor den Pfad, das sein Argument in die zurückgegebene Datei schreibt.</summary>
-    Function XdgOpen() As String
-        Dim Ordner As String = Path.Combine(Benutzerordner, "bin")
-        Dim Protokoll As String = Path.Combine(Benutzerordner, "xdg-open.txt")
-        Directory.CreateDirectory(Ordner)
-        File.WriteAllText(Path.Combine(Ordner, "xdg-open"), "#!/bin/sh" & vbLf & "echo ""$1"" >> """ & Protokoll & """" & vbLf)
-        Process.Start("chmod", "+x """ & Path.Combine(Ordner, "xdg-open") & """").WaitForExit()
-        If Not Environment.GetEnvironmentVariable("PATH").StartsWith(Ordner) Then Environment.SetEnvironmentVariable("PATH", Ordner & ":" & Environment.GetEnvironmentVariable("PATH"))
-        File.Delete(Protokoll)
-        Return Protokoll
-    End Function
-
-    Function Geoeffnet(ByVal Protokoll As String, ByVal Zeilen As Integer) As String()
-        For i As Integer = 1 To 50
-            If File.Exists(Protokoll) AndAlso File.ReadAllLines(Protokoll).Length >= Zeilen Then Exit For
-            Threading.Thread.Sleep(100)
-        Next
-        Return If(File.Exists(Protokoll), File.ReadAllLines(Protokoll), New String() {})
-    End Function
 
 End Module
 
@@ -279,13 +259,14 @@ Public Class AdressenTests
     <Fact>
     Public Sub EMailUndHomepageGehenAnDenDesktop()
         NeueDatenbank()
-        Dim Protokoll As String = XdgOpen()
         Dim ID As Guid = Adresse("Maier", "Anna", "Stuttgart", 0)
-        Using d As New Dialoge
-            d.Meldung(DialogResult.OK)
-            Dialog(ID, "ä"c, Sub(a) a.but_eMail.PerformClick(), Sub(a) a.but_Url.PerformClick(), Sub(a) a.but_Abbrechen.PerformClick()).Dispose()
-        End Using
-        Assert.Equal({"mailto:anna@example.org", "http://example.org/anna"}, Geoeffnet(Protokoll, 2).OrderByDescending(Function(s) s))
+        Dim Geoeffnet As String = AnDenDesktop(Sub()
+                                                   Using d As New Dialoge
+                                                       d.Meldung(DialogResult.OK)
+                                                       Dialog(ID, "ä"c, Sub(a) a.but_eMail.PerformClick(), Sub(a) a.but_Url.PerformClick(), Sub(a) a.but_Abbrechen.PerformClick()).Dispose()
+                                                   End Using
+                                               End Sub, 2)
+        Assert.Equal({"mailto:anna@example.org", "http://example.org/anna"}, Geoeffnet.Split(CChar(vbLf)).OrderByDescending(Function(s) s))
     End Sub
 
     <Fact>

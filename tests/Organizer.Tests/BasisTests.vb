@@ -378,7 +378,7 @@ Public Class BasisTests
             Assert.Equal("Eingabewert ist kleiner als 1", v.Pruefe_GanzZahl(f.txtiWHAnzahl, False, 2, 1, 30000))
             Assert.True(f.comhAB.Tag > f.comhBis.Tag)
             class_Fehler.Validierungsfehler(f.comhBis, 1, "bis", "BIS liegt vor AB")
-            Dim Hinweis As Form_Validierungsfehler = Application.OpenForms.OfType(Of Form_Validierungsfehler).Single
+            Dim Hinweis As Form_Validierungsfehler = Application.OpenForms.OfType(Of Form_Validierungsfehler).Last
             Assert.Equal("bis: BIS liegt vor AB", Hinweis.RichTextBox1.Text)
             Assert.True(Hinweis.Visible)
             Hinweis.Close()

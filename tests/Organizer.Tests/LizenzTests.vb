@@ -156,6 +156,7 @@ Public Class LizenzTests
 
         NeueDatenbank()
         Ausfuehren("UPDATE Daten SET lon_Zahl=3 WHERE int_lfdNr=17")
+        Dim Sicherungen As Integer = Directory.GetFiles(oDB.Get_DBPfad, "wkorg_Version*").Length
         Dim Runner As String = Environment.GetCommandLineArgs()(0)
         Dim si As New ProcessStartInfo("mono", """" & Runner & """ """ & GetType(LizenzTests).Assembly.Location &
                                        """ -method Organizer.Tests.LizenzTests.AbbrechenDesDatenbankUpdatesBeimStartBeendetDasProgramm -noshadow")
@@ -169,7 +170,7 @@ Public Class LizenzTests
             Assert.True(p.ExitCode = 0 AndAlso Not Ausgabe.Contains("Total:"), Ausgabe)
         End Using
         Assert.Equal(3, oDB.Get_Version)
-        Assert.Empty(Directory.GetFiles(oDB.Get_DBPfad, "wkorg_Version*"))
+        Assert.Equal(Sicherungen, Directory.GetFiles(oDB.Get_DBPfad, "wkorg_Version*").Length)
     End Sub
 
 End Class

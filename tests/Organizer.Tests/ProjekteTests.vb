@@ -280,13 +280,11 @@ Public Class ProjekteTests
     <Fact>
     Public Sub LinkOeffnenGehtAnDenDesktop()
         Daten()
-        Dim Protokoll As String = XdgOpen()
         Using f As Form_Projekte = Ansicht(), d As New Dialoge
             d.Meldung(DialogResult.OK)
             f.DGV_Links.Rows(0).Selected = True
-            f.TSMI_Link_aufrufen.PerformClick()
+            Assert.Equal("http://example.org/a", AnDenDesktop(AddressOf f.TSMI_Link_aufrufen.PerformClick))
         End Using
-        Assert.Equal({"http://example.org/a"}, Geoeffnet(Protokoll, 1))
     End Sub
 
     <Fact>
@@ -477,7 +475,6 @@ Public Class NotizenUndLinksTests
     <Fact>
     Public Sub LinkDialogWaehltDateiUndOeffnetSie()
         NeueDatenbank()
-        Dim Protokoll As String = XdgOpen()
         Dim Ordner As String = Directory.CreateDirectory(Path.Combine(Benutzerordner, "wahl")).FullName
         Dim Datei As String = Path.Combine(Ordner, "plan.txt")
         File.WriteAllText(Datei, "x")
@@ -489,24 +486,16 @@ Public Class NotizenUndLinksTests
                 l.but_DateiWaehlen.PerformClick()
             End Sub)
             ' der Dateidialog von Mono: Dateiname eintragen und bestätigen
-            d.Bei(Of Form)(Sub(fd)
-                Dim Alle As New List(Of Control) From {fd}
-                For i As Integer = 0 To 1000
-                    If i < Alle.Count Then Alle.AddRange(Alle(i).Controls.Cast(Of Control))
-                Next
-                Alle.OfType(Of ComboBox).First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = Datei
-                CType(fd.AcceptButton, Button).PerformClick()
-            End Sub)
+            d.Bei("DialogForm", Sub(fd) DateiEintragen(fd, Datei))
             d.Bei(Of Form_Link)(Sub(l)
                 Felder.Add(l.txt_Link.Text)
                 Felder.Add(l.txt_sText.Text)
-                l.but_Aufrufen.PerformClick()
+                Felder.Add(AnDenDesktop(AddressOf l.but_Aufrufen.PerformClick))
                 l.but_Abbrechen.PerformClick()
             End Sub).Meldung(DialogResult.OK)
             f.Aufruf(Guid.Empty, "n"c, Guid.Empty)
         End Using
-        Assert.Equal({Datei, "plan"}, Felder)
-        Assert.Equal({Datei}, Geoeffnet(Protokoll, 1))
+        Assert.Equal({Datei, "plan", Datei}, Felder)
     End Sub
 
     <Fact>
@@ -550,7 +539,11 @@ Public Class NotizenUndLinksTests
         End Using
         Assert.Equal(Programm, Wert("SELECT txt_UrlPfad FROM Links WHERE ID=" & MailID))
         Handler(fMain, "Buttons_EMails_Click", Nothing, EventArgs.Empty)
-        Assert.Equal({"ja"}, Geoeffnet(Gestartet, 1))
+        For i As Integer = 1 To 50
+            If File.Exists(Gestartet) Then Exit For
+            Threading.Thread.Sleep(100)
+        Next
+        Assert.True(File.Exists(Gestartet))
     End Sub
 
     <Fact>

@@ -40,22 +40,23 @@ Public Module Testumgebung
     End Sub
 
     ''' <summary>
-    ''' Führt Aktion aus und gibt zurück, was das Programm dabei über xdg-open an den Desktop übergab
-    ''' (die Umgebungsvariable BROWSER leitet es in eine Datei); "" wenn nichts ankam.
+    ''' Führt Aktion aus und gibt zurück, was das Programm dabei über xdg-open an den Desktop übergab (ein
+    ''' xdg-open vorn im PATH schreibt sein Argument mit), je Aufruf eine Zeile; "" wenn nichts ankam.
     ''' </summary>
-    Public Function AnDenDesktop(ByVal Aktion As Action) As String
+    Public Function AnDenDesktop(ByVal Aktion As Action, Optional ByVal Anzahl As Integer = 1) As String
+        Dim Ordner As String = Path.Combine(Benutzerordner, "bin")
         Dim Datei As String = Path.Combine(Benutzerordner, "desktop.txt")
-        Dim Skript As String = Path.Combine(Benutzerordner, "browser.sh")
+        Directory.CreateDirectory(Ordner)
+        File.WriteAllText(Path.Combine(Ordner, "xdg-open"), "#!/bin/sh" & vbLf & "echo ""$1"" >> '" & Datei & "'" & vbLf)
+        Process.Start("chmod", "+x """ & Path.Combine(Ordner, "xdg-open") & """").WaitForExit()
+        If Not Environment.GetEnvironmentVariable("PATH").StartsWith(Ordner) Then Environment.SetEnvironmentVariable("PATH", Ordner & ":" & Environment.GetEnvironmentVariable("PATH"))
         File.Delete(Datei)
-        File.WriteAllText(Skript, "echo ""$1"" >> '" & Datei & "'" & vbLf)
-        Environment.SetEnvironmentVariable("BROWSER", "sh " & Skript)
-        Environment.SetEnvironmentVariable("XDG_CURRENT_DESKTOP", Nothing)
         Aktion()
         For i As Integer = 1 To 100
-            If File.Exists(Datei) Then Return File.ReadAllText(Datei).Trim
+            If File.Exists(Datei) AndAlso File.ReadAllLines(Datei).Length >= Anzahl Then Exit For
             Threading.Thread.Sleep(100)
         Next
-        Return ""
+        Return If(File.Exists(Datei), File.ReadAllText(Datei).Trim, "")
     End Function
 
     ''' <summary>Im Dateidialog von Mono (Bei("DialogForm", …)) den Dateinamen eintragen und bestätigen.</summary>
