@@ -52,8 +52,9 @@ Public Class Form_Erinnern
 		M_Prog.fMain.TSSL_Timer.Text = M_Prog.fMain.TimerFormListe.Count.ToString & " Timer"
 
 		Result = ""
-		' Only hidden, so the timer keeps running.
-		Visible = False
+		' Only closed as a dialog (hidden, not disposed), so the timer keeps running. Mono frees
+		' the other windows only when the dialog closes.
+		Close()
 
 	End Sub
 

@@ -18,7 +18,7 @@ Public Class Form_Erinnerung
     Private Sub but_OK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles but_OK.Click
         ' Zero means no further reminder.
         resultMinuten = 0
-        Me.Hide()
+        Me.Close() 'Mono gibt die übrigen Fenster erst beim Schließen des Dialogs wieder frei
     End Sub
 
     ''' <summary>
@@ -36,7 +36,7 @@ Public Class Form_Erinnerung
             resultMinuten = CInt(com_Zeitraum.Text.Substring(0, 2)) * 60
         End If
 
-        Me.Hide()
+        Me.Close() 'Mono gibt die übrigen Fenster erst beim Schließen des Dialogs wieder frei
     End Sub
 
     Private Sub Form_Erinnerung_Shown(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Shown

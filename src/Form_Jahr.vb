@@ -129,9 +129,9 @@ Public Class Form_Jahr
                     DGV_Jahr.Rows(r).Cells(c).Value = oTag.toMYDayString
                     If Me.chk_WoTg.Checked Then DGV_Jahr.Rows(r).Cells(c).Value += " " & oTag.sWoTagKurz
                     If Me.chk_Feiertage.Checked Then
-                        If oTag.Feiertag = "" Then
+                        If oTag.sFTKurz(15) = "" Then
                         Else
-                            DGV_Jahr.Rows(r).Cells(c).Value += "  " & oTag.Feiertag
+                            DGV_Jahr.Rows(r).Cells(c).Value += "  " & oTag.sFTKurz(15)
                         End If
                     End If
 

@@ -100,8 +100,11 @@ Public Class Form_Tag
         SQL &= " ORDER BY jn__erledigt, dat_Ende, txt_Prio"
 
         otAUF.DT_aus_DB_fuellen(SQL)
-        Me.dv_AUF = otAUF.Get_DataView
-        Me.DGV_AUF.DataSource = Me.dv_AUF
+        'nur einmal binden: Mono verwirft bei neuer DataSource die eingerichteten Spalten (DT bleibt dieselbe)
+        If Me.dv_AUF Is Nothing Then
+            Me.dv_AUF = otAUF.Get_DataView
+            Me.DGV_AUF.DataSource = Me.dv_AUF
+        End If
 
         Call AufgabenFiltern()
 
@@ -127,9 +130,12 @@ Public Class Form_Tag
                 End If
             End If
         Next
-        Me.dv_TAG = otTAG.Get_DataView
-        Me.dv_TAG.Sort = "byt_SortArt"
-        Me.DGV_TAG.DataSource = Me.dv_TAG
+        'nur einmal binden: Mono verwirft bei neuer DataSource die eingerichteten Spalten (DT bleibt dieselbe)
+        If Me.dv_TAG Is Nothing Then
+            Me.dv_TAG = otTAG.Get_DataView
+            Me.dv_TAG.Sort = "byt_SortArt"
+            Me.DGV_TAG.DataSource = Me.dv_TAG
+        End If
 
     End Sub
 

@@ -106,7 +106,7 @@ Public Class Form_Termin
             but_Loeschen.Visible = False
             dat_Start.Text = Today.ToShortDateString
             If dat_Termin.Text = "" Then
-                dat_Termin.Text = AktDatum.ToShortDateString
+                dat_Termin.Value = AktDatum
             End If
             com_Prio.Text = "B"
             chk_Aufgabe.TabStop = False
@@ -275,7 +275,11 @@ Public Class Form_Termin
     End Sub
 
     Private Sub Form_Termin_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
-
+        'vom Aufrufer in Tag vorbelegte Daten übernehmen (außer er hat dat_Termin.Value selbst gesetzt)
+        If jnFormDatumNachAufruf = False AndAlso IsDate(dat_Termin.Tag) AndAlso dat_Termin.Tag > Date.MinValue Then dat_Termin.Value = CDate(dat_Termin.Tag).Date
+        For Each d As DateTimePicker In New DateTimePicker() {dat_Start, dat_Ende}
+            If IsDate(d.Tag) AndAlso d.Tag > Date.MinValue Then d.Checked = True : d.Value = CDate(d.Tag).Date
+        Next
     End Sub
 
     Private Sub but_erledigt_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles but_erledigt.Click
@@ -344,13 +348,13 @@ Public Class Form_Termin
         ' "c" when cancelled.
         If AenderArt = "n" Then ID = oAT.ID
         ' oAT and oTWH are dropped, so ENDE must not run a second time on this instance. The form
-        ' is only hidden, and the caller still reads Result and ID.
+        ' is closed (a dialog is only hidden), and the caller still reads Result and ID.
         oAT = Nothing
         oTWH = Nothing
         If Aktualisieren Then
             fMain.AktualisierenToolStripMenuItem_Click(Nothing, Nothing)
         End If
-        Me.Hide()
+        Me.Close() 'Mono gibt die übrigen Fenster erst beim Schließen des Dialogs wieder frei
     End Sub
     Public Sub WHTermineInTabelleAufTermSchreiben(ByVal IDWH As Guid, ByVal AenderArt As String, ByRef TR As OleDb.OleDbTransaction)
         Dim IntervallIndex As Integer = -1

@@ -164,7 +164,7 @@ Public Class Form_Urlaub
         End Try
 
         Result = Aenderart
-        Me.Hide()
+        Me.Close() 'Mono gibt die übrigen Fenster erst beim Schließen des Dialogs wieder frei
     End Sub
 
     Private Function Validierung() As Boolean

@@ -117,13 +117,14 @@ Public Class Form_WahlAusListe
 
         ResultName = Trim(DGV.SelectedRows(0).Cells("txt_Projekt").Value.ToString)
         Result = "ok"
-        ' Hide beendet ShowDialog; der Aufrufer liest danach die Ergebnisse und schließt selbst.
-        Me.Hide()
+        ' Close beendet ShowDialog (ohne Dispose, Mono gibt erst dabei die anderen Fenster frei);
+        ' der Aufrufer liest danach die Ergebnisse und schließt selbst.
+        Me.Close()
     End Sub
 
     Private Sub but_Abbrechen_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles but_Abbrechen.Click
         Result = "c"
-        Me.Hide()
+        Me.Close()
     End Sub
 
 End Class

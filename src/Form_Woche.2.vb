@@ -219,6 +219,11 @@ Partial Public Class Form_Woche
         DGV_So.ClearSelection()
         Application.DoEvents()
 
+        'Mono erzeugt bei neuer DataSource alle Spalten neu: Einrichtung wiederholen
+        For Each DGV As DataGridView In New DataGridView() {DGV_Mo, DGV_Di, DGV_Mi, DGV_Do, DGV_Fr, DGV_Sa, DGV_So}
+            DataGridView_Tag_Einrichten(DGV)
+        Next
+
     End Sub
 
     Private Sub Form_Shown(sender As Object, e As System.EventArgs) Handles Me.Shown

@@ -210,8 +210,11 @@ Partial Public Class Form_Woche
         sSQL += " ORDER BY jn__erledigt, dat_Ende, txt_Prio"
 
         otAUF.DT_aus_DB_fuellen(sSQL)
-        Me.dv_AUF = otAUF.Get_DataView
-        Me.DGV_AUF.DataSource = dv_AUF
+        'nur einmal binden: Mono verwirft bei neuer DataSource die eingerichteten Spalten (DT bleibt dieselbe)
+        If Me.dv_AUF Is Nothing Then
+            Me.dv_AUF = otAUF.Get_DataView
+            Me.DGV_AUF.DataSource = dv_AUF
+        End If
         AufgabenFiltern()
 
     End Sub
