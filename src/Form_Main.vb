@@ -1070,7 +1070,7 @@ Public Class Form_Main
         On Error Resume Next
 
         If boEnde = True Then
-            Application.Exit()
+            Application.ExitThread() 'Exit löst unter Mono dieses FormClosing endlos erneut aus
             Exit Sub
         End If
 
@@ -1151,7 +1151,7 @@ Public Class Form_Main
         beenden.ProgEnde_DB_Komprimieren_Sichern()
         beenden = Nothing
 
-        Application.Exit()
+        Application.ExitThread() 'Exit löst unter Mono dieses FormClosing endlos erneut aus
     End Sub
 
     Private Sub HALTToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles HALTToolStripMenuItem.Click
