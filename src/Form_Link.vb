@@ -15,7 +15,7 @@ Public Class Form_Link
 
     ''' <summary>
     ''' AenderArt is "n" (new), "ä" (edit) or "l" (delete). ShowDialog blocks until ENDE or
-    ''' Abbrechen hides the form.
+    ''' Abbrechen closes the form.
     ''' </summary>
     Public Sub Aufruf(ByVal ID_ As Guid, ByVal AenderArt_ As Char, ByVal ID_Projekt1 As Guid, Optional ByVal MailLink1 As Boolean = False)
         ID = ID_
@@ -172,9 +172,9 @@ Public Class Form_Link
             ID = oLi.ID
         End If
         oLi = Nothing
-        ' Hide instead of Close, so ShowDialog in Aufruf returns and the caller can still read
-        ' Result and ID.
-        Me.Hide()
+        ' Close of a dialog only hides it, so ShowDialog in Aufruf returns and the caller can still
+        ' read Result and ID.
+        Me.Close() 'Mono gibt die übrigen Fenster erst beim Schließen des Dialogs wieder frei
 
     End Sub
 
@@ -226,7 +226,7 @@ Public Class Form_Link
     Private Sub but_Abbrechen_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles but_Abbrechen.Click
         ' "c" marks a cancel; otherwise Result holds the mode that was saved ("n", "ä" or "l").
         Result = "c"
-        Me.Hide()
+        Me.Close() 'Mono gibt die übrigen Fenster erst beim Schließen des Dialogs wieder frei
     End Sub
 
     ''' <summary>

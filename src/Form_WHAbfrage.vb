@@ -7,9 +7,9 @@ Public Class Form_WHAbfrage
     Private Sekunden As Integer = 0
     Private Sub Form_WHAbfrage_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Timer1.Interval = 1000 'ms
-        ' Starts at 2 and drops by one per 1000 ms tick, so the label shows "1" once and the
-        ' dialog closes after about two seconds.
-        Me.Sekunden = 2
+        ' Starts at 10, as the label shows, and drops by one per 1000 ms tick, so the dialog
+        ' closes after about ten seconds.
+        Me.Sekunden = 10
         Me.lbl_sekunden.Text = ""
         Timer1.Start()
     End Sub
