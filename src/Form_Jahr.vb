@@ -129,9 +129,9 @@ Public Class Form_Jahr
                     DGV_Jahr.Rows(r).Cells(c).Value = oTag.toMYDayString
                     If Me.chk_WoTg.Checked Then DGV_Jahr.Rows(r).Cells(c).Value += " " & oTag.sWoTagKurz
                     If Me.chk_Feiertage.Checked Then
-                        If oTag.sFTKurz(15) = "" Then
+                        If oTag.sFTKurz(20) = "" Then
                         Else
-                            DGV_Jahr.Rows(r).Cells(c).Value += "  " & oTag.sFTKurz(15)
+                            DGV_Jahr.Rows(r).Cells(c).Value += "  " & oTag.sFTKurz(20)
                         End If
                     End If
 
