@@ -278,7 +278,7 @@ Public Class Form_Termin
         'vom Aufrufer in Tag vorbelegte Daten übernehmen (außer er hat dat_Termin.Value selbst gesetzt)
         If jnFormDatumNachAufruf = False AndAlso IsDate(dat_Termin.Tag) AndAlso dat_Termin.Tag > Date.MinValue Then dat_Termin.Value = CDate(dat_Termin.Tag).Date
         For Each d As DateTimePicker In New DateTimePicker() {dat_Start, dat_Ende}
-            If IsDate(d.Tag) AndAlso d.Tag > Date.MinValue Then d.Checked = True : d.Value = CDate(d.Tag).Date
+            If IsDate(d.Tag) AndAlso d.Tag > Date.MinValue Then d.Checked = True : d.Value = d.Tag
         Next
     End Sub
 

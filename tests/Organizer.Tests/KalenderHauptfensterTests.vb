@@ -69,8 +69,10 @@ Public Class KalenderHauptfensterTests
         NeueDatenbank()
         Dim f As Form_Main = Hauptfenster.Oeffne()
         Eintrag("nachgetragen", Today, "08:00", "09:00")
+        Eintrag("Aufgabe", Today, Termin:=False, Aufgabe:=True)
         f.AktualisierenToolStripMenuItem.PerformClick()
         Assert.Equal("nachgetragen", Texte(CType(f.ActiveWindow1, Form_Tag).DGV_TAG))
+        Assert.Equal("Aufgabe", Texte(CType(f.ActiveWindow1, Form_Tag).DGV_AUF))
         Hauptfenster.Schliesse(f)
     End Sub
 

@@ -161,11 +161,10 @@ Public Class KalenderTagTests
         Waehle(f.DGV_TAG, "zwei")
         f.TerminErledigt_TSMI.PerformClick()
         Assert.True(CBool(Feld("jn__erledigt", ID)))
-        Dim Farben = f.DGV_TAG.Rows.Cast(Of DataGridViewRow).Select(Function(z)
-                                                                         Dim fv = z.Cells("txt_Text").FormattedValue
-                                                                         Return z.DefaultCellStyle.ForeColor
-                                                                     End Function).ToList
-        Assert.Equal({Color.DarkBlue, Color.LightGray, Color.DarkBlue}, Farben)
+        For Each z As DataGridViewRow In f.DGV_TAG.Rows
+            Dim Formatiert As Object = z.Cells("txt_Text").FormattedValue
+        Next
+        Assert.Equal({Color.DarkBlue, Color.LightGray, Color.DarkBlue}, f.DGV_TAG.Rows.Cast(Of DataGridViewRow).Select(Function(z) z.DefaultCellStyle.ForeColor))
         f.Close()
     End Sub
 
@@ -411,28 +410,34 @@ Public Class KalenderSerienTests
         Ausfuehren("INSERT INTO Adressen (ID, txt_Name, txt_Vorname, byt_Gruppe) VALUES ({Guid {" & Person.ToString & "}}, 'Muster', 'Anna', 1)")
         Ausfuehren("INSERT INTO Projekte (ID, txt_Projekt) VALUES ({Guid {" & Projekt.ToString & "}}, 'Umbau')")
         Dim f As New Form_Termin
-        Dim Bedienbar As Boolean
+        Dim Bedienbar As Boolean = True
+        ' klickt im Termindialog, nachdem der vorige Auswahldialog geschlossen ist
+        Dim Klicke = Sub(t As Form_Termin, b As Button)
+                         Bedienbar = Bedienbar And t.Enabled
+                         t.Enabled = True
+                         t.BeginInvoke(Sub() b.PerformClick())
+                     End Sub
         f.chk_Termin.Checked = True
         f.dat_Termin.Tag = Today
         Using d As New Dialoge
-            d.Bei(Of Form_Termin)(Sub(t) t.BeginInvoke(Sub() t.but_Person_Wahl.PerformClick()))
+            d.Bei(Of Form_Termin)(Sub(t) Klicke(t, t.but_Person_Wahl))
             d.Bei(Of Form_Adressen)(Sub(a)
                                         a.DGV_AD.Rows(0).Selected = True
                                         a.but_Wahl.PerformClick()
                                     End Sub)
-            d.Bei(Of Form_Termin)(Sub(t) t.BeginInvoke(Sub() t.but_Projekt_Wahl.PerformClick()))
+            d.Bei(Of Form_Termin)(Sub(t) Klicke(t, t.but_Projekt_Wahl))
             d.Bei(Of Form_WahlAusListe)(Sub(w)
                                             w.DGV.Rows(0).Selected = True
                                             w.but_Wahl.PerformClick()
                                         End Sub)
-            d.Bei(Of Form_Termin)(Sub(t) t.BeginInvoke(Sub() t.but_LinkNeu.PerformClick()))
+            d.Bei(Of Form_Termin)(Sub(t) Klicke(t, t.but_LinkNeu))
             d.Bei(Of Form_Link)(Sub(l)
                                     l.txt_Link.Text = "http://example.org/agenda"
                                     l.txt_sText.Text = "Agenda"
                                     l.but_OK.PerformClick()
                                 End Sub)
             d.Bei(Of Form_Termin)(Sub(t)
-                                      Bedienbar = t.Enabled
+                                      Bedienbar = Bedienbar And t.Enabled
                                       t.Enabled = True
                                       Speichere(t, "Baubesprechung")
                                   End Sub)
@@ -500,6 +505,7 @@ Public Class KalenderWocheTests
         Dim Mo As Date = Montag(Today).AddDays(7)
         Eintrag("ab Donnerstag", Mo, Termin:=False, Aufgabe:=True, Start:=Mo.AddDays(3))
         Dim f As Form_Woche = Woche(Mo)
+        f.AktualisierenPerF5()
         Assert.Equal("ab Donnerstag", Texte(f.DGV_AUF))
         Rufe(f, "lbl_Tag_Click", f.lbl_Mi, EventArgs.Empty)
         Assert.StartsWith(" Aufgaben zum Mi", f.lbl_Aufgaben.Text)
@@ -602,6 +608,7 @@ Public Class KalenderJahrTests
         End Using
         Assert.Equal(3, CInt(Wert("SELECT COUNT(*) FROM Kalenderliste WHERE jn__Urlaub=True")))
         Assert.Equal(colorUrlaub, f.DGV_Jahr.Rows(10).Cells(12).Style.BackColor)
+        Assert.True(f.Enabled)
         f.Close()
     End Sub
 
