@@ -100,8 +100,11 @@ Public Class Form_Tag
         SQL &= " ORDER BY jn__erledigt, dat_Ende, txt_Prio"
 
         otAUF.DT_aus_DB_fuellen(SQL)
-        Me.dv_AUF = otAUF.Get_DataView
-        Me.DGV_AUF.DataSource = Me.dv_AUF
+        'nur einmal binden: Mono verwirft bei neuer DataSource die eingerichteten Spalten (DT bleibt dieselbe)
+        If Me.dv_AUF Is Nothing Then
+            Me.dv_AUF = otAUF.Get_DataView
+            Me.DGV_AUF.DataSource = Me.dv_AUF
+        End If
 
         Call AufgabenFiltern()
 
@@ -127,9 +130,12 @@ Public Class Form_Tag
                 End If
             End If
         Next
-        Me.dv_TAG = otTAG.Get_DataView
-        Me.dv_TAG.Sort = "byt_SortArt"
-        Me.DGV_TAG.DataSource = Me.dv_TAG
+        'nur einmal binden: Mono verwirft bei neuer DataSource die eingerichteten Spalten (DT bleibt dieselbe)
+        If Me.dv_TAG Is Nothing Then
+            Me.dv_TAG = otTAG.Get_DataView
+            Me.dv_TAG.Sort = "byt_SortArt"
+            Me.DGV_TAG.DataSource = Me.dv_TAG
+        End If
 
     End Sub
 
@@ -382,6 +388,7 @@ Public Class Form_Tag
             ' Completed appointments are light grey whatever byt_Farbe says. Values 0 and 5, and
             ' anything outside 0 to 9, give dark blue.
             If e.ColumnIndex = .Columns("txt_Text").Index Then
+                If .Rows(e.RowIndex).DefaultCellStyle Is .RowTemplate.DefaultCellStyle Then .Rows(e.RowIndex).DefaultCellStyle = .RowTemplate.DefaultCellStyle.Clone : .InvalidateRow(e.RowIndex) 'Mono: geklonte Zeilen teilen das Style-Objekt der RowTemplate, daher ein eigenes je Zeile
 
                 If .Rows(e.RowIndex).Cells("jn__erledigt").Value = True Then
                     .Rows(e.RowIndex).DefaultCellStyle.ForeColor = Color.LightGray
@@ -800,6 +807,7 @@ Public Class Form_Tag
         ' today. The full value is compared, so a dat_Ende with a time of day on AktDatum counts
         ' as later and is not highlighted.
         If e.ColumnIndex = DGV_AUF.Columns("dat_Ende").Index Then
+            If DGV_AUF.Rows(e.RowIndex).DefaultCellStyle Is DGV_AUF.RowTemplate.DefaultCellStyle Then DGV_AUF.Rows(e.RowIndex).DefaultCellStyle = DGV_AUF.RowTemplate.DefaultCellStyle.Clone : DGV_AUF.InvalidateRow(e.RowIndex) 'Mono: geklonte Zeilen teilen das Style-Objekt der RowTemplate, daher ein eigenes je Zeile
             If DGV_AUF.Rows(e.RowIndex).Cells("jn__erledigt").Value = True Then
                 DGV_AUF.Rows(e.RowIndex).DefaultCellStyle.ForeColor = Color.LightGray
                 DGV_AUF.Rows(e.RowIndex).DefaultCellStyle.BackColor = Color.FromArgb(234, 239, 247)
