@@ -31,14 +31,6 @@ Friend Module AdrHilfe
         Return Ziel.GetType.GetMethod(Name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Ziel, Args)
     End Function
 
-    Sub Hauptfenster()
-        If fMain IsNot Nothing Then Exit Sub
-        Using d As New Dialoge
-            d.Bei(Of Form_RegisterierungsFrage)(Sub(f) f.but_beenden.PerformClick())
-            Dim m As New Form_Main
-        End Using
-    End Sub
-
 End Module
 
 Public Class AdressenTests

@@ -16,7 +16,7 @@ Public Class ProjekteTests
     End Sub
 
     Private Function Ansicht() As Form_Projekte
-        Hauptfenster()
+        If fMain Is Nothing OrElse fMain.IsDisposed Then Hauptfenster.Oeffne()
         Dim f As New Form_Projekte
         f.Show()
         Application.DoEvents()
@@ -523,7 +523,7 @@ Public Class NotizenUndLinksTests
     <Fact>
     Public Sub EMailProgrammAusDemHauptfensterVerknuepfenUndStarten()
         NeueDatenbank()
-        Hauptfenster()
+        If fMain Is Nothing OrElse fMain.IsDisposed Then Hauptfenster.Oeffne()
         Dim Programm As String = Path.Combine(Benutzerordner, "mail.sh")
         Dim Gestartet As String = Path.Combine(Benutzerordner, "mail.txt")
         File.WriteAllText(Programm, "#!/bin/sh" & vbLf & "echo ja > """ & Gestartet & """" & vbLf)
