@@ -363,15 +363,15 @@ Public Class Form_Adressen
         End If
 
         Result = "ok"
-        ' Hide ends ShowDialog but keeps the form alive, so the caller can still read Get_Result,
+        ' Close ends ShowDialog but keeps the modal form alive, so the caller can still read Get_Result,
         ' Get_ResultID and get_resultname.
-        Me.Hide()
+        Me.Close() 'Mono gibt die übrigen Fenster nach ShowDialog nur beim Schließen frei (Hide: gesperrt)
     End Sub
 
     Private Sub but_Abbrechen_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles but_Abbrechen.Click
         ' "c" tells the caller that nothing was chosen. ResultID keeps its previous value.
         Result = "c"
-        Me.Hide()
+        Me.Close() 'Mono gibt die übrigen Fenster nach ShowDialog nur beim Schließen frei (Hide: gesperrt)
     End Sub
 
     Private Sub RadioButton_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles rad_1.CheckedChanged, rad_2.CheckedChanged, rad_3.CheckedChanged, rad_4.CheckedChanged, rad_5.CheckedChanged, rad_6.CheckedChanged

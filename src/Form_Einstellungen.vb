@@ -195,9 +195,9 @@ Public Class Form_Einstellungen
 #Region " Registerkarte Allgemein "
 
     Private Sub TP_Allgemein_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles TP_Allgemein.Enter
-        ' Takes a snapshot on every entry, so Leave only reacts to a state chosen during this
-        ' visit.
-        BundeslandALT = com_Bundesland.Text
+        ' Mono löst Enter bei jedem Fokuswechsel innerhalb der Seite erneut aus: der Stand von
+        ' Daten_Laden bzw. des letzten Speicherns bleibt, sonst ginge eine Auswahl verloren.
+        If BundeslandALT Is Nothing Then BundeslandALT = com_Bundesland.Text
     End Sub
 
     ''' <summary>
@@ -242,8 +242,9 @@ Public Class Form_Einstellungen
     End Sub
 
     Private Sub but_MenuePosition_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles but_MenuePosition.Click
-        ' Same as pressing F2, as the label beside the button says.
-        SendKeys.Send("{F2}")
+        ' Same as pressing F2, as the label beside the button says (Mono's SendKeys sends no keys,
+        ' so the F2 menu item is clicked directly).
+        FormMain.AuswahlmenueLinksObenRechtsTSMI.PerformClick()
     End Sub
 
     Private Sub rad_splashJa_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rad_splashJa.CheckedChanged
@@ -304,6 +305,7 @@ Public Class Form_Einstellungen
             FE.FerienInKalenderlisteSchreiben()
 
             FormMain.TSSL_Bundesland.Text = com_Bundesland.Text
+            BundeslandALT = com_Bundesland.Text
 
         End If
 
@@ -342,6 +344,7 @@ Public Class Form_Einstellungen
 #Region " Registerkarte Ferien "
 
     Private Sub TabPageFerien_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles TabPageFerien.Enter
+        If SF IsNot Nothing Then Exit Sub 'Mono: Enter erneut ohne Leave, die Liste ist schon da
         SF = New Form_FerienListe
         With SF
             ' A Form can only be added to a Controls collection when TopLevel is False. A new
@@ -371,6 +374,7 @@ Public Class Form_Einstellungen
 #Region " Registerkarte Feiertage "
 
     Private Sub TabPageFeiertage_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles TabPageFeiertage.Enter
+        If FF IsNot Nothing Then Exit Sub 'Mono: Enter erneut ohne Leave, die Liste ist schon da
         FF = New Form_Feiertage
         With FF
             .TopLevel = False

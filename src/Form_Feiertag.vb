@@ -287,7 +287,7 @@ Public Class Form_Feiertag
         Result = AenderArt
         ' DatenEinlesen uses oFT, so this instance cannot run Aufruf again after closing with OK.
         oFT = Nothing
-        Me.Hide()
+        Me.Close() 'Mono gibt die übrigen Fenster nach ShowDialog nur beim Schließen frei (Hide: gesperrt)
 
     End Sub
     Private Function Validierung() As Boolean
@@ -344,7 +344,7 @@ Public Class Form_Feiertag
     ''' </summary>
     Private Sub but_Abbrechen_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles but_Abbrechen.Click
         Result = "c"
-        Me.Hide()
+        Me.Close() 'Mono gibt die übrigen Fenster nach ShowDialog nur beim Schließen frei (Hide: gesperrt)
     End Sub
 
 End Class

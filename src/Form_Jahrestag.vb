@@ -188,7 +188,7 @@ Public Class Form_Jahrestag
         Me.Result = Aenderart
         oJT = Nothing
 
-        Me.Hide()
+        Me.Close() 'Mono gibt die übrigen Fenster nach ShowDialog nur beim Schließen frei (Hide: gesperrt)
     End Sub
     Private Function Validierung() As Boolean
         Dim erg As Boolean = False
@@ -217,7 +217,7 @@ Public Class Form_Jahrestag
 
     Private Sub but_Abbrechen_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles but_Abbrechen.Click
         Me.Result = "c"
-        Me.Hide()
+        Me.Close() 'Mono gibt die übrigen Fenster nach ShowDialog nur beim Schließen frei (Hide: gesperrt)
     End Sub
 
     Private Sub but_Hilfe_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles but_Hilfe.Click

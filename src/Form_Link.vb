@@ -172,9 +172,9 @@ Public Class Form_Link
             ID = oLi.ID
         End If
         oLi = Nothing
-        ' Hide instead of Close, so ShowDialog in Aufruf returns and the caller can still read
+        ' Close ends ShowDialog in Aufruf; a modal form is only hidden, so the caller can still read
         ' Result and ID.
-        Me.Hide()
+        Me.Close() 'Mono gibt die übrigen Fenster nach ShowDialog nur beim Schließen frei (Hide: gesperrt)
 
     End Sub
 
@@ -226,7 +226,7 @@ Public Class Form_Link
     Private Sub but_Abbrechen_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles but_Abbrechen.Click
         ' "c" marks a cancel; otherwise Result holds the mode that was saved ("n", "ä" or "l").
         Result = "c"
-        Me.Hide()
+        Me.Close() 'Mono gibt die übrigen Fenster nach ShowDialog nur beim Schließen frei (Hide: gesperrt)
     End Sub
 
     ''' <summary>

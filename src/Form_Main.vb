@@ -1069,7 +1069,12 @@ Public Class Form_Main
         ' back on before the settings are written.
         On Error Resume Next
 
+        ' Mono löst FormClosing bei Application.Exit erneut aus (Windows nicht): nur einmal beenden
+        Static AppExit As Boolean
+        If AppExit Then Exit Sub
+
         If boEnde = True Then
+            AppExit = True
             Application.Exit()
             Exit Sub
         End If
@@ -1151,6 +1156,7 @@ Public Class Form_Main
         beenden.ProgEnde_DB_Komprimieren_Sichern()
         beenden = Nothing
 
+        AppExit = True
         Application.Exit()
     End Sub
 

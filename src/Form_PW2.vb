@@ -7,7 +7,7 @@ Public Class Form_PW2
 
     Private Sub Cancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles but_Abbrechen.Click
         Me.Result = "c"
-        Me.Hide()
+        Me.Close() 'Mono gibt die übrigen Fenster nach ShowDialog nur beim Schließen frei (Hide: gesperrt)
     End Sub
     Private Sub but_OK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles but_OK.Click
         If txt_PW1.Text <> txt_PW2.Text Then
@@ -22,7 +22,7 @@ Public Class Form_PW2
             txt_PW1.Focus()
         Else
             Me.Result = "ok"
-            Me.Hide()
+            Me.Close() 'Mono gibt die übrigen Fenster nach ShowDialog nur beim Schließen frei (Hide: gesperrt)
         End If
     End Sub
 

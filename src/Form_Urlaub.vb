@@ -164,7 +164,7 @@ Public Class Form_Urlaub
         End Try
 
         Result = Aenderart
-        Me.Hide()
+        Me.Close() 'Mono gibt die übrigen Fenster nach ShowDialog nur beim Schließen frei (Hide: gesperrt)
     End Sub
 
     Private Function Validierung() As Boolean
@@ -179,7 +179,7 @@ Public Class Form_Urlaub
 
     Private Sub but_Abbrechen_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles but_Abbrechen.Click
         Result = "c"c
-        Me.Hide()
+        Me.Close() 'Mono gibt die übrigen Fenster nach ShowDialog nur beim Schließen frei (Hide: gesperrt)
     End Sub
 
 End Class
