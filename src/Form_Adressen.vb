@@ -42,7 +42,7 @@ Public Class Form_Adressen
     End Sub
 
     ''' <summary>
-    ''' Opens as a modal pick list. It returns only after Wählen or Abbrechen hides the form.
+    ''' Opens as a modal pick list. It returns only after Wählen or Abbrechen closes the form.
     ''' </summary>
     Public Sub Aufruf_AlsAuswahlListe()
         but_Wahl.Visible = True

@@ -65,7 +65,7 @@ Public Class Form_Feiertag
         ' Start is cleared only once setup is complete; later country changes then reload the
         ' list.
         Start = False
-        ' Blocks until ENDE or but_Abbrechen hides the form; the caller then reads Get_Result.
+        ' Blocks until ENDE or but_Abbrechen closes the form; the caller then reads Get_Result.
         Me.ShowDialog()
     End Sub
     ''' <summary>

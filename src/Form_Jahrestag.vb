@@ -71,7 +71,7 @@ Public Class Form_Jahrestag
         If Aenderart = "ä" Then
         End If
 
-        ' Blocks until Hide is called, so Aufruf returns only once the dialog is done and
+        ' Blocks until the form is closed, so Aufruf returns only once the dialog is done and
         ' get_result can be read.
         Me.ShowDialog()
     End Sub

@@ -15,7 +15,7 @@ Public Class Form_Link
 
     ''' <summary>
     ''' AenderArt is "n" (new), "ä" (edit) or "l" (delete). ShowDialog blocks until ENDE or
-    ''' Abbrechen hides the form.
+    ''' Abbrechen closes the form.
     ''' </summary>
     Public Sub Aufruf(ByVal ID_ As Guid, ByVal AenderArt_ As Char, ByVal ID_Projekt1 As Guid, Optional ByVal MailLink1 As Boolean = False)
         ID = ID_
