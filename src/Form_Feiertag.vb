@@ -65,7 +65,7 @@ Public Class Form_Feiertag
         ' Start is cleared only once setup is complete; later country changes then reload the
         ' list.
         Start = False
-        ' Blocks until ENDE or but_Abbrechen hides the form; the caller then reads Get_Result.
+        ' Blocks until ENDE or but_Abbrechen closes the form; the caller then reads Get_Result.
         Me.ShowDialog()
     End Sub
     ''' <summary>
@@ -287,7 +287,7 @@ Public Class Form_Feiertag
         Result = AenderArt
         ' DatenEinlesen uses oFT, so this instance cannot run Aufruf again after closing with OK.
         oFT = Nothing
-        Me.Hide()
+        Me.Close() 'Mono gibt die übrigen Fenster nach ShowDialog nur beim Schließen frei (Hide: gesperrt)
 
     End Sub
     Private Function Validierung() As Boolean
@@ -344,7 +344,7 @@ Public Class Form_Feiertag
     ''' </summary>
     Private Sub but_Abbrechen_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles but_Abbrechen.Click
         Result = "c"
-        Me.Hide()
+        Me.Close() 'Mono gibt die übrigen Fenster nach ShowDialog nur beim Schließen frei (Hide: gesperrt)
     End Sub
 
 End Class
