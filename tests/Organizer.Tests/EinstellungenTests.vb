@@ -76,10 +76,6 @@ Public Class EinstellungenTests
         Return Wert("SELECT " & Spalte & " FROM Kalenderliste WHERE dat_Datum=" & Service.DatumInSQL(Tag))
     End Function
 
-    Private Shared Function Anzahl(ByVal SQL As String) As Integer
-        Return CInt(Wert("SELECT COUNT(*) FROM " & SQL))
-    End Function
-
     Private Shared Sub Bundesland(ByVal Name As String, Optional ByVal FeiertageEintragen As Boolean = False)
         Ausfuehren("UPDATE Daten SET txt_Text='" & Name & "' WHERE int_lfdNr=21")
         If FeiertageEintragen Then Call New Cls_Feiertage().DatenVollstNeuEinlesenBeiBundeslandAenderung()
@@ -478,7 +474,7 @@ Public Class EinstellungenTests
                 f.But_PfadDatenbank.PerformClick()
                 Assert.Equal("Diese Aktion ist in Testanwendungen nicht zugelassen.", d.Meldungen(0))
                 Einst.Testversion = "ierfzten"
-                d.BeiTyp("DialogForm", Sub(fb) Bestaetigen(fb)).Meldung(DialogResult.No)
+                d.Bei("DialogForm", Sub(fb) Bestaetigen(fb)).Meldung(DialogResult.No)
                 f.But_PfadDatenbank.PerformClick()
                 Assert.Equal(o & "\", New Class_Datei().INIRead(Ini, "Pfade", "DBPfad", ""))
                 d.Meldung(DialogResult.Yes).Meldung(DialogResult.No)
@@ -505,7 +501,7 @@ Public Class EinstellungenTests
             Assert.Equal(25, CInt(Wert("SELECT lon_Zahl FROM Daten WHERE txt_Text='ReorgSaveIntervall'")))
 
             f.lbl_PfadSicherung.Text = o
-            d.BeiTyp("DialogForm", Sub(fb) Bestaetigen(fb))
+            d.Bei("DialogForm", Sub(fb) Bestaetigen(fb))
             f.but_PfadSicherung.PerformClick()
             Assert.Equal(o & "\", Wert("SELECT txt_Text FROM Daten WHERE int_lfdNr=19"))
             Ereignis(f.TP_Datenbank, "Leave")
@@ -537,7 +533,7 @@ Public Class EinstellungenTests
         File.Copy(oDB.Get_DBPfadDatei, Sicherung)
         Ferien("Bayern", #7/1/2026#, #7/2/2026#)
         Using f = Einstellungen("TP_Datenbank"), d As New Dialoge
-            d.BeiTyp("DialogForm", Sub(fo) Bestaetigen(fo, Sicherung)).Meldung(DialogResult.OK)
+            d.Bei("DialogForm", Sub(fo) Bestaetigen(fo, Sicherung)).Meldung(DialogResult.OK)
             f.but_Ruecksicherung.PerformClick()
             Assert.StartsWith("Sicherungsdatei wurde wiederhergestellt.", d.Meldungen.Single)
         End Using
@@ -558,13 +554,13 @@ Public Class EinstellungenTests
         Using f = Einstellungen("TabPageRegLiz"), d As New Dialoge
             Assert.Contains("Erster Programmstart: " & Lizenz.sevLock_InstallDate, f.lbl_Lizenz1.Text)
             Assert.Contains("Bisher an Tagen genutzt: " & Lizenz.sevLock_DaysUsed.ToString, f.lbl_Lizenz1.Text)
-            d.BeiTyp("Form", Sub(ib) Bestaetigen(ib, "NetzFrei")).Meldung(DialogResult.OK)
+            d.Bei("Form", Sub(ib) Bestaetigen(ib, "NetzFrei")).Meldung(DialogResult.OK)
             f.but_Testversion.PerformClick()
             Assert.Equal("ierfzten", Einst.Testversion)
-            d.BeiTyp("Form", Sub(ib) Bestaetigen(ib, "LOESCHEN"))
+            d.Bei("Form", Sub(ib) Bestaetigen(ib, "LOESCHEN"))
             f.but_Testversion.PerformClick()
             Assert.Equal("ierfzten", Einst.Testversion)
-            d.BeiTyp("Form", Sub(ib) Bestaetigen(ib, "loeschen")).Meldung(DialogResult.OK)
+            d.Bei("Form", Sub(ib) Bestaetigen(ib, "loeschen")).Meldung(DialogResult.OK)
             f.but_Testversion.PerformClick()
             Assert.Equal("", Einst.Testversion)
         End Using

@@ -117,16 +117,6 @@ Public Class Dialoge
         Return Me
     End Function
 
-    ''' <summary>Handelt einmal am nächsten offenen Fenster mit genau diesem Typnamen (Monos InputBox: "Form",
-    ''' Datei- und Ordnerdialoge: "DialogForm").</summary>
-    Public Function BeiTyp(ByVal Typname As String, ByVal Aktion As Action(Of Form)) As Dialoge
-        Aufgaben.Add(Function(f As Form)
-                         If f.GetType.Name <> Typname OrElse Not f.Visible Then Return False
-                         Aktion(f) : Return True
-                     End Function)
-        Return Me
-    End Function
-
     Public ReadOnly Property Offen As Integer
         Get
             Return Aufgaben.Count
