@@ -230,10 +230,9 @@ Public Class Class_Reports
                 sDatei = My.Computer.FileSystem.GetTempFileName()
                 sDatei = System.IO.Path.GetDirectoryName(CStr(sDatei)) & "\" & System.IO.Path.GetFileNameWithoutExtension(CStr(sDatei)) & ".pdf"
                 rpt.ExportToPdf(sDatei)
-                ' Opens the PDF with whatever program Windows associates with .pdf. Mono's shell
-                ' execute tries to run the PDF itself ("Access denied") and never starts xdg-open, so
-                ' on Linux xdg-open gets the full path (GetFullPath turns the "\" into "/" under MONO_IOMAP=all).
-                If Environment.OSVersion.Platform = PlatformID.Unix Then Process.Start("xdg-open", """" & System.IO.Path.GetFullPath(CStr(sDatei)) & """") Else Process.Start(sDatei)
+                ' Opens the PDF with whatever program Windows associates with .pdf (on Linux xdg-open, which
+                ' needs the full path: GetFullPath turns the "\" into "/" under MONO_IOMAP=all).
+                Starten(System.IO.Path.GetFullPath(CStr(sDatei)))
             Catch ex As Exception
                 ' Any failure while exporting or opening ends here with the same generic
                 ' message; the exception details are not shown.
@@ -534,7 +533,7 @@ Public Class Class_Reports
                 sDatei = My.Computer.FileSystem.GetTempFileName()
                 sDatei = System.IO.Path.GetDirectoryName(CStr(sDatei)) & "\" & System.IO.Path.GetFileNameWithoutExtension(CStr(sDatei)) & ".pdf"
                 rpt.ExportToPdf(sDatei)
-                If Environment.OSVersion.Platform = PlatformID.Unix Then Process.Start("xdg-open", """" & System.IO.Path.GetFullPath(CStr(sDatei)) & """") Else Process.Start(sDatei)
+                Starten(System.IO.Path.GetFullPath(CStr(sDatei)))
             Catch ex As Exception
                 MessageBox.Show("Fehler aufgetreten beim Erstellen der PDF-Datei", "")
             End Try
@@ -589,7 +588,7 @@ Public Class Class_Reports
                 sDatei = My.Computer.FileSystem.GetTempFileName()
                 sDatei = System.IO.Path.GetDirectoryName(CStr(sDatei)) & "\" & System.IO.Path.GetFileNameWithoutExtension(CStr(sDatei)) & ".pdf"
                 rpt.ExportToPdf(sDatei)
-                If Environment.OSVersion.Platform = PlatformID.Unix Then Process.Start("xdg-open", """" & System.IO.Path.GetFullPath(CStr(sDatei)) & """") Else Process.Start(sDatei)
+                Starten(System.IO.Path.GetFullPath(CStr(sDatei)))
             Catch ex As Exception
                 MessageBox.Show("Fehler aufgetreten beim Erstellen der PDF-Datei", "")
             End Try
@@ -642,7 +641,7 @@ Public Class Class_Reports
                 sDatei = My.Computer.FileSystem.GetTempFileName()
                 sDatei = System.IO.Path.GetDirectoryName(CStr(sDatei)) & "\" & System.IO.Path.GetFileNameWithoutExtension(CStr(sDatei)) & ".pdf"
                 rpt.ExportToPdf(sDatei)
-                If Environment.OSVersion.Platform = PlatformID.Unix Then Process.Start("xdg-open", """" & System.IO.Path.GetFullPath(CStr(sDatei)) & """") Else Process.Start(sDatei)
+                Starten(System.IO.Path.GetFullPath(CStr(sDatei)))
             Catch ex As Exception
                 MessageBox.Show("Fehler aufgetreten beim Erstellen der PDF-Datei", "")
             End Try
@@ -694,7 +693,7 @@ Public Class Class_Reports
                 sDatei = My.Computer.FileSystem.GetTempFileName()
                 sDatei = System.IO.Path.GetDirectoryName(CStr(sDatei)) & "\" & System.IO.Path.GetFileNameWithoutExtension(CStr(sDatei)) & ".pdf"
                 rpt.ExportToPdf(sDatei)
-                If Environment.OSVersion.Platform = PlatformID.Unix Then Process.Start("xdg-open", """" & System.IO.Path.GetFullPath(CStr(sDatei)) & """") Else Process.Start(sDatei)
+                Starten(System.IO.Path.GetFullPath(CStr(sDatei)))
             Catch ex As Exception
                 MessageBox.Show("Fehler aufgetreten beim Erstellen der PDF-Datei", "")
             End Try
@@ -748,7 +747,7 @@ Public Class Class_Reports
                 sDatei = My.Computer.FileSystem.GetTempFileName()
                 sDatei = System.IO.Path.GetDirectoryName(CStr(sDatei)) & "\" & System.IO.Path.GetFileNameWithoutExtension(CStr(sDatei)) & ".pdf"
                 rpt.ExportToPdf(sDatei)
-                If Environment.OSVersion.Platform = PlatformID.Unix Then Process.Start("xdg-open", """" & System.IO.Path.GetFullPath(CStr(sDatei)) & """") Else Process.Start(sDatei)
+                Starten(System.IO.Path.GetFullPath(CStr(sDatei)))
             Catch ex As Exception
                 MessageBox.Show("Fehler aufgetreten beim Erstellen der PDF-Datei", "")
             End Try

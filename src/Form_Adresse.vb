@@ -192,12 +192,7 @@ Public Class Form_Adresse
 
 
     Private Sub but_eMail_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles but_eMail.Click
-        Try
-            System.Diagnostics.Process.Start("mailto:" & txt_eMail.Text)
-        Catch ex As System.ComponentModel.Win32Exception When Environment.OSVersion.Platform = PlatformID.Unix
-            ' Mono starts only programs; it finds xdg-open but does not call it for URLs and files.
-            System.Diagnostics.Process.Start("xdg-open", """mailto:" & txt_eMail.Text & """")
-        End Try
+        Starten("mailto:" & txt_eMail.Text)
     End Sub
 
     Private Sub but_Url_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles but_Url.Click
@@ -211,9 +206,7 @@ Public Class Form_Adresse
 
         ' Hands the text to the shell's default handler. Any failure is only shown as a message.
         Try
-            System.Diagnostics.Process.Start(txt_Url.Text)
-        Catch ex As System.ComponentModel.Win32Exception When Environment.OSVersion.Platform = PlatformID.Unix
-            System.Diagnostics.Process.Start("xdg-open", """" & txt_Url.Text & """")
+            Starten(txt_Url.Text)
         Catch ex As Exception
             MessageBox.Show(ex.Message)
         End Try

@@ -669,7 +669,7 @@ t1:     If Lizenz.sevLock_IsRegistered = 0 Then 'Testversion
         Try
             ' Starts whatever follows the first 13 characters of the assembly description,
             ' trimmed. Failures are ignored.
-            System.Diagnostics.Process.Start(Trim(Mid(My.Application.Info.Description, 14)))
+            Starten(Trim(Mid(My.Application.Info.Description, 14)))
         Catch ex As Exception
         End Try
     End Sub

@@ -97,7 +97,7 @@ Public Class Form_Erinnern
 	Private Sub but_Abbrechen_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles but_Abbrechen.Click
 
 		Result = "c"
-		Hide()
+		Close() 'Mono gibt die übrigen Fenster erst beim Schließen des Dialogs wieder frei
 
 	End Sub
 

@@ -130,10 +130,7 @@ Public Class Form_Link
 
     Private Sub but_Aufrufen_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles but_Aufrufen.Click
         Try
-            Process.Start(txt_Link.Text) 'Programm starten
-        Catch ex As System.ComponentModel.Win32Exception When Environment.OSVersion.Platform = PlatformID.Unix
-            ' Mono starts only programs; it finds xdg-open but does not call it for URLs, files and folders.
-            Process.Start("xdg-open", """" & txt_Link.Text & """")
+            Starten(txt_Link.Text) 'Programm starten
         Catch ex As Exception
             MessageBox.Show(ex.Message, "Fehler")
         End Try

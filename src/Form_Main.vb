@@ -523,7 +523,7 @@ Public Class Form_Main
 
     Private Sub AktuelleInformationenTSMI_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AktuelleInformationenTSMI.Click
         Try
-            If Environment.OSVersion.Platform = PlatformID.Unix Then System.Diagnostics.Process.Start("xdg-open", "http://www.kalender-software.example/software/organizer/mi_organizer_aktuell.htm") Else System.Diagnostics.Process.Start("http://www.kalender-software.example/software/organizer/mi_organizer_aktuell.htm")
+            Starten("http://www.kalender-software.example/software/organizer/mi_organizer_aktuell.htm")
         Catch ex As Exception
 
         End Try
@@ -531,7 +531,7 @@ Public Class Form_Main
 
     Private Sub HomepageAufrufenToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles HomepageAufrufenToolStripMenuItem.Click
         Try
-            If Environment.OSVersion.Platform = PlatformID.Unix Then System.Diagnostics.Process.Start("xdg-open", "http://www.kalender-software.example") Else System.Diagnostics.Process.Start("http://www.kalender-software.example")
+            Starten("http://www.kalender-software.example")
         Catch ex As Exception
 
         End Try
@@ -1187,7 +1187,7 @@ Public Class Form_Main
             End If
         Else
             Try
-                System.Diagnostics.Process.Start(obj.ToString)
+                Starten(obj.ToString)
             Catch ex As Exception
                 MessageBox.Show(ex.Message)
             End Try

@@ -129,10 +129,7 @@ Partial Public Class Form_Projekte
         Try
             ' Opens the stored URL or path with its default handler. With no row selected,
             ' SelectedRows(0) throws, and the error is shown as a message.
-            Process.Start(DGV_Links.SelectedRows(0).Cells("txt_UrlPfad").Value)
-        Catch ex As System.ComponentModel.Win32Exception When Environment.OSVersion.Platform = PlatformID.Unix
-            ' Mono starts only programs; it finds xdg-open but does not call it for URLs, files and folders.
-            Process.Start("xdg-open", """" & DGV_Links.SelectedRows(0).Cells("txt_UrlPfad").Value & """")
+            Starten(DGV_Links.SelectedRows(0).Cells("txt_UrlPfad").Value)
         Catch ex As Exception
             MessageBox.Show(ex.Message, "Fehler")
             Exit Sub

@@ -26,7 +26,7 @@ Partial Public Class Form_RegisterierungsFrage
     End Sub
 
     Private Sub LinkLabel1_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabel1.LinkClicked
-        If Environment.OSVersion.Platform = PlatformID.Unix Then System.Diagnostics.Process.Start("xdg-open", Me.LinkLabel1.Text) Else System.Diagnostics.Process.Start(Me.LinkLabel1.Text)
+        Starten(Me.LinkLabel1.Text)
     End Sub
     Private Sub but_Registrieren_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles but_Registrieren.Click
         Dim Funk As New Form_Registrierungsdialog(PRNr)
@@ -38,7 +38,7 @@ Partial Public Class Form_RegisterierungsFrage
     End Sub
 
     Private Sub but_Homepage_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles but_Homepage.Click
-        If Environment.OSVersion.Platform = PlatformID.Unix Then System.Diagnostics.Process.Start("xdg-open", Me.LinkLabel1.Text) Else System.Diagnostics.Process.Start(Me.LinkLabel1.Text)
+        Starten(Me.LinkLabel1.Text)
     End Sub
 
     Private Sub but_beenden_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles but_beenden.Click

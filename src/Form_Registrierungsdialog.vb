@@ -199,7 +199,7 @@ Public Class Form_Registrierungsdialog
 
     Private Sub but_Schließen_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles but_Schließen.Click
         Result = "c"
-        Me.Hide()
+        Me.Close() 'Mono gibt die übrigen Fenster erst beim Schließen des Dialogs wieder frei
     End Sub
 
 End Class

@@ -638,7 +638,7 @@ nächterTermin:
     End Sub
     Private Sub but_Abbrechen_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles but_Abbrechen.Click
         Result = "c"
-        Me.Hide()
+        Me.Close() 'Mono gibt die übrigen Fenster erst beim Schließen des Dialogs wieder frei
     End Sub
 
     Private Sub But_infoKurzbezeichnung_Click(ByVal sender As Object, ByVal e As System.EventArgs)
@@ -738,7 +738,7 @@ nächterTermin:
         Dim uPfad As Object
         Try
             uPfad = DB_Scalar("SELECT txt_UrlPfad FROM Links WHERE ID={Guid {" & ID_Link.ToString & "}}", oDB.Conn)
-            If Not IsNothing(uPfad) Then System.Diagnostics.Process.Start(uPfad.ToString)
+            If Not IsNothing(uPfad) Then Starten(uPfad.ToString)
         Catch ex As Exception
             MessageBox.Show(ex.Message, "Fehler")
         End Try

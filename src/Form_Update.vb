@@ -152,7 +152,7 @@ Public Class Form_Update
             lbl_Ergebnis2.Visible = True
             lbl_Ergebnis2.Text = "Siehe Register 'Neue Informationen'"
             Application.DoEvents()
-            If Environment.OSVersion.Platform = PlatformID.Unix Then Process.Start("xdg-open", InfoURL) Else WebBrowser1.Navigate(InfoURL)
+            If Environment.OSVersion.Platform = PlatformID.Unix Then Starten(InfoURL) Else WebBrowser1.Navigate(InfoURL)
             TabControl1.SelectedIndex = TabControl1.SelectedIndex + 1
             My.Settings.Infosgelesen = InfoDate
 
@@ -166,7 +166,7 @@ Public Class Form_Update
             lbl_Ergebnis3.Visible = True
             lbl_Ergebnis3.Text = "Produktseite wird in Ihrem Internetbrowser angezeigt."
             Application.DoEvents()
-            If Environment.OSVersion.Platform = PlatformID.Unix Then Process.Start("xdg-open", sProduktSeitenURL) Else Process.Start(sProduktSeitenURL)
+            Starten(sProduktSeitenURL)
         Catch ex As Exception
 
         End Try

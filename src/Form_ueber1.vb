@@ -27,7 +27,7 @@ Public Class Form_ueber1
     '============== URL anklicken und Browser aufrufen ============
     Private Sub LinkLabel_url_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabel_url.LinkClicked
         Try
-            If Environment.OSVersion.Platform = PlatformID.Unix Then System.Diagnostics.Process.Start("xdg-open", "http://www.elrador.de") Else System.Diagnostics.Process.Start("http://www.elrador.de")
+            Starten("http://www.elrador.de")
             ' Marked visited only after the launch succeeds, so a failed start leaves the link
             ' unvisited.
             LinkLabel_url.LinkVisited = True
@@ -40,7 +40,7 @@ Public Class Form_ueber1
     Private Sub LinkLabel_mail_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabel_mail.LinkClicked
         Try
             ' The shell opens the mailto URI in the default mail program.
-            If Environment.OSVersion.Platform = PlatformID.Unix Then System.Diagnostics.Process.Start("xdg-open", "mailto:info@elrador.de") Else System.Diagnostics.Process.Start("mailto:info@elrador.de")
+            Starten("mailto:info@elrador.de")
             LinkLabel_mail.LinkVisited = True
         Catch ex As Exception
             class_Fehler.Fehler(ex)

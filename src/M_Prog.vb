@@ -70,4 +70,16 @@ Module M_Prog
         End Try
     End Sub
 
+    ''' <summary>
+    ''' Process.Start einer Adresse (http, mailto) oder Datei. Mono startet unter Linux dafür das
+    ''' Desktop-Programm xdg-open nicht selbst (es versucht nur, das Ziel als Programm auszuführen).
+    ''' </summary>
+    Public Sub Starten(ByVal Ziel As String)
+        Try
+            Process.Start(Ziel)
+        Catch ex As ComponentModel.Win32Exception When Environment.OSVersion.Platform = PlatformID.Unix
+            Process.Start("xdg-open", """" & Ziel & """")
+        End Try
+    End Sub
+
 End Module

@@ -222,8 +222,6 @@ Public Class BerichteTests
         Ausfuehren("UPDATE Kalenderliste SET jn__Urlaub=True WHERE dat_Datum=" & Service.DatumInSQL(Werktag(3)))
         Ausfuehren("UPDATE Kalenderliste SET jn__ArbeitsfreierFT=True, txt_Feiertag='Testfeiertag' WHERE dat_Datum=" & Service.DatumInSQL(Werktag(5)))
         Ausfuehren("UPDATE Kalenderliste SET jn__Ferien=True WHERE dat_Datum=" & Service.DatumInSQL(Werktag(7)))
-        ' Samstag und Sonntag frei, wie das Hauptfenster es aus Daten Zeile 22 liest
-        M_Prog.FreieTage(0) = True : M_Prog.FreieTage(6) = True
         Dim Samstag = Enumerable.Range(1, 14).Select(Function(t) New Date(Today.Year, 2, t)).First(Function(t) t.DayOfWeek = DayOfWeek.Saturday AndAlso t <> Today)
         Dim Blatt As String
         Using Ansicht As New Form_Jahr(Nothing)

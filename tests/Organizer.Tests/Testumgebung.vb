@@ -29,6 +29,8 @@ Public Module Testumgebung
         Assert.Equal(0, M_Prog.oDBank.ProgrammStart(Nothing))
         Assert.NotEqual("", M_Prog.oDBank.DBName)
         oDBTimer.Init(oDB.Get_DBDatei, oDB.Get_DBPfad, oDB.Get_wp)
+        ' Freie Tage der Vorlage (Daten Zeile 22: Samstag und Sonntag), wie das Hauptfenster sie liest
+        For i As Integer = 0 To 6 : FreieTage(i) = (i = 0 OrElse i = 6) : Next
     End Sub
 
     Public Function Wert(ByVal SQL As String) As Object
