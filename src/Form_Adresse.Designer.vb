@@ -608,6 +608,7 @@ Partial Class Form_Adresse
         Me.dat_GebDat.Format = System.Windows.Forms.DateTimePickerFormat.[Short]
         Me.dat_GebDat.Location = New System.Drawing.Point(132, 285)
         Me.dat_GebDat.Name = "dat_GebDat"
+        Me.dat_GebDat.Checked = False
         Me.dat_GebDat.ShowCheckBox = True
         Me.dat_GebDat.Size = New System.Drawing.Size(101, 20)
         Me.dat_GebDat.TabIndex = 624
