@@ -388,7 +388,7 @@ Public Class Form_Tag
             ' Completed appointments are light grey whatever byt_Farbe says. Values 0 and 5, and
             ' anything outside 0 to 9, give dark blue.
             If e.ColumnIndex = .Columns("txt_Text").Index Then
-                If .Rows(e.RowIndex).DefaultCellStyle Is .RowTemplate.DefaultCellStyle Then .Rows(e.RowIndex).DefaultCellStyle = .RowTemplate.DefaultCellStyle.Clone : .InvalidateRow(e.RowIndex) 'Mono: geklonte Zeilen teilen das Style-Objekt der RowTemplate, daher ein eigenes je Zeile
+                EigenerZeilenstil(DGV_TAG, e.RowIndex)
 
                 If .Rows(e.RowIndex).Cells("jn__erledigt").Value = True Then
                     .Rows(e.RowIndex).DefaultCellStyle.ForeColor = Color.LightGray
@@ -807,7 +807,7 @@ Public Class Form_Tag
         ' today. The full value is compared, so a dat_Ende with a time of day on AktDatum counts
         ' as later and is not highlighted.
         If e.ColumnIndex = DGV_AUF.Columns("dat_Ende").Index Then
-            If DGV_AUF.Rows(e.RowIndex).DefaultCellStyle Is DGV_AUF.RowTemplate.DefaultCellStyle Then DGV_AUF.Rows(e.RowIndex).DefaultCellStyle = DGV_AUF.RowTemplate.DefaultCellStyle.Clone : DGV_AUF.InvalidateRow(e.RowIndex) 'Mono: geklonte Zeilen teilen das Style-Objekt der RowTemplate, daher ein eigenes je Zeile
+            EigenerZeilenstil(DGV_AUF, e.RowIndex)
             If DGV_AUF.Rows(e.RowIndex).Cells("jn__erledigt").Value = True Then
                 DGV_AUF.Rows(e.RowIndex).DefaultCellStyle.ForeColor = Color.LightGray
                 DGV_AUF.Rows(e.RowIndex).DefaultCellStyle.BackColor = Color.FromArgb(234, 239, 247)

@@ -29,7 +29,7 @@ Public Class Form_WahlAusListe
     End Property
 
     ''' <summary>
-    ''' Kehrt erst zurück, wenn Wählen oder Abbrechen das Fenster verbirgt.
+    ''' Kehrt erst zurück, wenn Wählen oder Abbrechen das Fenster schließt.
     ''' </summary>
     Public Sub Aufruf()
         Me.ShowDialog()

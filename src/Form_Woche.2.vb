@@ -347,7 +347,7 @@ Partial Public Class Form_Woche
         ' The whole row style is set once per row, when the dat_ab cell is formatted, not for
         ' every cell.
         If e.ColumnIndex = sender.Columns("dat_ab").Index Then
-            If sender.Rows(e.RowIndex).DefaultCellStyle Is sender.RowTemplate.DefaultCellStyle Then sender.Rows(e.RowIndex).DefaultCellStyle = sender.RowTemplate.DefaultCellStyle.Clone : sender.InvalidateRow(e.RowIndex) 'Mono: geklonte Zeilen teilen das Style-Objekt der RowTemplate, daher ein eigenes je Zeile
+            EigenerZeilenstil(sender, e.RowIndex)
             If sender.Rows(e.RowIndex).Cells("byt_SortArt").Value = 1 Then
                 sender.Rows(e.RowIndex).DefaultCellStyle.ForeColor = Color.Blue
                 sender.Rows(e.RowIndex).DefaultCellStyle.BackColor = Color.FromArgb(224, 236, 255)

@@ -348,7 +348,7 @@ Partial Public Class Form_Woche
         ' The event fires per cell, but only the dat_Ende cell sets a style, and it sets it for
         ' the whole row. Done rows are grayed before any date check.
         If e.ColumnIndex = DGV_AUF.Columns("dat_Ende").Index Then
-            If DGV_AUF.Rows(e.RowIndex).DefaultCellStyle Is DGV_AUF.RowTemplate.DefaultCellStyle Then DGV_AUF.Rows(e.RowIndex).DefaultCellStyle = DGV_AUF.RowTemplate.DefaultCellStyle.Clone : DGV_AUF.InvalidateRow(e.RowIndex) 'Mono: geklonte Zeilen teilen das Style-Objekt der RowTemplate, daher ein eigenes je Zeile
+            EigenerZeilenstil(DGV_AUF, e.RowIndex)
             If DGV_AUF.Rows(e.RowIndex).Cells("jn__erledigt").Value = True Then
                 DGV_AUF.Rows(e.RowIndex).DefaultCellStyle.ForeColor = Color.LightGray
                 DGV_AUF.Rows(e.RowIndex).DefaultCellStyle.BackColor = Color.FromArgb(234, 239, 247)

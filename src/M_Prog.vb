@@ -82,4 +82,15 @@ Module M_Prog
         End Try
     End Sub
 
+    ''' <summary>
+    ''' Gibt der Zeile einen eigenen Stil, bevor eine Zeilenfarbe gesetzt wird: unter Mono teilen die aus
+    ''' der RowTemplate geklonten Zeilen deren Style-Objekt, die Farbe ginge sonst auf andere Zeilen über.
+    ''' </summary>
+    Public Sub EigenerZeilenstil(ByVal DGV As DataGridView, ByVal Zeile As Integer)
+        If DGV.Rows(Zeile).DefaultCellStyle Is DGV.RowTemplate.DefaultCellStyle Then
+            DGV.Rows(Zeile).DefaultCellStyle = DGV.RowTemplate.DefaultCellStyle.Clone
+            DGV.InvalidateRow(Zeile)
+        End If
+    End Sub
+
 End Module
