@@ -1,6 +1,5 @@
 ''' <summary>
-''' Hilfen für die Tests der Adressen, Projekte, Notizen und Links: Datensätze anlegen, private Handler
-''' aufrufen und das Hauptfenster (fMain).
+''' Hilfen für die Tests der Adressen, Projekte, Notizen und Links: Datensätze anlegen.
 ''' </summary>
 Friend Module AdrHilfe
 
@@ -21,14 +20,6 @@ Friend Module AdrHilfe
 
     Function Projekt(ByVal Name As String, Optional ByVal Ueber As Guid = Nothing) As Guid
         Return Neu("INSERT INTO Projekte (ID, txt_Projekt, dat_Start, dat_Ende, ID__idProjektUeber) VALUES ({0}, '{1}', #1/1/2026#, #12/31/2026#, {2})", Name, G(Ueber))
-    End Function
-
-    Function Anzahl(ByVal SQL As String) As Integer
-        Return CInt(Wert("SELECT Count(*) FROM " & SQL))
-    End Function
-
-    Function Handler(ByVal Ziel As Object, ByVal Name As String, ParamArray Args() As Object) As Object
-        Return Ziel.GetType.GetMethod(Name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Ziel, Args)
     End Function
 
 End Module

@@ -7,10 +7,6 @@ Public Class BasisDatenklassenTests
     Private Shared ReadOnly G1 As New Guid("6f1c1e1a-0b3d-4c55-9a8e-2f4a5b6c7d8e")
     Private Shared ReadOnly G2 As New Guid("a2b3c4d5-e6f7-4819-8a2b-3c4d5e6f7a8b")
 
-    Private Shared Function Anzahl(ByVal Tabelle As String) As Integer
-        Return CInt(Wert("SELECT COUNT(*) FROM " & Tabelle))
-    End Function
-
     <Fact>
     Public Sub Adressen()
         NeueDatenbank()

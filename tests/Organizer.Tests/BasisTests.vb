@@ -18,11 +18,6 @@ Public Class BasisTests
         Return If(IsDBNull(r("txt_Feiertag")), "", CStr(r("txt_Feiertag"))) & If(CBool(r("jn__ArbeitsfreierFT")), " (frei)", "")
     End Function
 
-    Private Shared Sub Bundesland(ByVal Name As String)
-        Ausfuehren("UPDATE Daten SET txt_Text='" & Name & "' WHERE int_lfdNr=21")
-        Call New Cls_Feiertage().DatenVollstNeuEinlesenBeiBundeslandAenderung()
-    End Sub
-
     Private Shared Function Lizenzdatei(ByVal Ordner As String) As String
         Return Path.Combine(Ordner, "sevLock", M_Prog.PRNr & ".dat")
     End Function
@@ -106,18 +101,18 @@ Public Class BasisTests
     Public Sub BundeslandSchreibtSeineFeiertageInDenKalender()
         NeueDatenbank()
         Using d As New Dialoge
-            Bundesland("Bayern")
+            Bundesland("Bayern", True)
             Assert.Equal("Ostermontag (frei)", Kalendertag(#4/1/2024#))
             Assert.Equal("Fronleichnam (frei)", Kalendertag(#5/30/2024#))
             Assert.Equal("Mariä Himmelfahrt (frei)", Kalendertag(#8/15/2024#))
             Assert.Equal("", Kalendertag(#11/20/2024#))
             Assert.Equal("1. Advent", Kalendertag(#12/1/2024#))
             Assert.Equal("Muttertag", Kalendertag(#5/12/2024#))
-            Bundesland("Berlin")
+            Bundesland("Berlin", True)
             Assert.Equal("", Kalendertag(#5/30/2024#))
             Assert.Equal("Internationaler Frauentag (frei)", Kalendertag(#3/8/2024#))
             Assert.Equal("", Kalendertag(#3/8/2018#))
-            Bundesland("Sachsen")
+            Bundesland("Sachsen", True)
             Assert.Equal("Buß- und Bettag (frei)", Kalendertag(#11/20/2024#))
             Assert.Equal("Buß- und Bettag (frei)", Kalendertag(#11/22/2023#))
             Assert.Equal("Reformationstag (frei)", Kalendertag(#10/31/2024#))
@@ -135,7 +130,7 @@ Public Class BasisTests
         NeueDatenbank()
         Dim Ist As New Dictionary(Of String, Integer)
         For Each Land As String In Soll.Keys
-            Bundesland(Land)
+            Bundesland(Land, True)
             Ist(Land) = CInt(Wert("SELECT COUNT(*) FROM Kalenderliste WHERE jn__ArbeitsfreierFT = True AND YEAR(dat_Datum) = 2024"))
         Next
         Assert.Equal(Soll, Ist)

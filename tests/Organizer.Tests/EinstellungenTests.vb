@@ -68,18 +68,9 @@ Public Class EinstellungenTests
         CType(f.AcceptButton, Button).PerformClick()
     End Sub
 
-    Private Shared Function Alle(ByVal p As Control) As IEnumerable(Of Control)
-        Return p.Controls.Cast(Of Control).SelectMany(Function(c) {c}.Concat(Alle(c)))
-    End Function
-
     Private Shared Function Kalender(ByVal Spalte As String, ByVal Tag As Date) As Object
         Return Wert("SELECT " & Spalte & " FROM Kalenderliste WHERE dat_Datum=" & Service.DatumInSQL(Tag))
     End Function
-
-    Private Shared Sub Bundesland(ByVal Name As String, Optional ByVal FeiertageEintragen As Boolean = False)
-        Ausfuehren("UPDATE Daten SET txt_Text='" & Name & "' WHERE int_lfdNr=21")
-        If FeiertageEintragen Then Call New Cls_Feiertage().DatenVollstNeuEinlesenBeiBundeslandAenderung()
-    End Sub
 
     Private Shared Function Ferien(ByVal BuLa As String, ByVal Von As Date, ByVal Bis As Date, Optional ByVal Name As String = "Ferien") As cFerien
         Dim fe As New cFerien With {.BuLa = BuLa, .Jahr = Von.Year, .Bezeichnung = Name, .Erster = Von, .Letzter = Bis, .Bemerkung = ""}

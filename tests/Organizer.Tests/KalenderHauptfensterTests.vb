@@ -83,7 +83,7 @@ Public Class KalenderHauptfensterTests
         f.StandbyToolStripMenuItem.PerformClick()
         Assert.False(f.Visible)
         Assert.True(f.NotifyIcon1.Visible)
-        Rufe(f, "NotifyIcon1_Click", f.NotifyIcon1, EventArgs.Empty)
+        Handler(f, "NotifyIcon1_Click", f.NotifyIcon1, EventArgs.Empty)
         Assert.True(f.Visible)
         Assert.False(f.NotifyIcon1.Visible)
         Hauptfenster.Schliesse(f)
@@ -119,7 +119,7 @@ Public Class KalenderHauptfensterTests
                                           Text = e.Label1.Text
                                           e.but_wieder.PerformClick()
                                       End Sub)
-            Rufe(f, "TimerTermine_Tick", f.TimerTermine, EventArgs.Empty)
+            Handler(f, "TimerTermine_Tick", f.TimerTermine, EventArgs.Empty)
         End Using
         Assert.Equal(Beginn.ToString("HH:mm") & "  Anruf", Text)
         Assert.True(f.Enabled)
@@ -130,7 +130,7 @@ Public Class KalenderHauptfensterTests
         H.ErinnereMichWieder = Now.AddSeconds(-1)
         Using d As New Dialoge
             d.Bei(Of Form_Erinnerung)(Sub(e) e.but_OK.PerformClick())
-            Rufe(f, "TimerTermine_Tick", f.TimerTermine, EventArgs.Empty)
+            Handler(f, "TimerTermine_Tick", f.TimerTermine, EventArgs.Empty)
         End Using
         Assert.Empty(Erinnerungen(f))
         Hauptfenster.Schliesse(f)
@@ -155,7 +155,7 @@ Public Class KalenderHauptfensterTests
         Assert.InRange(w.Erinnerungsdatum, Now.AddSeconds(50), Now.AddSeconds(60))
         Assert.True(f.Enabled)
         w.Erinnerungsdatum = Now.AddSeconds(-1)
-        Rufe(w, "TimerErinnern_Tick", w.TimerErinnern, EventArgs.Empty)
+        Handler(w, "TimerErinnern_Tick", w.TimerErinnern, EventArgs.Empty)
         Assert.True(w.Visible)
         Assert.Equal(Color.Yellow, w.BackColor)
         Assert.StartsWith("ERINNERUNG", w.LabelJetzt.Text)

@@ -43,10 +43,6 @@ Friend Module Kalender
         Return String.Join(",", g.Rows.Cast(Of DataGridViewRow).Select(Function(z) CStr(z.Cells("txt_Text").Value)))
     End Function
 
-    Sub Rufe(ByVal o As Object, ByVal Name As String, ParamArray Args() As Object)
-        o.GetType.GetMethod(Name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(o, Args)
-    End Sub
-
     ''' <summary>Füllt den Terminteil des Dialogs aus und speichert.</summary>
     Sub Speichere(ByVal t As Form_Termin, ByVal Text As String, Optional ByVal ab As String = "10:00", Optional ByVal bis As String = "11:00")
         If Text <> "" Then t.txt_Text.Text = Text
@@ -314,7 +310,7 @@ Public Class KalenderAufgabenTests
         Dim Zeile As DataRowView = CType(Waehle(f.DGV_TAG, "Arzt").DataBoundItem, DataRowView)
         Using d As New Dialoge
             d.Bei(Of Form_Termin)(Sub(t) t.but_OK.PerformClick())
-            Rufe(f, "DGV_AUF_DragDrop", f.DGV_AUF, New DragEventArgs(New DataObject(Zeile), 8, 0, 0, DragDropEffects.Move, DragDropEffects.Move))
+            Handler(f, "DGV_AUF_DragDrop", f.DGV_AUF, New DragEventArgs(New DataObject(Zeile), 8, 0, 0, DragDropEffects.Move, DragDropEffects.Move))
         End Using
         Assert.True(CBool(Feld("jn__Aufgabe", ID)))
         Assert.False(CBool(Feld("jn__Termin", ID)))
@@ -394,7 +390,7 @@ Public Class KalenderSerienTests
             d.Bei(Of Form_Termin)(Sub(t) t.BeginInvoke(Sub() t.but_Loeschen.PerformClick()))
             d.Meldung(DialogResult.Yes)
             f.DGV.Rows(0).Selected = True
-            Rufe(f.DGV, "OnCellDoubleClick", New DataGridViewCellEventArgs(0, 0))
+            Handler(f.DGV, "OnCellDoubleClick", New DataGridViewCellEventArgs(0, 0))
             Assert.Equal({"Wirklich löschen?"}, d.Meldungen)
         End Using
         Assert.Equal(0, f.DGV.Rows.Count)
@@ -507,7 +503,7 @@ Public Class KalenderWocheTests
         Dim f As Form_Woche = Woche(Mo)
         f.AktualisierenPerF5()
         Assert.Equal("ab Donnerstag", Texte(f.DGV_AUF))
-        Rufe(f, "lbl_Tag_Click", f.lbl_Mi, EventArgs.Empty)
+        Handler(f, "lbl_Tag_Click", f.lbl_Mi, EventArgs.Empty)
         Assert.StartsWith(" Aufgaben zum Mi", f.lbl_Aufgaben.Text)
         Assert.Equal(0, f.DGV_AUF.Rows.Count)
         f.AufgabenDerWocheAnzeigenToolStripMenuItem.PerformClick()

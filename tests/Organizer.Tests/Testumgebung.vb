@@ -63,13 +63,28 @@ Public Module Testumgebung
 
     ''' <summary>Im Dateidialog von Mono (Bei("DialogForm", …)) den Dateinamen eintragen und bestätigen.</summary>
     Public Sub DateiEintragen(ByVal fd As Form, ByVal Datei As String)
-        Dim Felder As New List(Of Control) From {fd}
-        Dim i As Integer = 0
-        While i < Felder.Count
-            Felder.AddRange(Felder(i).Controls.Cast(Of Control)) : i += 1
-        End While
-        Felder.OfType(Of ComboBox).First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = Datei
+        Alle(fd).OfType(Of ComboBox).First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = Datei
         CType(fd.AcceptButton, Button).PerformClick()
+    End Sub
+
+    ''' <summary>Alle Controls unter p, in jeder Tiefe.</summary>
+    Public Function Alle(ByVal p As Control) As IEnumerable(Of Control)
+        Return p.Controls.Cast(Of Control).SelectMany(Function(c) {c}.Concat(Alle(c)))
+    End Function
+
+    Public Function Anzahl(ByVal SQL As String) As Integer
+        Return CInt(Wert("SELECT Count(*) FROM " & SQL))
+    End Function
+
+    ''' <summary>Ruft eine private Methode des Objekts auf, z.B. einen Ereignishandler.</summary>
+    Public Function Handler(ByVal Ziel As Object, ByVal Name As String, ParamArray Args() As Object) As Object
+        Return Ziel.GetType.GetMethod(Name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Ziel, Args)
+    End Function
+
+    ''' <summary>Bundesland in Daten Zeile 21, auf Wunsch mit seinen Feiertagen in der Kalenderliste.</summary>
+    Public Sub Bundesland(ByVal Name As String, Optional ByVal FeiertageEintragen As Boolean = False)
+        Ausfuehren("UPDATE Daten SET txt_Text='" & Name & "' WHERE int_lfdNr=21")
+        If FeiertageEintragen Then Call New Cls_Feiertage().DatenVollstNeuEinlesenBeiBundeslandAenderung()
     End Sub
 
 End Module
