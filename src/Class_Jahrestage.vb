@@ -25,6 +25,8 @@ Public Class Class_Jahrestage
         End If
         Dim gDtmJT As Date
         Dim gDtmEnd As Date
+        'nur der Tag: der Datumswähler gibt die Uhrzeit mit, Tages- und Wochenansicht suchen dat_Datum ohne
+        oJTDatum = oJTDatum.Date
         If oJTDatum < #1/1/2001# Then
             gDtmJT = #1/1/2001#
         Else

@@ -169,12 +169,12 @@ Public Class AdressenTests
         Return f
     End Function
 
-    ''' <summary>Eine Adresse, deren Geburtstag (15.3.1980) über den Dialog in den Kalender kam.</summary>
+    ''' <summary>Eine Adresse, deren Geburtstag (15.3.1980) über den Dialog in den Kalender kam, mit der Uhrzeit, die der Datumswähler mitgibt.</summary>
     Private Function MitGeburtstag() As Guid
         Dim ID As Guid = Adresse("Maier", "Anna", "Stuttgart", 0)
         Dialog(ID, "ä"c, Sub(a)
                               a.dat_GebDat.Checked = True
-                              a.dat_GebDat.Value = New Date(1980, 3, 15)
+                              a.dat_GebDat.Value = New Date(1980, 3, 15, 16, 34, 42)
                               a.chk_Jahrestag.Checked = True
                               a.but_OK.PerformClick()
                           End Sub).Dispose()
@@ -210,6 +210,10 @@ Public Class AdressenTests
         Assert.Equal("Anna Maier", Wert("SELECT txt_Name FROM Jahrestage WHERE txt_Art='Geburtstag' AND ID__Adresse=" & G(ID)))
         Assert.Equal(100, Anzahl("AufTerm"))
         Assert.Equal("47. Geburtstag Anna Maier", Wert("SELECT txt_Text FROM AufTerm WHERE dat_Datum=#3/15/2027#"))
+        AktDatum = #3/15/2027#
+        Using f As Form_Tag = Zeige(New Form_Tag(Nothing))
+            Assert.Equal("47. Geburtstag Anna Maier", Texte(f.DGV_TAG))
+        End Using
     End Sub
 
     <Fact>
