@@ -286,9 +286,10 @@ Public Class Class_DBTabelle
             End With
             DA.Update(DT)
         Catch ex As OleDbException
-            ' The error is only reported, so a caller committing tr does not learn that the update
+            ' The error is reported and then rethrown, so a caller holding tr learns that the update
             ' failed.
             class_Fehler.Fehler(ex, "VermVerb speichern in DB")
+            Throw
         End Try
 
     End Sub
