@@ -181,6 +181,7 @@ As Int32
             Class_Fehler.Fehler(ex, "Class_Fenster, ListeInComboLaden")
         End Try
         If Not dr Is Nothing Then dr.Close()
+        If M_Prog.oDB.Conn.State = ConnectionState.Open Then M_Prog.oDB.Conn.Close()
     End Sub
 
     Public Sub ListeInListBoxLaden(com As System.Windows.Forms.ListBox, sSQL As String)
@@ -676,7 +677,7 @@ As Int32
     End Sub
     Public Sub ValiMMJJJJ(ctrl As System.Windows.Forms.Control)
 
-        If TypeOf ctrl Is TextBox Then
+        If TypeOf ctrl Is TextBox Or TypeOf ctrl Is MaskedTextBox Then
             Try
                 If ctrl.Text = "" Or ctrl.Text = "MM.JJJJ" Then
                     ctrl.Tag = DateTime.MinValue
@@ -1218,14 +1219,14 @@ NaechsteSchleife: Next ctrl
                     End If
                 End If
                 If TypeOf ctrl Is NumericUpDown Then
-                    If Mid(ctrl.Name, 4, 1) = "l" Then ' Nummer
+                    If Mid(ctrl.Name, 4, 1).ToLower = "l" Then ' Nummer
                         ' The Decimal value is parsed through its string. A value with a decimal
                         ' part fails and stores Int64.MinValue.
                         If Int64.TryParse(CType(CType(ctrl, NumericUpDown).Value, String), ctrl.Tag) = False Then
                             ctrl.Tag = Int64.MinValue
                         End If
                     End If
-                    If Mid(ctrl.Name, 4, 1) = "i" Then ' Integer 32
+                    If Mid(ctrl.Name, 4, 1).ToLower = "i" Then ' Integer 32
                         If Int32.TryParse(CType(CType(ctrl, NumericUpDown).Value, String), ctrl.Tag) = False Then
                             ctrl.Tag = Int32.MinValue
                         End If
