@@ -29,6 +29,7 @@ Public Class Class_Registry
         End If
 
         Dim myReturnValue As Object = mykey.GetValue(skey)
+        mykey.Close()
         If myReturnValue Is Nothing Then
             Return Nothing
         End If
@@ -59,8 +60,11 @@ Public Class Class_Registry
                     mykey = Microsoft.Win32.Registry.LocalMachine.CreateSubKey(SoftwarePath)
                 End If
             End If
-            mykey.SetValue(skey, MyValue)
-            mykey.Close()
+            Try
+                mykey.SetValue(skey, MyValue)
+            Finally
+                mykey.Close()
+            End Try
         Catch ex As Exception
             class_Fehler.Fehler(ex, "Fehler bei Schreiben des DB-Pfades in Registry. M_Prog > DBpfad_in_Registry_schreiben")
 
