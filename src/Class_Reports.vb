@@ -228,6 +228,7 @@ Public Class Class_Reports
                 ' folder and base name with a .pdf extension, so a name like tmpAB12.tmp
                 ' yields tmpAB12.pdf next to it.
                 sDatei = My.Computer.FileSystem.GetTempFileName()
+                System.IO.File.Delete(CStr(sDatei))
                 sDatei = System.IO.Path.GetDirectoryName(CStr(sDatei)) & "\" & System.IO.Path.GetFileNameWithoutExtension(CStr(sDatei)) & ".pdf"
                 rpt.ExportToPdf(sDatei)
                 ' Opens the PDF with whatever program Windows associates with .pdf (on Linux xdg-open, which
@@ -531,6 +532,7 @@ Public Class Class_Reports
         Else
             Try
                 sDatei = My.Computer.FileSystem.GetTempFileName()
+                System.IO.File.Delete(CStr(sDatei))
                 sDatei = System.IO.Path.GetDirectoryName(CStr(sDatei)) & "\" & System.IO.Path.GetFileNameWithoutExtension(CStr(sDatei)) & ".pdf"
                 rpt.ExportToPdf(sDatei)
                 Starten(System.IO.Path.GetFullPath(CStr(sDatei)))
@@ -586,6 +588,7 @@ Public Class Class_Reports
         Else
             Try
                 sDatei = My.Computer.FileSystem.GetTempFileName()
+                System.IO.File.Delete(CStr(sDatei))
                 sDatei = System.IO.Path.GetDirectoryName(CStr(sDatei)) & "\" & System.IO.Path.GetFileNameWithoutExtension(CStr(sDatei)) & ".pdf"
                 rpt.ExportToPdf(sDatei)
                 Starten(System.IO.Path.GetFullPath(CStr(sDatei)))
@@ -639,6 +642,7 @@ Public Class Class_Reports
         Else
             Try
                 sDatei = My.Computer.FileSystem.GetTempFileName()
+                System.IO.File.Delete(CStr(sDatei))
                 sDatei = System.IO.Path.GetDirectoryName(CStr(sDatei)) & "\" & System.IO.Path.GetFileNameWithoutExtension(CStr(sDatei)) & ".pdf"
                 rpt.ExportToPdf(sDatei)
                 Starten(System.IO.Path.GetFullPath(CStr(sDatei)))
@@ -691,6 +695,7 @@ Public Class Class_Reports
         Else
             Try
                 sDatei = My.Computer.FileSystem.GetTempFileName()
+                System.IO.File.Delete(CStr(sDatei))
                 sDatei = System.IO.Path.GetDirectoryName(CStr(sDatei)) & "\" & System.IO.Path.GetFileNameWithoutExtension(CStr(sDatei)) & ".pdf"
                 rpt.ExportToPdf(sDatei)
                 Starten(System.IO.Path.GetFullPath(CStr(sDatei)))
@@ -745,6 +750,7 @@ Public Class Class_Reports
         Else
             Try
                 sDatei = My.Computer.FileSystem.GetTempFileName()
+                System.IO.File.Delete(CStr(sDatei))
                 sDatei = System.IO.Path.GetDirectoryName(CStr(sDatei)) & "\" & System.IO.Path.GetFileNameWithoutExtension(CStr(sDatei)) & ".pdf"
                 rpt.ExportToPdf(sDatei)
                 Starten(System.IO.Path.GetFullPath(CStr(sDatei)))
