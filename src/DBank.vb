@@ -67,7 +67,11 @@ Friend Class DBank
         '
         '--- laden, Programm steigt aus, falls keine DB geladen wird
         '
-        Datenbank_laden_JET()
+        If Not Datenbank_laden_JET() Then
+            DBPfadDatei = ""
+            DBPfad = ""
+            DBName = ""
+        End If
         '
         If DBName = "" Then
             ProgrammStart = 0
@@ -228,6 +232,7 @@ ende:
         End If
 
         DBPasswortAbfrageDialog = _Form_PW.Result
+        _Form_PW.Dispose()
     End Function
 
     ''' <summary>
