@@ -9,9 +9,7 @@ Public Class Form_DetailAufgaben
             ' The width is read once, so each checkbox spans the panel as wide as it is at the
             ' moment the checkbox is created.
             .Width = FlowLayoutPanel1.Width
-            .Anchor = AnchorStyles.Left
-            .Anchor = AnchorStyles.Right
-            .Anchor = AnchorStyles.Top
+            .Anchor = AnchorStyles.Left Or AnchorStyles.Right Or AnchorStyles.Top
             .Font = New Font(New FontFamily("Arial"), 10, FontStyle.Regular)
             .Cursor = Cursors.Hand
         End With
@@ -41,9 +39,7 @@ LblAnfang:
         With oChk1
             .AutoSize = False
             .Width = FlowLayoutPanel1.Width
-            .Anchor = AnchorStyles.Left
-            .Anchor = AnchorStyles.Right
-            .Anchor = AnchorStyles.Top
+            .Anchor = AnchorStyles.Left Or AnchorStyles.Right Or AnchorStyles.Top
             .Font = New Font(New FontFamily("Arial"), 10, FontStyle.Regular)
             .Cursor = Cursors.Hand
         End With
