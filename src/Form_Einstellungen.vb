@@ -100,7 +100,7 @@ Public Class Form_Einstellungen
             class_Fehler.Fehler(ex, "Form_Einstellungen > Daten_laden2")
             If M_Prog.oDB.Conn.State = ConnectionState.Open Then M_Prog.oDB.Conn.Close()
         End Try
-        dr.Close()
+        If dr IsNot Nothing Then dr.Close()
 
         'aktuell gesetztes Bundesland
         Try
@@ -133,9 +133,10 @@ Public Class Form_Einstellungen
             If Not o Is Nothing Then
                 sql = o.ToString
                 ' Row 23 holds the five address categories joined by "|", for example
-                ' "Privat|Firma|||". If fewer than five parts come back, AdrKats(n) throws and the
-                ' empty Catch leaves the remaining boxes as they were.
+                ' "Privat|Firma|||". If fewer than five parts come back, the missing ones are
+                ' taken as empty.
                 AdrKats = sql.Split(CChar("|"))
+                If AdrKats.Length < 5 Then ReDim Preserve AdrKats(4)
                 txt_AdrKat1.Text = AdrKats(0)
                 txt_AdrKat2.Text = AdrKats(1)
                 txt_AdrKat3.Text = AdrKats(2)
@@ -410,7 +411,10 @@ Public Class Form_Einstellungen
     Private Sub but_PW_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles but_PW.Click
         Dim f As New Form_PW2
         f.ShowDialog()
-        If f.Result <> "ok" Then Exit Sub
+        If f.Result <> "ok" Then
+            f.Dispose()
+            Exit Sub
+        End If
         ' Mode 1 with the entered password. A failure reports the text held in HatFehler.
         If Not M_Prog.oDB.RepairAndCompactDatabase(True, 1, f.txt_PW1.Text) Then class_Fehler.Fehler(M_Prog.oDB.HatFehler)
         f.Dispose()
@@ -501,10 +505,10 @@ wt1:    If lbl_PfadDatenbank.Text <> alt Then
         Dim wp As System.Security.Principal.WindowsPrincipal
         wp = New System.Security.Principal.WindowsPrincipal(System.Security.Principal.WindowsIdentity.GetCurrent)
 
-        ' Only the first character of OSVersion is read as the major version. Below 6, an
+        ' The part of OSVersion before the first dot is read as the major version. Below 6, an
         ' Administrator or PowerUser role is required; from 6 on, the role check is skipped
         ' entirely.
-        Dim s As String = My.Computer.Info.OSVersion.Substring(0, 1)
+        Dim s As String = My.Computer.Info.OSVersion.Split("."c)(0)
         If CByte(s) < 6 Then
             If wp.IsInRole(Security.Principal.WindowsBuiltInRole.Administrator) Then
             Else
