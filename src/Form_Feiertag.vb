@@ -282,6 +282,7 @@ Public Class Form_Feiertag
             class_Fehler.Fehler(ex, "Form_Feiertag > ENDE")
             trans.Rollback()
             If oDB.Conn.State <> ConnectionState.Closed Then oDB.Conn.Close()
+            Exit Sub
         End Try
         ' Get_Result returns the mode letter, which may be "ä" after a refused deletion.
         Result = AenderArt
