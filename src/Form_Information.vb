@@ -36,7 +36,7 @@ Public Class Form_Information
                 oDB.Conn.Close()
             End If
         End Try
-        oleDBReader.Close()
+        If oleDBReader IsNot Nothing Then oleDBReader.Close()
 
         ' Daten auslesen und anzeigen
         Try
