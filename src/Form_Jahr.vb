@@ -71,6 +71,7 @@ Public Class Form_Jahr
         ' 29 February exists only in leap years. Without this clearing, its tag and text would
         ' remain after stepping from a leap year to a year without one.
         DGV_Jahr.Rows(28).Cells(2).Tag = Nothing
+        DGV_Jahr.Rows(28).Cells(2).ToolTipText = ""
         DGV_Jahr.Rows(27).Cells(2).Tag = Nothing
         DGV_Jahr.Rows(28).Cells(2).Value = Nothing
         DGV_Jahr.Rows(27).Cells(2).Value = Nothing
@@ -400,6 +401,7 @@ Public Class Form_Jahr
 
             If xlApp Is Nothing Then
                 class_Fehler.Fehler("Es konnte keine Verbindung zu Excel hergestellt werden (1)")
+                but_ExpXLS.Visible = True
                 Exit Sub
             End If
 
@@ -407,6 +409,7 @@ Public Class Form_Jahr
 
             class_Fehler.Fehler("Es konnte keine Verbindung zu Excel hergestellt werden (2)")
             xlApp = Nothing
+            but_ExpXLS.Visible = True
             Exit Sub
         End Try
 
@@ -653,6 +656,7 @@ Public Class Form_Jahr
         xlBook = Nothing
         xlSheet = Nothing
         xlApp = Nothing
+        but_ExpXLS.Visible = True
 
     End Sub
 #End Region
