@@ -52,7 +52,7 @@ Public Class Form_Link
 
             ' In delete mode the focus starts on Abbrechen, so pressing Enter does not confirm the
             ' delete.
-            but_Abbrechen.Focus()
+            Me.ActiveControl = but_Abbrechen
         End If
 
 
