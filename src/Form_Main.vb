@@ -23,6 +23,8 @@ Public Class Form_Main
     ''' closes.
     ''' </summary>
     Private TAL As New List(Of HTermin)
+    ' Latest minute already matched by TimerTermine_Tick.
+    Private LetzteKomp As DateTime = DateTime.MinValue
     Public TimerFormListe As ArrayList = New ArrayList
 
     Private fMyTimer As Form_Erinnern
@@ -53,6 +55,7 @@ Public Class Form_Main
                 Help.ShowHelp(Me, HilfePfad, HelpNavigator.Topic, "dpi.htm")
             End If
         End If
+        gr.Dispose()
 
         ' Formulargröße und -position einstellen:
         HauptfensterStartPosition = My.Settings.HauptfensterStartPos     ' 1=letzte Einstellung; 2=maximiert; 3=normal
@@ -337,14 +340,14 @@ Public Class Form_Main
 #Region "Form Aufrufe und Schliessen"
 
     Private Sub FormEinblenden()
-        ' The major version is read from the first character of OSVersion only. A value below 6
+        ' The major version is read from OSVersion up to the first dot. A value below 6
         ' enables the 500 ms fade.
-        If Convert.ToInt16(Strings.Left(My.Computer.Info.OSVersion, 1)) < 6 Then ' 6=Vista
+        If Convert.ToInt16(My.Computer.Info.OSVersion.Split("."c)(0)) < 6 Then ' 6=Vista
             oForm.FensAnim(Class_Fenster.FensAnimArt.EINBLENDEN, Class_Fenster.FensAnimEffekt.DIMMEN, Class_Fenster.FensAnimRichtung.N, 500)
         End If
     End Sub
     Public Sub FormAusblenden()
-        If Convert.ToInt16(Strings.Left(My.Computer.Info.OSVersion, 1)) < 6 Then ' 6=Vista
+        If Convert.ToInt16(My.Computer.Info.OSVersion.Split("."c)(0)) < 6 Then ' 6=Vista
             oForm.FensAnim(Class_Fenster.FensAnimArt.AUSBLENDEN, Class_Fenster.FensAnimEffekt.DIMMEN, Class_Fenster.FensAnimRichtung.N, 500)
         End If
     End Sub
@@ -473,6 +476,7 @@ Public Class Form_Main
         Dim fPW As New Form_PW2
         fPW.ShowDialog()
         If fPW.Result <> "ok" Then
+            fPW.Dispose()
             Exit Sub
         End If
         If oDB.RepairAndCompactDatabase(True, 1, fPW.txt_PW1.Text) = False Then
@@ -895,10 +899,13 @@ Public Class Form_Main
                 End If
                 dr = dc.ExecuteReader()
                 ' komp is the current minute with seconds cut off, plus one minute. At 14:29:37 it
-                ' is 14:30:00, so a 14:30 appointment is matched only by the tick that runs during
-                ' 14:29.
+                ' is 14:30:00. Every minute after the last matched one up to komp is matched, so a
+                ' delayed tick still finds the appointments of the minutes it skipped.
                 komp = New DateTime(Now.Year, Now.Month, Now.Day, Now.Hour, Now.Minute, 0)
                 komp = komp.AddMinutes(1)
+                If LetzteKomp = DateTime.MinValue OrElse LetzteKomp > komp Then
+                    LetzteKomp = komp.AddMinutes(-1)
+                End If
 
                 Using dr
                     Do While dr.Read
@@ -906,14 +913,15 @@ Public Class Form_Main
                         If IsDBNull(dr.Item("dat_ab")) = True Then Continue Do
                         elementDat = dr.Item("dat_datum")
                         ' The date comes from dat_datum and the hour and minute from dat_ab, with
-                        ' seconds set to zero so the exact comparison with komp can succeed.
+                        ' seconds set to zero so the comparison with komp works on whole minutes.
                         elementDa = New DateTime(elementDat.Year, elementDat.Month, elementDat.Day, CDate(dr.Item("dat_ab")).Hour, CDate(dr.Item("dat_ab")).Minute, 0)
 
-                        If elementDa = komp Then  '20.2. < Meldung in oDBTimer not set to an instance of an object
+                        If elementDa > LetzteKomp AndAlso elementDa <= komp Then  '20.2. < Meldung in oDBTimer not set to an instance of an object
                             TAL.Add(New HTermin(elementDa, dr.Item("txt_text"), dr.Item("id")))
                         End If
                     Loop
                 End Using
+                LetzteKomp = komp
 
             Finally
                 If Connst = ConnectionState.Closed Then
@@ -928,7 +936,7 @@ Public Class Form_Main
         Dim fTr As Form_Erinnerung
         Dim i As Integer
         Try
-            For Each VB In TAL
+            For Each VB In TAL.ToArray()
                 If CType(VB, HTermin).GetRemindme = True Then
                     ' Terminerinnerung
                     WeckSound()   ' Erinnerungssound
@@ -966,7 +974,7 @@ Public Class Form_Main
 
         ' Heute-Hervorhebung (nur wenn letztes Fenster Form_Tag)
         ' ------------------------------------------------------
-        If ActiveWindow1.Name = "Form_Tag" Then
+        If ActiveWindow1 IsNot Nothing AndAlso ActiveWindow1.Name = "Form_Tag" Then
             ' The today highlight is refreshed only when the embedded view is the day view.
             CType(ActiveWindow1, Form_Tag).Heute_setzen()
         End If
@@ -1197,6 +1205,7 @@ Public Class Form_Main
 
     Friend Sub AktualisierenToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AktualisierenToolStripMenuItem.Click
         ' Only the day and week views respond to F5.
+        If ActiveWindow1 Is Nothing Then Exit Sub
         If ActiveWindow1.Name.ToString.ToLower = "form_tag" Then
             CType(ActiveWindow1, Form_Tag).AktualisierenPerF5()
         End If
