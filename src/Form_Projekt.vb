@@ -246,10 +246,10 @@ Public Class Form_Projekt
     Private Sub but_Loeschen_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles but_Loeschen.Click
         ' This path deletes after one question and runs none of the subproject, task, link or note
         ' checks in ENDE.
-        AenderArt = "l"
         Dim antwort As System.Windows.Forms.DialogResult
         antwort = MessageBox.Show("Projekt wirklich löschen?", "Löschen", MessageBoxButtons.YesNo, MessageBoxIcon.Exclamation)
         If antwort = Windows.Forms.DialogResult.No Then Exit Sub
+        AenderArt = "l"
 
         ' STEtoTag is not called here, so the loaded Tag values are what is passed on.
         DatenFromFormToObj()
