@@ -163,7 +163,7 @@ Partial Public Class Form_Projekte
         With DGV_PR
             ' Only the end-date cell turns red, and only when the end date lies before today. A
             ' project ending today is not marked.
-            If e.ColumnIndex = .Columns("dat_Ende").Index AndAlso e.Value < DateTime.Today Then
+            If e.ColumnIndex = .Columns("dat_Ende").Index AndAlso Not IsDBNull(e.Value) AndAlso e.Value < DateTime.Today Then
                 e.CellStyle.ForeColor = Color.Red
             End If
 
