@@ -141,7 +141,7 @@ Partial Public Class Form_Projekte
       With Me.DGV_ProjSub
 
         If e.ColumnIndex = .Columns("dat_Ende").Index Then
-          If e.Value < Date.Today Then  ' überfällig: Rot
+          If Not IsDBNull(e.Value) AndAlso e.Value < Date.Today Then  ' überfällig: Rot
             e.CellStyle.ForeColor = Color.Red
           End If
         End If
@@ -524,6 +524,7 @@ Partial Public Class Form_Projekte
           MessageBox.Show("Sie haben kein Projekt ausgewählt. " & vbNewLine & _
               "Bitte markieren Sie in der oberen Liste ein Projekt, zu dem Sie eine Aufgabe anlegen möchten.", _
               "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+          f.Dispose()
           Exit Sub
         End If
         f.Aufruf(ID_Auf, AenderArt, Me.IdActivePr, Me.labelUEBSPR.Text)
@@ -723,20 +724,23 @@ Partial Public Class Form_Projekte
         ' The connection is opened only for this command and closed afterwards, so it must be
         ' closed on entry. Open throws on a connection that is already open.
         oDB.Conn.Open()
-        Dim d As Integer = cmd.ExecuteNonQuery()
-        ' Exactly one inserted row is expected. Any other count is only reported and is not
-        ' treated as an error.
-        If d <> 1 Then
-          MsgBox(d.ToString & " Datensätze geändert/aufgenommen/gelöscht")
-        End If
-        oDB.Conn.Close()
+        Try
+          Dim d As Integer = cmd.ExecuteNonQuery()
+          ' Exactly one inserted row is expected. Any other count is only reported and is not
+          ' treated as an error.
+          If d <> 1 Then
+            MsgBox(d.ToString & " Datensätze geändert/aufgenommen/gelöscht")
+          End If
+        Finally
+          oDB.Conn.Close()
+        End Try
 
         PERSONEN_einlesen()
         '---- Zeilenselektion löschen
         Me.DGV_Personen.ClearSelection()
-        fa.Close()
-        fa.Dispose()
       End If
+      fa.Close()
+      fa.Dispose()
 
     End Sub
     Private Sub TSMI_AdresseEntfernen_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles TSMI_AdresseEntfernen.Click
