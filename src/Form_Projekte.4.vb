@@ -155,7 +155,7 @@ Partial Public Class Form_Projekte
         ' Checked for every mode, so even changing or deleting a link requires a selected project.
         If Me.DGV_PR.SelectedRows.Count = 0 Then
             MessageBox.Show("Sie haben kein Projekt ausgewählt. " & vbNewLine & _
-            "Bitte markieren Sie in der oberen Liste ein Projekt, zu dem Sie eine Aufgabe anlegen möchten.", "", _
+            "Bitte markieren Sie in der oberen Liste ein Projekt, zu dem Sie einen Link bearbeiten möchten.", "", _
                MessageBoxButtons.OK, _
                MessageBoxIcon.Exclamation)
         Else
@@ -332,7 +332,7 @@ Partial Public Class Form_Projekte
 
     ''' <summary>
     ''' Makes the selected main project active again and reloads its tasks, links, notes and persons. Does
-    ''' nothing if no main project is selected, and any error is swallowed.
+    ''' nothing if no main project is selected, and any error is shown as a message.
     ''' </summary>
     Private Sub but_TeilprojAbwaehlen_Click(sender As Object, e As EventArgs) Handles TeilprojekteAbwählenToolStripMenuItem.Click, but_abwählen.Click
 
@@ -352,7 +352,7 @@ Partial Public Class Form_Projekte
             labelUEBSPR.Text = DGV_PR.SelectedRows(0).Cells("txt_Projekt").Value
 
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, "Fehler")
         End Try
 
     End Sub
