@@ -657,7 +657,7 @@ Public Class Form_Tag
         Dim TG As Date = AktDatum
         Dim objA As Object
         Dim retI As Integer
-        Dim ToolTip1 As ToolTip
+        Static ToolTip1 As New ToolTip
 
         'ist die Aufgabe zugeordnet?
         objA = Class_DBCmd.DB_Scalar("Select jn__Aufgabe FROM AufTerm WHERE ID={Guid {" & AufgID.ToString & "}}", oDB.Conn)
@@ -682,7 +682,6 @@ Public Class Form_Tag
             End If
         Else
             'ist keine Aufgabe zugeordnet -> Fehlermeldung 
-            ToolTip1 = New ToolTip()
             ToolTip1.ToolTipTitle = "Dem Termin ist keine Aufgabe zugeordnet"
             ToolTip1.ToolTipIcon = ToolTipIcon.Error
             ' The text is a single space because the message is in the title and a tooltip with
