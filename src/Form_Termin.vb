@@ -301,7 +301,7 @@ Public Class Form_Termin
     Private Sub ENDE()
         Dim Aktualisieren As Boolean = False
         'Für Änderung Anstehende wird AenderArt ('i') später auch auf 'ä' (geändert)geändert:
-        If AenderArt = "i" Then Aktualisieren = True : AenderArt = "ä"
+        If AenderArt = "i" Then Aktualisieren = True
         'Serienwiederholung?
         WHTermin = chk_WH.Checked
         'Daten in Objekt übernehmen
@@ -313,6 +313,7 @@ Public Class Form_Termin
             ' On failed validation the form stays open and nothing is saved.
             If Validierung() = False Then Exit Sub
         End If
+        If Aktualisieren Then AenderArt = "ä"
 
         ' Only single items are saved through oAT here. A series, including a series delete, is
         ' handled in the transaction below.
@@ -320,9 +321,9 @@ Public Class Form_Termin
             DatenFromFormToObj()
             oAT.DatenSpeichernInDB(AenderArt)
         End If
-        ' Deleting the item also deletes its row in Links.
+        ' Deleting the item also deletes its row in Links, unless it is one occurrence of a series.
         If AenderArt = "l" Then 'Link löschen
-            If ID_Link <> Guid.Empty Then
+            If ID_Link <> Guid.Empty AndAlso (WHTermin OrElse oAT.Art <> 1) Then
                 Dim i As Integer = db_ExecuteNonQuery("DELETE FROM Links WHERE ID={Guid {" & ID_Link.ToString & "}}", M_Prog.oDB.Conn)
             End If
         End If
@@ -341,6 +342,7 @@ Public Class Form_Termin
                 If oDB.Conn.State <> ConnectionState.Closed Then oDB.Conn.Close()
                 'Fehler
                 class_Fehler.Fehler(ex, "Form_Termin > ENDE oder WHTermineInTabelleAufTermSchreiben")
+                Exit Sub
             End Try
         End If
         Result = AenderArt
@@ -374,6 +376,7 @@ Public Class Form_Termin
         System.Windows.Forms.Application.DoEvents()
         'Neue Termine speichern
         If AenderArt = "l" Then f.Ende() : Exit Sub
+        Try
         Dim StartWH, EndeWH As DateTime
         'Zeiträume überprüfen
         If oTWH.StartWH = #12:00:00 AM# Then
@@ -477,7 +480,9 @@ Public Class Form_Termin
             System.Windows.Forms.Application.DoEvents()
 nächterTermin:
         Loop Until DatumT > EndeWH
-        f.Ende()
+        Finally
+            f.Ende()
+        End Try
     End Sub
 
     Private Function Validierung() As Boolean
