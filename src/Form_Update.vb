@@ -122,7 +122,7 @@ Public Class Form_Update
 
         End Try
 
-        BildTyp = ""
+        BildTyp = "0"
         Select Case BildVersionsString.Length
             Case 7 + 1
                 BildTyp = Strings.Left(BildVersionsString, 2)
@@ -205,11 +205,11 @@ Public Class Form_Update
     Private Function DownloadItem() As Boolean
         Dim buffer(1024) As Byte
         Dim iLen As Integer
-        Dim oFrom As IO.FileStream
-        Dim oRead As IO.BinaryReader
-        Dim oWrite As IO.BinaryWriter
+        Dim oFrom As IO.FileStream = Nothing
+        Dim oRead As IO.BinaryReader = Nothing
+        Dim oWrite As IO.BinaryWriter = Nothing
         Dim myHTTPRequest As Net.HttpWebRequest
-        Dim myHTTPResponse As Net.HttpWebResponse
+        Dim myHTTPResponse As Net.HttpWebResponse = Nothing
 
         ProgressBar1.Style = ProgressBarStyle.Blocks
         ProgressBar1.Value = 0
@@ -218,7 +218,11 @@ Public Class Form_Update
         Try
             myHTTPRequest = DirectCast(Net.HttpWebRequest.Create(DownloadFileURL), Net.HttpWebRequest)
             myHTTPResponse = DirectCast(myHTTPRequest.GetResponse(), Net.HttpWebResponse)
-            ProgressBar1.Maximum = CInt(myHTTPResponse.ContentLength)
+            If myHTTPResponse.ContentLength >= 0 Then
+                ProgressBar1.Maximum = CInt(myHTTPResponse.ContentLength)
+            Else
+                ProgressBar1.Style = ProgressBarStyle.Marquee
+            End If
 
             oFrom = New IO.FileStream(sDownloadFile, IO.FileMode.Create)
             oRead = New IO.BinaryReader(myHTTPResponse.GetResponseStream)
@@ -226,7 +230,7 @@ Public Class Form_Update
             Do
                 iLen = oRead.Read(buffer, 0, 1024)
                 oWrite.Write(buffer, 0, iLen)
-                ProgressBar1.Value += iLen
+                If ProgressBar1.Style = ProgressBarStyle.Blocks Then ProgressBar1.Value += iLen
                 ProgressBar1.Update()
                 Application.DoEvents()
             Loop While iLen <> 0
@@ -244,6 +248,11 @@ Public Class Form_Update
             lbl_Ergebnis4.Text &= Chr(13) & Chr(10) & "Fehler beim Download aufgetreten: " & ex.Message
             ProgressBar1.Visible = False
             DownloadItem = False
+        Finally
+            If oWrite IsNot Nothing Then oWrite.Close()
+            If oRead IsNot Nothing Then oRead.Close()
+            If oFrom IsNot Nothing Then oFrom.Close()
+            If myHTTPResponse IsNot Nothing Then myHTTPResponse.Close()
         End Try
     End Function
 
