@@ -50,15 +50,17 @@ Public Class Form_UpdateDownload
 
             Dim request As HttpWebRequest = CType(WebRequest.Create(sURL), HttpWebRequest)
             Dim response As HttpWebResponse = CType(request.GetResponse(), HttpWebResponse)
-            ProgressBar1.Maximum = CInt(response.ContentLength)
+            Using response
+            If response.ContentLength >= 0 Then ProgressBar1.Maximum = CInt(response.ContentLength)
             Dim outputStream As New FileStream(strFile, FileMode.Create)
+            Using outputStream
             reader = New BinaryReader(response.GetResponseStream())
             writer = New BinaryWriter(outputStream)
 
             Do
                 byteCount = reader.Read(byteBuffer, 0, 1024)
                 writer.Write(byteBuffer, 0, byteCount)
-                ProgressBar1.Value += byteCount
+                If ProgressBar1.Value + byteCount <= ProgressBar1.Maximum Then ProgressBar1.Value += byteCount
                 ProgressBar1.Update()
                 System.Windows.Forms.Application.DoEvents()
 
@@ -67,6 +69,8 @@ Public Class Form_UpdateDownload
             writer.Close()
             reader.Close()
             outputStream.Close()
+            End Using
+            End Using
 
         Catch ex As Exception
             Fehler = True
