@@ -136,7 +136,7 @@ Partial Public Class Form_Woche
         Else
             ' For a plain appointment, a tooltip on the grid shows for two seconds and nothing is
             ' changed.
-            Dim T As New ToolTip
+            Static T As New ToolTip
             T.ToolTipTitle = "Dem Termin ist keine Aufgabe zugeordnet"
             T.ToolTipIcon = ToolTipIcon.Error
             T.Show(" ", GetDGV(s), 10, 10, 2000)
