@@ -390,7 +390,7 @@ Public Class cAufTerm
                     .Add("@ID", OleDbType.Guid).Value = ID
                 End If
                 .Add("@Prio", OleDbType.VarChar).Value = Service.VorN(_Prio)
-                .Add("@SortArt", OleDbType.TinyInt).Value = Service.VorN(_SortArt)
+                .Add("@SortArt", OleDbType.UnsignedTinyInt).Value = Service.VorN(_SortArt)
                 .Add("@Datum", OleDbType.Date).Value = Service.VorN(_Datum)
                 .Add("@ab", OleDbType.Date).Value = Service.VorN(_ab)
                 .Add("@bis", OleDbType.Date).Value = Service.VorN(_bis)
@@ -404,8 +404,8 @@ Public Class cAufTerm
                 .Add("@Termin", OleDbType.Boolean).Value = Service.VorN(_Termin)
                 .Add("@Aufgabe", OleDbType.Boolean).Value = Service.VorN(_Aufgabe)
                 .Add("@WH", OleDbType.Guid).Value = Service.VorN(_WH)
-                .Add("@Art", OleDbType.TinyInt).Value = Service.VorN(_Art)
-                .Add("@Farbe", OleDbType.TinyInt).Value = Service.VorN(_Farbe)
+                .Add("@Art", OleDbType.UnsignedTinyInt).Value = Service.VorN(_Art)
+                .Add("@Farbe", OleDbType.UnsignedTinyInt).Value = Service.VorN(_Farbe)
                 .Add("@Link", OleDbType.Guid).Value = Service.VorN(_Link)
             End With
         End If
@@ -413,13 +413,16 @@ Public Class cAufTerm
         ' The connection is opened only when no transaction is given, because a shared transaction
         ' already holds it open.
         If Not MitTR Then oDB.Conn.Open()
-        Dim Anzahl As Integer = oCmd.ExecuteNonQuery
-        ' Counts other than 1 only raise a message box. A 0, e.g. from updating a deleted ID, is
-        ' not reported to the caller in any other way.
-        If Anzahl <> 1 Then
-            MsgBox(Anzahl.ToString & " Datensätze geändert/aufgenommen/gelöscht")
-        End If
-        If Not MitTR Then oDB.Conn.Close()
+        Try
+            Dim Anzahl As Integer = oCmd.ExecuteNonQuery
+            ' Counts other than 1 only raise a message box. A 0, e.g. from updating a deleted ID, is
+            ' not reported to the caller in any other way.
+            If Anzahl <> 1 Then
+                MsgBox(Anzahl.ToString & " Datensätze geändert/aufgenommen/gelöscht")
+            End If
+        Finally
+            If Not MitTR Then oDB.Conn.Close()
+        End Try
     End Sub
 
 #End Region

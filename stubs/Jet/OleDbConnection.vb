@@ -13,6 +13,7 @@ Namespace Global.System.Data.OleDb
         [Date] = 7
         [Boolean] = 11
         TinyInt = 16
+        UnsignedTinyInt = 17
         Guid = 72
         VarChar = 200
     End Enum
