@@ -247,13 +247,16 @@ Public Class cFeiertage
             End If
             'Öffnen der Verbindung zur DB
             If Not MitTR Then M_Prog.oDB.Conn.Open()
-            'Befehl ausführen
-            Dim I As Integer = .ExecuteNonQuery()
-            ' A count other than one only shows a message box and the method still returns
-            ' normally. For example, updating or deleting an ID that has no row reports 0.
-            If I <> 1 Then _
-            MsgBox(I.ToString & " Datensätze geändert/aufgenommen/gelöscht")
-            If Not MitTR Then M_Prog.oDB.Conn.Close()
+            Try
+                'Befehl ausführen
+                Dim I As Integer = .ExecuteNonQuery()
+                ' A count other than one only shows a message box and the method still returns
+                ' normally. For example, updating or deleting an ID that has no row reports 0.
+                If I <> 1 Then _
+                MsgBox(I.ToString & " Datensätze geändert/aufgenommen/gelöscht")
+            Finally
+                If Not MitTR Then M_Prog.oDB.Conn.Close()
+            End Try
         End With
     End Sub
 
