@@ -300,17 +300,20 @@ Public Class cFerien
             oDB.Conn.Open()
         End If
 
-        Dim Ret As Integer = befehl.ExecuteNonQuery
+        Try
+            Dim Ret As Integer = befehl.ExecuteNonQuery
 
-        If Ret <> 1 Then
-            ' A count other than one, such as 0 for an unknown ID, is only reported in a
-            ' message box and does not stop the caller.
-            MsgBox(Ret.ToString & " Datensätze geändert/aufgenommen/gelöscht")
-        End If
+            If Ret <> 1 Then
+                ' A count other than one, such as 0 for an unknown ID, is only reported in a
+                ' message box and does not stop the caller.
+                MsgBox(Ret.ToString & " Datensätze geändert/aufgenommen/gelöscht")
+            End If
 
-        If MitTR = False Then
-            oDB.Conn.Close()
-        End If
+        Finally
+            If MitTR = False Then
+                oDB.Conn.Close()
+            End If
+        End Try
 
 
     End Sub
