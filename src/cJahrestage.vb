@@ -258,6 +258,7 @@ Public Class cJahrestage
             oDB.Conn.Open()
         End If
 
+        Try
         Dim Ret As Integer = befehl.ExecuteNonQuery
 
         If Ret <> 1 Then
@@ -267,9 +268,11 @@ Public Class cJahrestage
             MsgBox(Ret.ToString & " Datensätze geändert/aufgenommen/gelöscht")
         End If
 
+        Finally
         If MitTR = False Then
             oDB.Conn.Close()
         End If
+        End Try
 
 
     End Sub
