@@ -45,6 +45,7 @@ Public Class cListen
 
         drA = DT.Select("txt_Kategorie = '" & Replace(sKategorie, "'", "''") & "'", "byt_Nr")
 
+        If com.DataSource IsNot Nothing Then com.DataSource = Nothing
         If com.Items.Count > 0 Then com.Items.Clear()
 
         Dim istObjekt As Boolean
