@@ -252,6 +252,7 @@ Public Class cNotiz
             oDB.Conn.Open()
         End If
 
+        Try
         Dim Ret As Integer = befehl.ExecuteNonQuery
 
         If Ret <> 1 Then
@@ -260,9 +261,11 @@ Public Class cNotiz
             MsgBox(Ret.ToString & " Datensätze geändert/aufgenommen/gelöscht")
         End If
 
+        Finally
         If MitTR = False Then
             oDB.Conn.Close()
         End If
+        End Try
 
 
     End Sub
