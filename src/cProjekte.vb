@@ -229,13 +229,16 @@ Public Class cProjekte
         End If
 
         If Not MitTR Then oDB.Conn.Open()
-        Dim Anzahl As Integer = oCmd.ExecuteNonQuery
-        ' A count other than 1, e.g. 0 when updating a deleted row, only shows a message box. No
-        ' exception reaches the caller.
-        If Anzahl <> 1 Then
-            MsgBox(Anzahl.ToString & " Datensätze geändert/aufgenommen/gelöscht")
-        End If
-        If Not MitTR Then oDB.Conn.Close()
+        Try
+            Dim Anzahl As Integer = oCmd.ExecuteNonQuery
+            ' A count other than 1, e.g. 0 when updating a deleted row, only shows a message box. No
+            ' exception reaches the caller.
+            If Anzahl <> 1 Then
+                MsgBox(Anzahl.ToString & " Datensätze geändert/aufgenommen/gelöscht")
+            End If
+        Finally
+            If Not MitTR Then oDB.Conn.Close()
+        End Try
     End Sub
 
 #End Region
