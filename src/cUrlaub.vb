@@ -254,6 +254,7 @@ Public Class cUrlaub
             oDB.Conn.Open()
         End If
 
+        Try
         Dim Ret As Integer = befehl.ExecuteNonQuery
 
         If Ret <> 1 Then
@@ -262,9 +263,11 @@ Public Class cUrlaub
             MsgBox(Ret.ToString & " Datensätze geändert/aufgenommen/gelöscht")
         End If
 
+        Finally
         If MitTR = False Then
             oDB.Conn.Close()
         End If
+        End Try
 
 
     End Sub
