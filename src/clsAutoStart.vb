@@ -6,6 +6,7 @@ Friend Class clsAutoStart
         Get
             Reg = Registry.CurrentUser.CreateSubKey("Software\Microsoft\Windows\CurrentVersion\Run")
             Dim StartUpKey As Object = Reg.GetValue(My.Application.Info.ProductName, "")
+            Reg.Close()
             Dim ID As Integer
             If Not StartUpKey Is Nothing AndAlso StartUpKey.ToString.Length <> 0 Then
                 ' Only an exact, case-sensitive match with this executable's path counts as
@@ -36,6 +37,7 @@ Friend Class clsAutoStart
                 ' empty value as off.
                 Reg.SetValue(My.Application.Info.ProductName, "")
             End If
+            Reg.Close()
         End Set
     End Property
 End Class
