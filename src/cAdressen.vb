@@ -513,7 +513,7 @@ Public Class cAdressen
                 .Add("@Memo", OleDb.OleDbType.VarChar).Value = Service.VorN(_Memo)
                 .Add("@GebDat", OleDb.OleDbType.Date).Value = Service.VorN(_GebDat)
                 .Add("@Partner", OleDb.OleDbType.Guid).Value = Service.VorN(_Partner)
-                .Add("@Gruppe", OleDb.OleDbType.TinyInt).Value = Service.VorN(_Gruppe)
+                .Add("@Gruppe", OleDb.OleDbType.UnsignedTinyInt).Value = Service.VorN(_Gruppe)
                 .Add("@Erinnerung", OleDb.OleDbType.Boolean).Value = Service.VorN(_Erinnerung)
             End With
         End If

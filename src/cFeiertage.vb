@@ -232,13 +232,13 @@ Public Class cFeiertage
                 If Aenderart = "n" Then : _ID = System.Guid.NewGuid : params.Add("@ID", OleDbType.Guid).Value = _ID : End If
                 ' OleDb binds parameters by position, not by name. These Add calls must stay in
                 ' the same order as the placeholders in both the INSERT and the UPDATE text.
-                params.Add("@BerechnungsArt", OleDbType.TinyInt).Value = VorN(_BerechnungsArt)
+                params.Add("@BerechnungsArt", OleDbType.UnsignedTinyInt).Value = VorN(_BerechnungsArt)
                 params.Add("@TagImJahr", OleDbType.Date).Value = VorN(_TagImJahr)
                 params.Add("@TageNachOstern", OleDbType.SmallInt).Value = VorN(_TageNachOstern)
                 params.Add("@Feiertag", OleDbType.VarChar).Value = VorN(_Feiertag)
                 params.Add("@aktiv", OleDbType.Boolean).Value = VorN(_aktiv)
                 params.Add("@arbeitsfrei", OleDbType.Boolean).Value = VorN(_arbeitsfrei)
-                params.Add("@Land", OleDbType.TinyInt).Value = VorN(_Land)
+                params.Add("@Land", OleDbType.UnsignedTinyInt).Value = VorN(_Land)
                 params.Add("@unloeschbar", OleDbType.Boolean).Value = VorN(_unloeschbar)
                 params.Add("@gueltigAb", OleDbType.Date).Value = VorN(_gueltigAb)
                 params.Add("@gueltigBis", OleDbType.Date).Value = VorN(_gueltigBis)

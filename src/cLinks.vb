@@ -160,7 +160,7 @@ Public Class cLinks
             End If
             ' OLE DB binds parameters by position, so this order must match the placeholders in
             ' the SQL text.
-            params.Add("@Art", OleDb.OleDbType.TinyInt).Value = VorN(_Art)
+            params.Add("@Art", OleDb.OleDbType.UnsignedTinyInt).Value = VorN(_Art)
             params.Add("@Text", OleDb.OleDbType.VarChar).Value = VorN(_Text)
             params.Add("@Projekt", OleDb.OleDbType.Guid).Value = VorN(_Projekt)
             params.Add("@UrlPfad", OleDb.OleDbType.VarChar).Value = VorN(_UrlPfad)

@@ -243,7 +243,7 @@ Public Class cTerminWH
                 params.Add("@verschiebenAT", OleDbType.Boolean).Value = VorN(_verschiebenAT)
                 params.Add("@intervall", OleDbType.VarChar).Value = VorN(_intervall)
                 params.Add("@projekt", OleDbType.Guid).Value = VorN(_projekt)
-                params.Add("@Farbe", OleDbType.TinyInt).Value = VorN(_Farbe)
+                params.Add("@Farbe", OleDbType.UnsignedTinyInt).Value = VorN(_Farbe)
                 params.Add("@Link", OleDbType.Guid).Value = VorN(_Link)
             End If
             'Öffnen der Verbindung zur DB

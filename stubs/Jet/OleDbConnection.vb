@@ -12,7 +12,6 @@ Namespace Global.System.Data.OleDb
         SmallInt = 2
         [Date] = 7
         [Boolean] = 11
-        TinyInt = 16
         UnsignedTinyInt = 17
         Guid = 72
         VarChar = 200
