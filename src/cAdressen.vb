@@ -525,17 +525,20 @@ Public Class cAdressen
         End If
 
         ' Exceptions from the statement are not caught here and reach the caller.
-        Dim iAntwort As Integer = ole_Cmd.ExecuteNonQuery()
+        Try
+            Dim iAntwort As Integer = ole_Cmd.ExecuteNonQuery()
 
-        ' A count other than 1, for example 0 when the ID no longer exists, only shows a message;
-        ' nothing is thrown and a transaction is not rolled back here.
-        If iAntwort <> 1 Then
-            MsgBox(iAntwort.ToString & " Datensätze geändert/aufgenommen/gelöscht")
-        End If
+            ' A count other than 1, for example 0 when the ID no longer exists, only shows a message;
+            ' nothing is thrown and a transaction is not rolled back here.
+            If iAntwort <> 1 Then
+                MsgBox(iAntwort.ToString & " Datensätze geändert/aufgenommen/gelöscht")
+            End If
 
-        If MitTR = False Then
-            M_Prog.oDB.Conn.Close()
-        End If
+        Finally
+            If MitTR = False Then
+                M_Prog.oDB.Conn.Close()
+            End If
+        End Try
 
     End Sub
 

@@ -170,13 +170,16 @@ Public Class cLinks
         If Not MitTR Then
             oDB.Conn.Open()
         End If
-        RecordsAffected = CMD.ExecuteNonQuery
-        ' A count other than 1, such as 0 when no row has this ID, is only shown to the user.
-        If Not (RecordsAffected = 1) Then
-            MsgBox(RecordsAffected.ToString & " Datensätze geändert/aufgenommen/gelöscht")
-        End If
-        If Not MitTR Then
-            oDB.Conn.Close()
-        End If
+        Try
+            RecordsAffected = CMD.ExecuteNonQuery
+            ' A count other than 1, such as 0 when no row has this ID, is only shown to the user.
+            If Not (RecordsAffected = 1) Then
+                MsgBox(RecordsAffected.ToString & " Datensätze geändert/aufgenommen/gelöscht")
+            End If
+        Finally
+            If Not MitTR Then
+                oDB.Conn.Close()
+            End If
+        End Try
     End Sub
 End Class
