@@ -183,6 +183,7 @@ Public Class Form_Jahrestag
                 oDB.Conn.Close()
             End If
             class_Fehler.Fehler(ex, "Form_Termin > ENDE oder JahrestageInTabelleAufTermSchreiben")
+            Exit Sub
         End Try
 
         Me.Result = Aenderart
