@@ -67,7 +67,7 @@ Public Class Form_Adresse
             but_Briefadresse.Visible = False
             lbl_Loeschfrage.Visible = True
             oForm.ControlsSperren()
-            but_Abbrechen.Focus()
+            Me.ActiveControl = but_Abbrechen
         End If
 
         ' View mode keeps the controls locked until Änderungsmodus is pressed.

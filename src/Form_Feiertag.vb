@@ -55,7 +55,7 @@ Public Class Form_Feiertag
             but_loeschen.Visible = False
             lbl_Loeschfrage.Visible = True
             oForm.ControlsSperren()
-            but_Abbrechen.Focus()
+            Me.ActiveControl = but_Abbrechen
         End If
         If AenderArt = "a" Or AenderArt = "aä" Then
             but_loeschen.Visible = False

@@ -60,7 +60,7 @@ Public Class Form_Jahrestag
             oForm.ControlsSperren()
 
             'wenn Loeschung, dann onload der focus auf but_Abbruch setzen und dann Abbruchbutton darüber das Formular schließen.
-            but_Abbrechen.Focus()
+            Me.ActiveControl = but_Abbrechen
         End If
         If Aenderart = "a" Then
             but_Loeschen.Visible = False

@@ -115,7 +115,7 @@ Public Class Form_Termin
             but_Loeschen.Visible = False
             lbl_Loeschfrage.Visible = True
             oForm.ControlsSperren()
-            but_Abbrechen.Focus()
+            Me.ActiveControl = but_Abbrechen
         End If
         If AenderArt = "a" Or AenderArt = "aä" Then
             but_Loeschen.Visible = False

@@ -41,7 +41,7 @@ Public Class Form_Urlaub
             lbl_Loeschfrage.Visible = True
             oForm.ControlsSperren()
             numiJahr.Enabled = False
-            but_Abbrechen.Focus()
+            Me.ActiveControl = but_Abbrechen
         End If
 
         Start = False
