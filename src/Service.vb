@@ -74,7 +74,7 @@ Module Service
                     oDB.Conn.Close()
                 End If
             End Try
-            reader.Close()
+            If reader IsNot Nothing Then reader.Close()
 
         Else
 
@@ -105,7 +105,7 @@ Module Service
                     oDB.Conn.Close()
                 End If
             End Try
-            reader.Close()
+            If reader IsNot Nothing Then reader.Close()
 
         End If
     End Sub
@@ -161,7 +161,8 @@ Module Service
             Catch exp As Exception
                 Call class_Fehler.Fehler(exp, "Class_Fenster, ListeInComboLaden")
             End Try
-            reader.Close()
+            If reader IsNot Nothing Then reader.Close()
+            If oDB.Conn.State = ConnectionState.Open Then oDB.Conn.Close()
 
         Else
             'Nur Text zurück erhalten
@@ -184,7 +185,8 @@ Module Service
             Catch exp As Exception
                 Call class_Fehler.Fehler(exp, "Class_Fenster, ListeInComboLaden")
             End Try
-            reader.Close()
+            If reader IsNot Nothing Then reader.Close()
+            If oDB.Conn.State = ConnectionState.Open Then oDB.Conn.Close()
         End If
     End Sub
 
@@ -226,7 +228,8 @@ Module Service
         Catch exp As Exception
             Call class_Fehler.Fehler(exp, "Service, " & "ComboFuellen_Bundeslaender")
         End Try
-        reader.Close()
+        If reader IsNot Nothing Then reader.Close()
+        If oDB.Conn.State = ConnectionState.Open Then oDB.Conn.Close()
     End Sub
 
     Public Sub ComboFuellen_Laender(ByVal com As ComboBox, ByVal mitLeerzeile As Boolean)
@@ -271,7 +274,7 @@ Module Service
                     oDB.Conn.Close()
                 End If
             End Try
-            reader.Close()
+            If reader IsNot Nothing Then reader.Close()
         End If
     End Sub
 
