@@ -272,7 +272,7 @@ Public Class Form_Update
     End Sub
 
     Private Function IsVista() As Boolean
-        Return CByte(My.Computer.Info.OSVersion.Substring(0, 1)) = 6
+        Return CByte(My.Computer.Info.OSVersion.Split("."c)(0)) >= 6
     End Function
 
     Private Function AdminRechte_Pruefen_In_XP() As Boolean
