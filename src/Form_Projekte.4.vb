@@ -158,6 +158,7 @@ Partial Public Class Form_Projekte
             "Bitte markieren Sie in der oberen Liste ein Projekt, zu dem Sie einen Link bearbeiten möchten.", "", _
                MessageBoxButtons.OK, _
                MessageBoxIcon.Exclamation)
+            Lnk.Dispose()
         Else
             Lnk.Aufruf(LNK_Guid, AenderArt, IdActivePr, False)
             ' "c" is the dialog's cancel result. Any other result reloads the list to show the
@@ -303,6 +304,7 @@ Partial Public Class Form_Projekte
                 "Bitte markieren Sie in der oberen Liste ein Projekt, zu dem Sie eine Notiz anlegen möchten.", "", _
                    MessageBoxButtons.OK, _
                    MessageBoxIcon.Exclamation)
+                NotizFO.Dispose()
                 Exit Sub
             Else
                 NotizFO.Aufruf(NotizGuid, AenderArt, IdActivePr, labelUEBSPR.Text)
