@@ -68,10 +68,10 @@ Public Class Form_Adressen
         If oText IsNot Nothing Then
             AdrKat = oText.ToString
 
-            ' Split replaces the five-entry array. Indexes 0 to 4 are read below, so the stored
-            ' text needs at least five "|"-separated parts. For example, "A|B||C|" gives rad_4 and
-            ' rad_6 no text.
+            ' Split replaces the five-entry array. Indexes 0 to 4 are read below; missing parts
+            ' are taken as empty. For example, "A|B||C|" gives rad_4 and rad_6 no text.
             AdrKats = AdrKat.Split("|"c)
+            If AdrKats.Length < 5 Then ReDim Preserve AdrKats(4)
             rad_2.Text = Trim(AdrKats(0))
             rad_3.Text = Trim(AdrKats(1))
             rad_4.Text = Trim(AdrKats(2))
