@@ -377,109 +377,109 @@ Public Class Form_Termin
         'Neue Termine speichern
         If AenderArt = "l" Then f.Ende() : Exit Sub
         Try
-        Dim StartWH, EndeWH As DateTime
-        'Zeiträume überprüfen
-        If oTWH.StartWH = #12:00:00 AM# Then
-            StartWH = #1/1/2001#
-        ElseIf oTWH.StartWH < #1/1/2001# Then
-            StartWH = #1/1/2001#
-        Else
-            StartWH = oTWH.StartWH
-        End If
-        If oTWH.EndeWH = #12:00:00 AM# Then
-            EndeWH = #12/31/2100#
-        ElseIf oTWH.EndeWH < #12/31/2100# Then
-            EndeWH = oTWH.EndeWH
-        Else
-            EndeWH = #12/31/2100#
-        End If
-        'Termine schreiben
-        Dim jahr As Integer = 2001
-        Dim DatumTErsterTermin As DateTime = oTWH.StartWH
-        DatumT = DatumTErsterTermin
-        IntervallIndex = -1
-        ' Each occurrence is computed from the first date times the index, never from the previous
-        ' occurrence, so shifts and month-end clipping never add up. Example "m1" from 31 Jan:
-        ' index 1 gives 28 or 29 Feb, index 2 gives 31 Mar.
-        Do
-            IntervallIndex += 1
-            Select Case Intervall
-                Case "t"
-                    ' IntervallAnzahl is a string, and the multiplication converts it to a number.
-                    ' With "t2", index 3 gives the first date + 6 days. With "w2", index 3 gives
-                    ' 7*3*2 = 42 days.
-                    DatumT = DatumTErsterTermin.AddDays(IntervallIndex * IntervallAnzahl)
-                Case "w"
-                    DatumT = DatumTErsterTermin.AddDays(7 * IntervallIndex * IntervallAnzahl)
-                Case "m"
-                    DatumT = DatumTErsterTermin.AddMonths(IntervallIndex * IntervallAnzahl)
-                Case "j"
-                    DatumT = DatumTErsterTermin.AddYears(IntervallIndex * IntervallAnzahl)
-            End Select
-            ' Verschieben der Wiederholung (nur beim Typ TAGE!!!)
-            '  - Nur beim Intervalltyp Tage (täglich oder 2-tägig ..)
-            If oTWH.verschiebenAT AndAlso "t" = Intervall AndAlso ("1" = IntervallAnzahl Or "2" = IntervallAnzahl) Then
-                If DatumT.DayOfWeek = DayOfWeek.Saturday Or DatumT.DayOfWeek = DayOfWeek.Sunday Then GoTo nächterTermin
-                Dim obj As Object = DB_Scalar("Select jn__ArbeitsfreierFT FROM Kalenderliste Where dat_Datum=" & DatumInSQL(DatumT), oDB.Conn, TR)
-                If Not obj Is Nothing AndAlso obj = True Then GoTo nächterTermin
+            Dim StartWH, EndeWH As DateTime
+            'Zeiträume überprüfen
+            If oTWH.StartWH = #12:00:00 AM# Then
+                StartWH = #1/1/2001#
+            ElseIf oTWH.StartWH < #1/1/2001# Then
+                StartWH = #1/1/2001#
+            Else
+                StartWH = oTWH.StartWH
             End If
-            Dim nächsterTagTesten As Boolean = True
-            ' Otherwise the date moves forward one day at a time until it is neither a free
-            ' weekday by FreieTage nor a flagged holiday. The next occurrence is still computed
-            ' from the first date, so a shift affects only this one.
-            If oTWH.verschiebenAT Then
-                While nächsterTagTesten
-                    nächsterTagTesten = False
-                    If FreieTage(DatumT.DayOfWeek) Then
-                        DatumT = DatumT.AddDays(1)
-                        nächsterTagTesten = True
-                    End If
+            If oTWH.EndeWH = #12:00:00 AM# Then
+                EndeWH = #12/31/2100#
+            ElseIf oTWH.EndeWH < #12/31/2100# Then
+                EndeWH = oTWH.EndeWH
+            Else
+                EndeWH = #12/31/2100#
+            End If
+            'Termine schreiben
+            Dim jahr As Integer = 2001
+            Dim DatumTErsterTermin As DateTime = oTWH.StartWH
+            DatumT = DatumTErsterTermin
+            IntervallIndex = -1
+            ' Each occurrence is computed from the first date times the index, never from the previous
+            ' occurrence, so shifts and month-end clipping never add up. Example "m1" from 31 Jan:
+            ' index 1 gives 28 or 29 Feb, index 2 gives 31 Mar.
+            Do
+                IntervallIndex += 1
+                Select Case Intervall
+                    Case "t"
+                        ' IntervallAnzahl is a string, and the multiplication converts it to a number.
+                        ' With "t2", index 3 gives the first date + 6 days. With "w2", index 3 gives
+                        ' 7*3*2 = 42 days.
+                        DatumT = DatumTErsterTermin.AddDays(IntervallIndex * IntervallAnzahl)
+                    Case "w"
+                        DatumT = DatumTErsterTermin.AddDays(7 * IntervallIndex * IntervallAnzahl)
+                    Case "m"
+                        DatumT = DatumTErsterTermin.AddMonths(IntervallIndex * IntervallAnzahl)
+                    Case "j"
+                        DatumT = DatumTErsterTermin.AddYears(IntervallIndex * IntervallAnzahl)
+                End Select
+                ' Verschieben der Wiederholung (nur beim Typ TAGE!!!)
+                '  - Nur beim Intervalltyp Tage (täglich oder 2-tägig ..)
+                If oTWH.verschiebenAT AndAlso "t" = Intervall AndAlso ("1" = IntervallAnzahl Or "2" = IntervallAnzahl) Then
+                    If DatumT.DayOfWeek = DayOfWeek.Saturday Or DatumT.DayOfWeek = DayOfWeek.Sunday Then GoTo nächterTermin
                     Dim obj As Object = DB_Scalar("Select jn__ArbeitsfreierFT FROM Kalenderliste Where dat_Datum=" & DatumInSQL(DatumT), oDB.Conn, TR)
-                    If Not obj Is Nothing AndAlso obj = True Then
-                        DatumT = DatumT.AddDays(1)
-                        nächsterTagTesten = True
-                    End If
-                End While
-            End If
+                    If Not obj Is Nothing AndAlso obj = True Then GoTo nächterTermin
+                End If
+                Dim nächsterTagTesten As Boolean = True
+                ' Otherwise the date moves forward one day at a time until it is neither a free
+                ' weekday by FreieTage nor a flagged holiday. The next occurrence is still computed
+                ' from the first date, so a shift affects only this one.
+                If oTWH.verschiebenAT Then
+                    While nächsterTagTesten
+                        nächsterTagTesten = False
+                        If FreieTage(DatumT.DayOfWeek) Then
+                            DatumT = DatumT.AddDays(1)
+                            nächsterTagTesten = True
+                        End If
+                        Dim obj As Object = DB_Scalar("Select jn__ArbeitsfreierFT FROM Kalenderliste Where dat_Datum=" & DatumInSQL(DatumT), oDB.Conn, TR)
+                        If Not obj Is Nothing AndAlso obj = True Then
+                            DatumT = DatumT.AddDays(1)
+                            nächsterTagTesten = True
+                        End If
+                    End While
+                End If
 
 
-            ' A date shifted past the end is not written, and the loop stops here.
-            If DatumT > EndeWH Then Exit Do
-            ' Occurrences before the clamped start (01.01.2001) are computed but not stored,
-            ' because counting begins at oTWH.StartWH and not at StartWH.
-            If DatumT >= StartWH Then
-                ' Each occurrence is written as a plain appointment: Aufgabe off, Prio "C",
-                ' SortArt 3, Art 1, Start = series start, Ende empty. Art 1 is what makes Start
-                ' offer the series question when the item is opened again.
-                With oAT
-                    'Serienwiederholung
-                    .WH = IDWH
-                    .ab = oTWH.ab
-                    .Adresse = oTWH.Adresse
-                    .Aufgabe = False
-                    .bis = oTWH.bis
-                    .Datum = DatumT
-                    .Ende = Nothing
-                    .erledigt = False
-                    .Memo = oTWH.Memo
-                    .Prio = "C"
-                    .Projekt = oTWH.projekt
-                    .SortArt = 3 'Termine
-                    .Start = oTWH.StartWH
-                    .Termin = True
-                    .Text = oTWH.Text
-                    .Art = 1 'Wiederholung
-                    .Farbe = oTWH.Farbe
-                    .Link = oTWH.Link
-                End With
-                ' oAT is reused for every row, and each call passes "n", so every occurrence is
-                ' inserted as a new record.
-                oAT.DatenSpeichernInDB("n", TR)
-            End If
-            'Warten-Fenster
-            System.Windows.Forms.Application.DoEvents()
+                ' A date shifted past the end is not written, and the loop stops here.
+                If DatumT > EndeWH Then Exit Do
+                ' Occurrences before the clamped start (01.01.2001) are computed but not stored,
+                ' because counting begins at oTWH.StartWH and not at StartWH.
+                If DatumT >= StartWH Then
+                    ' Each occurrence is written as a plain appointment: Aufgabe off, Prio "C",
+                    ' SortArt 3, Art 1, Start = series start, Ende empty. Art 1 is what makes Start
+                    ' offer the series question when the item is opened again.
+                    With oAT
+                        'Serienwiederholung
+                        .WH = IDWH
+                        .ab = oTWH.ab
+                        .Adresse = oTWH.Adresse
+                        .Aufgabe = False
+                        .bis = oTWH.bis
+                        .Datum = DatumT
+                        .Ende = Nothing
+                        .erledigt = False
+                        .Memo = oTWH.Memo
+                        .Prio = "C"
+                        .Projekt = oTWH.projekt
+                        .SortArt = 3 'Termine
+                        .Start = oTWH.StartWH
+                        .Termin = True
+                        .Text = oTWH.Text
+                        .Art = 1 'Wiederholung
+                        .Farbe = oTWH.Farbe
+                        .Link = oTWH.Link
+                    End With
+                    ' oAT is reused for every row, and each call passes "n", so every occurrence is
+                    ' inserted as a new record.
+                    oAT.DatenSpeichernInDB("n", TR)
+                End If
+                'Warten-Fenster
+                System.Windows.Forms.Application.DoEvents()
 nächterTermin:
-        Loop Until DatumT > EndeWH
+            Loop Until DatumT > EndeWH
         Finally
             f.Ende()
         End Try

@@ -51,25 +51,25 @@ Public Class Form_UpdateDownload
             Dim request As HttpWebRequest = CType(WebRequest.Create(sURL), HttpWebRequest)
             Dim response As HttpWebResponse = CType(request.GetResponse(), HttpWebResponse)
             Using response
-            If response.ContentLength >= 0 Then ProgressBar1.Maximum = CInt(response.ContentLength)
-            Dim outputStream As New FileStream(strFile, FileMode.Create)
-            Using outputStream
-            reader = New BinaryReader(response.GetResponseStream())
-            writer = New BinaryWriter(outputStream)
+                If response.ContentLength >= 0 Then ProgressBar1.Maximum = CInt(response.ContentLength)
+                Dim outputStream As New FileStream(strFile, FileMode.Create)
+                Using outputStream
+                    reader = New BinaryReader(response.GetResponseStream())
+                    writer = New BinaryWriter(outputStream)
 
-            Do
-                byteCount = reader.Read(byteBuffer, 0, 1024)
-                writer.Write(byteBuffer, 0, byteCount)
-                If ProgressBar1.Value + byteCount <= ProgressBar1.Maximum Then ProgressBar1.Value += byteCount
-                ProgressBar1.Update()
-                System.Windows.Forms.Application.DoEvents()
+                    Do
+                        byteCount = reader.Read(byteBuffer, 0, 1024)
+                        writer.Write(byteBuffer, 0, byteCount)
+                        If ProgressBar1.Value + byteCount <= ProgressBar1.Maximum Then ProgressBar1.Value += byteCount
+                        ProgressBar1.Update()
+                        System.Windows.Forms.Application.DoEvents()
 
-            Loop While byteCount <> 0
+                    Loop While byteCount <> 0
 
-            writer.Close()
-            reader.Close()
-            outputStream.Close()
-            End Using
+                    writer.Close()
+                    reader.Close()
+                    outputStream.Close()
+                End Using
             End Using
 
         Catch ex As Exception

@@ -259,19 +259,19 @@ Public Class cJahrestage
         End If
 
         Try
-        Dim Ret As Integer = befehl.ExecuteNonQuery
+            Dim Ret As Integer = befehl.ExecuteNonQuery
 
-        If Ret <> 1 Then
-            ' Exactly one row is expected. Any other count, e.g. 0 when the ID no longer
-            ' exists, only shows a message box. Nothing is thrown, and a running transaction
-            ' is not rolled back.
-            MsgBox(Ret.ToString & " Datensätze geändert/aufgenommen/gelöscht")
-        End If
+            If Ret <> 1 Then
+                ' Exactly one row is expected. Any other count, e.g. 0 when the ID no longer
+                ' exists, only shows a message box. Nothing is thrown, and a running transaction
+                ' is not rolled back.
+                MsgBox(Ret.ToString & " Datensätze geändert/aufgenommen/gelöscht")
+            End If
 
         Finally
-        If MitTR = False Then
-            oDB.Conn.Close()
-        End If
+            If MitTR = False Then
+                oDB.Conn.Close()
+            End If
         End Try
 
 

@@ -253,18 +253,18 @@ Public Class cNotiz
         End If
 
         Try
-        Dim Ret As Integer = befehl.ExecuteNonQuery
+            Dim Ret As Integer = befehl.ExecuteNonQuery
 
-        If Ret <> 1 Then
-            ' The expected count is one. Anything else, e.g. 0 when the note was already
-            ' deleted, is only shown in a message box.
-            MsgBox(Ret.ToString & " Datensätze geändert/aufgenommen/gelöscht")
-        End If
+            If Ret <> 1 Then
+                ' The expected count is one. Anything else, e.g. 0 when the note was already
+                ' deleted, is only shown in a message box.
+                MsgBox(Ret.ToString & " Datensätze geändert/aufgenommen/gelöscht")
+            End If
 
         Finally
-        If MitTR = False Then
-            oDB.Conn.Close()
-        End If
+            If MitTR = False Then
+                oDB.Conn.Close()
+            End If
         End Try
 
 

@@ -249,14 +249,14 @@ Public Class cTerminWH
             'Öffnen der Verbindung zur DB
             If Not MitTR Then M_Prog.oDB.Conn.Open()
             Try
-            'Befehl ausführen
-            Dim I As Integer = .ExecuteNonQuery()
-            ' Any count other than one is only reported in a message box, and nothing is thrown.
-            ' For example, an update for an ID without a row shows 0.
-            If I <> 1 Then _
-            MsgBox(I.ToString & " Datensätze geändert/aufgenommen/gelöscht")
+                'Befehl ausführen
+                Dim I As Integer = .ExecuteNonQuery()
+                ' Any count other than one is only reported in a message box, and nothing is thrown.
+                ' For example, an update for an ID without a row shows 0.
+                If I <> 1 Then _
+                MsgBox(I.ToString & " Datensätze geändert/aufgenommen/gelöscht")
             Finally
-            If Not MitTR Then M_Prog.oDB.Conn.Close()
+                If Not MitTR Then M_Prog.oDB.Conn.Close()
             End Try
         End With
     End Sub

@@ -255,18 +255,18 @@ Public Class cUrlaub
         End If
 
         Try
-        Dim Ret As Integer = befehl.ExecuteNonQuery
+            Dim Ret As Integer = befehl.ExecuteNonQuery
 
-        If Ret <> 1 Then
-            ' One affected row is expected. Other counts are only shown in a message box and
-            ' never thrown.
-            MsgBox(Ret.ToString & " Datensätze geändert/aufgenommen/gelöscht")
-        End If
+            If Ret <> 1 Then
+                ' One affected row is expected. Other counts are only shown in a message box and
+                ' never thrown.
+                MsgBox(Ret.ToString & " Datensätze geändert/aufgenommen/gelöscht")
+            End If
 
         Finally
-        If MitTR = False Then
-            oDB.Conn.Close()
-        End If
+            If MitTR = False Then
+                oDB.Conn.Close()
+            End If
         End Try
 
 
