@@ -50,6 +50,12 @@ Public Class AdressenTests
             f.rad_1.PerformClick()
             Assert.Equal(2, f.DGV_AD.Rows.Count)
         End Using
+        ' Mit weniger als fünf Teilen gespeichert: die fehlenden Kategorien bleiben leer
+        Ausfuehren("UPDATE Daten SET txt_Text='Privat|Firma' WHERE int_lfdNr=23")
+        Using f As Form_Adressen = Liste()
+            Assert.Equal("Firma", f.rad_3.Text)
+            Assert.False(f.rad_4.Visible)
+        End Using
     End Sub
 
     <Fact>

@@ -229,6 +229,8 @@ Public Class BerichteTests
             Ansicht.but_ExpXLS.Visible = True
             Ansicht.Show()
             Blatt = NeueDatei("Organizer_*.txt", Sub() Ansicht.but_ExpXLS.PerformClick())
+            ' der Knopf steht für den nächsten Export wieder bereit
+            Assert.True(Ansicht.but_ExpXLS.Visible)
         End Using
         ' Zelle des Tages: Spalte 2*Monat-1, Zeile Tag+1; daneben der Ferienstreifen
         Dim Farbe = Function(Tag As Date, Streifen As Integer) ChrW(64 + 2 * Tag.Month - 1 + Streifen) & (Tag.Day + 1) & vbTab & vbTab

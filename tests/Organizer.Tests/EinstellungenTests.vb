@@ -185,6 +185,13 @@ Public Class EinstellungenTests
             a.Show()
             Assert.Equal("Hobby", a.rad_6.Text)
         End Using
+        ' auch wenn weniger als fünf Kategorien gespeichert sind
+        Ausfuehren("UPDATE Daten SET txt_Text='Privat|Firma' WHERE int_lfdNr=23")
+        Using f = Einstellungen()
+            f.txt_AdrKat5.Text = "Hobby"
+            Ereignis(f.TP_Allgemein, "Leave")
+        End Using
+        Assert.Equal("Privat|Firma|||Hobby", Wert("SELECT txt_Text FROM Daten WHERE int_lfdNr=23"))
     End Sub
 
     <Fact>

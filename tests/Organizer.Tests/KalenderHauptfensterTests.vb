@@ -100,6 +100,10 @@ Public Class KalenderHauptfensterTests
         Dim t As Form_Termin = Application.OpenForms.OfType(Of Form_Termin).Single
         Assert.True(t.Visible)
         Assert.False(t.Modal)
+        ' erst ohne Text: der Dialog bleibt offen, das zweite OK aktualisiert trotzdem
+        t.txt_Text.Text = ""
+        t.but_OK.PerformClick()
+        Assert.True(t.Visible)
         t.txt_Text.Text = "Endfassung"
         t.but_OK.PerformClick()
         Assert.Equal("Endfassung", Feld("txt_Text", ID))

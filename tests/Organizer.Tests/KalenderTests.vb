@@ -376,6 +376,19 @@ Public Class KalenderSerienTests
         Oeffne(False, "nur einer")
         Assert.Equal("30.01. 13.02.", Daten("Serie neu"))
         Assert.Equal("06.02.", Daten("nur einer"))
+        ' Nur diesen Termin löschen: der Link der Serie bleibt
+        Dim Link As String = "{Guid {" & Guid.NewGuid.ToString & "}}"
+        Ausfuehren("INSERT INTO Links (ID, txt_Text, txt_UrlPfad) VALUES (" & Link & ", 'Agenda', 'http://example.org/agenda')")
+        Ausfuehren("UPDATE AufTerm SET ID__Link=" & Link)
+        Ausfuehren("UPDATE TerminWH SET ID__Link=" & Link)
+        Using d As New Dialoge
+            d.Bei(Of Form_WHAbfrage)(Sub(w) w.but_Termin.PerformClick())
+            d.Bei(Of Form_Termin)(Sub(t) t.BeginInvoke(Sub() t.but_Loeschen.PerformClick()))
+            d.Meldung(DialogResult.Yes)
+            Call New Form_Termin().Aufruf(CType(Wert("SELECT ID FROM AufTerm WHERE dat_Datum=#2/13/2030#"), Guid), "ä"c)
+        End Using
+        Assert.Equal("30.01.", Daten("Serie neu"))
+        Assert.Equal(1, Anzahl("Links"))
     End Sub
 
     <Fact>

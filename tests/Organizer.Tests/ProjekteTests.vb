@@ -113,6 +113,14 @@ Public Class ProjekteTests
             Assert.Equal({True, False, True}, Leiste)
             Assert.True(Fett)
             Assert.Equal(Gespeichert, Wert("SELECT txt_Zielsetzung FROM Projekte WHERE txt_Projekt='A2'"))
+            ' Löschen verneint: OK speichert danach die Änderung
+            d.Bei(Of Form_Projekt)(Sub(p)
+                p.but_Loeschen.PerformClick()
+                p.txt_Projekt.Text = "A3"
+                p.but_OK.PerformClick()
+            End Sub).Meldung(DialogResult.No)
+            Handler(f, "DGV_PR_CellDoubleClick", f.DGV_PR, New DataGridViewCellEventArgs(1, 0))
+            Assert.Equal(1, Anzahl("Projekte WHERE txt_Projekt='A3'"))
         End Using
     End Sub
 
@@ -291,6 +299,15 @@ Public Class ProjekteTests
     Public Sub LinkImDialogLoeschen()
         Daten()
         Using f As Form_Projekte = Ansicht(), d As New Dialoge
+            ' Zum Löschen geöffnet steht der Fokus auf Abbrechen
+            Dim AufAbbrechen As Boolean
+            d.Bei(Of Form_Link)(Sub(l)
+                                    AufAbbrechen = l.ActiveControl Is l.but_Abbrechen
+                                    l.but_Abbrechen.PerformClick()
+                                End Sub)
+            f.DGV_Links.Rows(0).Selected = True
+            f.TSMI_Links_Loeschen.PerformClick()
+            Assert.True(AufAbbrechen)
             f.DGV_Links.Rows(0).Selected = True
             d.Bei(Of Form_Link)(Sub(l) l.but_Loeschen.PerformClick()).Meldung(DialogResult.Yes)
             f.TSMI_Links_aendern.PerformClick()
