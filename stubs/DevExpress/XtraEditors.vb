@@ -1,5 +1,5 @@
 ' Stand-in for the DevExpress editors (DevExpress.XtraEditors): the plain button of Form_Projekte.
-' Form_Projekte.2.vb imports DevExpress.XtraEditors.Controls, so that namespace exists too.
+' Form_Projekte.Projektliste.vb imports DevExpress.XtraEditors.Controls, so that namespace exists too.
 
 Namespace Global.DevExpress.XtraEditors
 
