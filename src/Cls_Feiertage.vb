@@ -21,7 +21,7 @@ Public Class Cls_Feiertage
     End Sub
 
     Public Sub DatenUebernahmeInDB()
-        Dim strDummyFile As String
+        Dim strSQL As String
 
         Dim AlleFT_ID As Guid = System.Guid.Empty
         Dim y As Integer = 0
@@ -32,11 +32,11 @@ Public Class Cls_Feiertage
 
         Try
 
-            strDummyFile = "  Select ID "
-            strDummyFile &= " From Feiertage "
-            strDummyFile &= " WHERE jn__geaendert = True "
+            strSQL = "  Select ID "
+            strSQL &= " From Feiertage "
+            strSQL &= " WHERE jn__geaendert = True "
 
-            Dim oCmd As New OleDb.OleDbCommand(strDummyFile, M_Prog.oDB.Conn, tr)
+            Dim oCmd As New OleDb.OleDbCommand(strSQL, M_Prog.oDB.Conn, tr)
 
             Dim oReader As OleDb.OleDbDataReader = oCmd.ExecuteReader
             ' With no changed holidays nothing has been written, so the transaction is discarded.
@@ -53,10 +53,10 @@ Public Class Cls_Feiertage
                     ' Every changed holiday's calendar entries are cleared before anything is
                     ' re-entered. Holidays now deleted, inactive or outside the region are not
                     ' re-entered below, so this clearing is what removes them from the calendar.
-                    strDummyFile = "  UPDATE Kalenderliste "
-                    strDummyFile &= " SET txt_Feiertag='', jn__ArbeitsfreierFT=false "
-                    strDummyFile &= " WHERE ID__Feiertag={Guid {" & oReader.GetGuid(0).ToString & "}}"
-                    iga = Class_DBCmd.db_ExecuteNonQuery(strDummyFile, M_Prog.oDB.Conn, tr)
+                    strSQL = "  UPDATE Kalenderliste "
+                    strSQL &= " SET txt_Feiertag='', jn__ArbeitsfreierFT=false "
+                    strSQL &= " WHERE ID__Feiertag={Guid {" & oReader.GetGuid(0).ToString & "}}"
+                    iga = Class_DBCmd.db_ExecuteNonQuery(strSQL, M_Prog.oDB.Conn, tr)
 
                 End While
             End Using
@@ -65,16 +65,16 @@ Public Class Cls_Feiertage
             fwarten.Show()
             Application.DoEvents()
 
-            strDummyFile = "  Select Feiertage.* "
-            strDummyFile &= " From Feiertage, BuLaFT, Bundeslaender "
-            strDummyFile &= " WHERE Feiertage.ID = BuLaFT.ID__Feiertag "
-            strDummyFile &= " AND Bundeslaender.ID = BuLaFT.ID__Bundesland "
-            strDummyFile &= " AND Bundeslaender.ID = {Guid {" & AktBundesland.ToString & "}}"
-            strDummyFile &= " AND Feiertage.jn__geaendert = True "
-            strDummyFile &= " AND jn__aktiv = True "
-            strDummyFile &= " AND jn__geloescht = false "
+            strSQL = "  Select Feiertage.* "
+            strSQL &= " From Feiertage, BuLaFT, Bundeslaender "
+            strSQL &= " WHERE Feiertage.ID = BuLaFT.ID__Feiertag "
+            strSQL &= " AND Bundeslaender.ID = BuLaFT.ID__Bundesland "
+            strSQL &= " AND Bundeslaender.ID = {Guid {" & AktBundesland.ToString & "}}"
+            strSQL &= " AND Feiertage.jn__geaendert = True "
+            strSQL &= " AND jn__aktiv = True "
+            strSQL &= " AND jn__geloescht = false "
 
-            otFT.DT_aus_DB_fuellen(strDummyFile, tr)
+            otFT.DT_aus_DB_fuellen(strSQL, tr)
 
             For Each dr As DataRow In otFT.Get_DT.Rows
                 'alle zughörigen Feiertage werden ab Gültigkeitsbeginn ersetzt, bis das Ende des Intervals überschritten worden ist
@@ -101,8 +101,8 @@ Public Class Cls_Feiertage
 
             ' This resets the flag on every holiday, not only the ones processed. It runs in the
             ' same transaction, so a failure keeps the flags set for the next run.
-            strDummyFile = "UPDATE Feiertage SET jn__geaendert=false"
-            Class_DBCmd.db_ExecuteNonQuery(strDummyFile, M_Prog.oDB.Conn, tr)
+            strSQL = "UPDATE Feiertage SET jn__geaendert=false"
+            Class_DBCmd.db_ExecuteNonQuery(strSQL, M_Prog.oDB.Conn, tr)
 
             tr.Commit()
             If M_Prog.oDB.Conn.State <> ConnectionState.Closed Then M_Prog.oDB.Conn.Close()
@@ -125,7 +125,7 @@ Public Class Cls_Feiertage
         Dim y As Integer
         Dim VonDatum, BisDatum As System.DateTime
 
-        Dim strDummyFile As String = ""
+        Dim strSQL As String = ""
         Dim Anzeige As Integer
 
         ' Validity is clamped to 1 Jan 2001 through 31 Dec 2100, and a null bound means that end
@@ -160,14 +160,14 @@ Public Class Cls_Feiertage
         ' at the first date after BisDatum.
         Do
             If FTDat >= VonDatum Then
-                strDummyFile = "UPDATE Kalenderliste SET txt_Feiertag='" & CStr(dr("txt_Feiertag")).Replace("'", "''") & "',"
-                strDummyFile &= "  jn__ArbeitsfreierFT = " & dr("jn__arbeitsfrei").ToString & ","
+                strSQL = "UPDATE Kalenderliste SET txt_Feiertag='" & CStr(dr("txt_Feiertag")).Replace("'", "''") & "',"
+                strSQL &= "  jn__ArbeitsfreierFT = " & dr("jn__arbeitsfrei").ToString & ","
                 ' The holiday ID is stored so the clearing steps can find these entries again.
-                strDummyFile &= "  ID__Feiertag = {" & dr("ID").ToString & "}"
+                strSQL &= "  ID__Feiertag = {" & dr("ID").ToString & "}"
                 ' The UPDATE only changes an existing Kalenderliste row for that date. A date
                 ' missing from the table affects zero rows and is skipped without error.
-                strDummyFile &= "  WHERE dat_Datum = " & Service.DatumInSQL(FTDat)
-                Anzeige = Class_DBCmd.db_ExecuteNonQuery(strDummyFile, M_Prog.oDB.Conn, TR)
+                strSQL &= "  WHERE dat_Datum = " & Service.DatumInSQL(FTDat)
+                Anzeige = Class_DBCmd.db_ExecuteNonQuery(strSQL, M_Prog.oDB.Conn, TR)
             End If
 
             y += 1
@@ -181,7 +181,7 @@ Public Class Cls_Feiertage
         Dim y As Integer
         Dim VonDatum, BisDatum As System.DateTime
 
-        Dim strDummyFile As String = ""
+        Dim strSQL As String = ""
         Dim Anzeige As Integer
 
         If IsDBNull(dr("dat_gueltigAb")) Then
@@ -212,11 +212,11 @@ Public Class Cls_Feiertage
 
         Do
             If FTDat >= VonDatum Then
-                strDummyFile = "UPDATE Kalenderliste SET txt_Feiertag='" & CStr(dr("txt_Feiertag")).Replace("'", "''") & "',"
-                strDummyFile &= "  jn__ArbeitsfreierFT = " & dr("jn__arbeitsfrei").ToString & ","
-                strDummyFile &= "  ID__Feiertag = {" & dr("ID").ToString & "}"
-                strDummyFile &= "  WHERE dat_Datum = " & Service.DatumInSQL(FTDat)
-                Anzeige = Class_DBCmd.db_ExecuteNonQuery(strDummyFile, M_Prog.oDB.Conn, TR)
+                strSQL = "UPDATE Kalenderliste SET txt_Feiertag='" & CStr(dr("txt_Feiertag")).Replace("'", "''") & "',"
+                strSQL &= "  jn__ArbeitsfreierFT = " & dr("jn__arbeitsfrei").ToString & ","
+                strSQL &= "  ID__Feiertag = {" & dr("ID").ToString & "}"
+                strSQL &= "  WHERE dat_Datum = " & Service.DatumInSQL(FTDat)
+                Anzeige = Class_DBCmd.db_ExecuteNonQuery(strSQL, M_Prog.oDB.Conn, TR)
             End If
 
             y += 1
@@ -230,7 +230,7 @@ Public Class Cls_Feiertage
         Dim FTDat As System.DateTime
         Dim VonDatum, BisDatum As System.DateTime
 
-        Dim strDummyFile As String = ""
+        Dim strSQL As String = ""
         Dim Anzeige As Integer
 
         If IsDBNull(dr("dat_gueltigAb")) Then
@@ -260,11 +260,11 @@ Public Class Cls_Feiertage
 
         Do
             If FTDat >= VonDatum Then
-                strDummyFile = "UPDATE Kalenderliste SET txt_Feiertag='" & CStr(dr("txt_Feiertag")).Replace("'", "''") & "',"
-                strDummyFile &= "  jn__ArbeitsfreierFT = " & dr("jn__arbeitsfrei").ToString & ","
-                strDummyFile &= "  ID__Feiertag = {" & dr("ID").ToString & "}"
-                strDummyFile &= "  WHERE dat_Datum = " & Service.DatumInSQL(FTDat)
-                Anzeige = Class_DBCmd.db_ExecuteNonQuery(strDummyFile, M_Prog.oDB.Conn, TR)
+                strSQL = "UPDATE Kalenderliste SET txt_Feiertag='" & CStr(dr("txt_Feiertag")).Replace("'", "''") & "',"
+                strSQL &= "  jn__ArbeitsfreierFT = " & dr("jn__arbeitsfrei").ToString & ","
+                strSQL &= "  ID__Feiertag = {" & dr("ID").ToString & "}"
+                strSQL &= "  WHERE dat_Datum = " & Service.DatumInSQL(FTDat)
+                Anzeige = Class_DBCmd.db_ExecuteNonQuery(strSQL, M_Prog.oDB.Conn, TR)
             End If
 
             FTDat = FTDat.AddYears(1)
@@ -279,7 +279,7 @@ Public Class Cls_Feiertage
     ''' </summary>
     Public Sub DatenVollstNeuEinlesenBeiBundeslandAenderung()
 
-        Dim strDummyFile As String
+        Dim strSQL As String
         Dim AlleFT_ID As Guid = System.Guid.Empty
         Dim y As Integer = 0
         Dim iga As Integer
@@ -289,8 +289,8 @@ Public Class Cls_Feiertage
 
         Try
 
-            strDummyFile = "  Select ID From Feiertage "
-            Dim oCmd As New OleDb.OleDbCommand(strDummyFile, M_Prog.oDB.Conn, tr)
+            strSQL = "  Select ID From Feiertage "
+            Dim oCmd As New OleDb.OleDbCommand(strSQL, M_Prog.oDB.Conn, tr)
 
             Dim oReader As OleDb.OleDbDataReader = oCmd.ExecuteReader
             ' An empty holiday table means there is nothing to clear or enter.
@@ -304,10 +304,10 @@ Public Class Cls_Feiertage
             Using oReader
                 While oReader.Read
 
-                    strDummyFile = "  UPDATE Kalenderliste "
-                    strDummyFile &= " SET txt_Feiertag='', jn__ArbeitsfreierFT=false "
-                    strDummyFile &= " WHERE ID__Feiertag={Guid {" & oReader.GetGuid(0).ToString & "}}"
-                    iga = Class_DBCmd.db_ExecuteNonQuery(strDummyFile, M_Prog.oDB.Conn, tr)
+                    strSQL = "  UPDATE Kalenderliste "
+                    strSQL &= " SET txt_Feiertag='', jn__ArbeitsfreierFT=false "
+                    strSQL &= " WHERE ID__Feiertag={Guid {" & oReader.GetGuid(0).ToString & "}}"
+                    iga = Class_DBCmd.db_ExecuteNonQuery(strSQL, M_Prog.oDB.Conn, tr)
 
                 End While
             End Using
@@ -316,15 +316,15 @@ Public Class Cls_Feiertage
             fwarten.Show()
             Application.DoEvents()
 
-            strDummyFile = "  Select Feiertage.* "
-            strDummyFile &= " From Feiertage, BuLaFT, Bundeslaender "
-            strDummyFile &= " WHERE Feiertage.ID = BuLaFT.ID__Feiertag "
-            strDummyFile &= " AND Bundeslaender.ID = BuLaFT.ID__Bundesland "
-            strDummyFile &= " AND Bundeslaender.ID = {Guid {" & AktBundesland.ToString & "}}"
-            strDummyFile &= " AND jn__aktiv = True "
-            strDummyFile &= " AND jn__geloescht = false "
+            strSQL = "  Select Feiertage.* "
+            strSQL &= " From Feiertage, BuLaFT, Bundeslaender "
+            strSQL &= " WHERE Feiertage.ID = BuLaFT.ID__Feiertag "
+            strSQL &= " AND Bundeslaender.ID = BuLaFT.ID__Bundesland "
+            strSQL &= " AND Bundeslaender.ID = {Guid {" & AktBundesland.ToString & "}}"
+            strSQL &= " AND jn__aktiv = True "
+            strSQL &= " AND jn__geloescht = false "
 
-            otFT.DT_aus_DB_fuellen(strDummyFile, tr)
+            otFT.DT_aus_DB_fuellen(strSQL, tr)
 
             For Each dr As DataRow In otFT.Get_DT.Rows
                 'alle zughörigen Feiertage werden ab Gültigkeitsbeginn ersetzt, bis das Ende des Intervals überschritten worden ist
