@@ -224,6 +224,7 @@ Public Class BerichteTests
         Ausfuehren("UPDATE Kalenderliste SET jn__Ferien=True WHERE dat_Datum=" & Service.DatumInSQL(Werktag(7)))
         Dim Samstag = Enumerable.Range(1, 14).Select(Function(t) New Date(Today.Year, 2, t)).First(Function(t) t.DayOfWeek = DayOfWeek.Saturday AndAlso t <> Today)
         Dim Blatt As String
+        AktDatum = Today
         Using Ansicht As New Form_Jahr(Nothing)
             ' Wie über "Jahreskalender (xls)": die Jahresansicht mit dem Knopf Excel-Export
             Ansicht.but_ExpXLS.Visible = True
