@@ -234,9 +234,6 @@ Public Class Form_Update
                 ProgressBar1.Update()
                 Application.DoEvents()
             Loop While iLen <> 0
-            oWrite.Close()
-            oRead.Close()
-            oFrom.Close()
 
             lbl_Ergebnis4.Text = "Update-Programm wurde erfolgreich downgeloadet in:  " & sDownloadFile
             lbl_Ergebnis4.Text &= Chr(13) & Chr(10) & "Sie können das Update jetzt installieren. "
