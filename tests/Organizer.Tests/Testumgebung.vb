@@ -99,6 +99,7 @@ Public Class Dialoge
     Private WithEvents Uhr As New Timer With {.Interval = 100}
     Private Aufgaben As New List(Of Func(Of Form, Boolean))
     Public Meldungen As New List(Of String)
+    Private Beantwortet As New List(Of Form)
 
     Public Sub New()
         Uhr.Start()
@@ -129,6 +130,7 @@ Public Class Dialoge
                          If f.GetType.Name <> "MessageBoxForm" OrElse Not f.Visible Then Return False
                          Meldungen.Add(CStr(f.GetType.GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f)))
                          f.DialogResult = Antwort
+                         Beantwortet.Add(f)
                          Return True
                      End Function)
         Return Me
@@ -152,6 +154,12 @@ Public Class Dialoge
     Public Sub Dispose() Implements IDisposable.Dispose
         Uhr.Stop()
         Uhr.Dispose()
+        ' Monos MessageBox bleibt nach dem Schließen im Besitz ihres Fensters. Ohne Dispose gibt sie erst
+        ' ihr Finalizer frei und legt dabei das Fenster neu aus, dessen Schriften schon finalisiert sein
+        ' können (GDI+-Fehler im Finalizer, beim Entladen der Testdomäne).
+        For Each f As Form In Beantwortet
+            f.Dispose()
+        Next
     End Sub
 
 End Class
