@@ -377,11 +377,10 @@ Public Class Form_Adresse
     End Sub
 
     ''' <summary>
-    ''' Asks first. On Yes the address is saved with mode "l" and the dialog hides without going
-    ''' through ENDE.
+    ''' Asks first. On Yes the address is deleted through ENDE in mode "l", which also removes its
+    ''' birthday entry. On No the mode stays as it was.
     ''' </summary>
     Private Sub but_Loeschen_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles but_Loeschen.Click
-        AenderArt = "l"c
         Dim obj As DialogResult
 
         obj = MessageBox.Show("Adresse wirklich löschen?", "Löschen", MessageBoxButtons.YesNo, MessageBoxIcon.Exclamation)
@@ -390,10 +389,8 @@ Public Class Form_Adresse
             Exit Sub
         Else
 
-            DatenFromFormToObj()
-            oADR.DatenSpeichernInDB(AenderArt)
-            Result = AenderArt
-            Me.Close()
+            AenderArt = "l"c
+            ENDE()
 
 
         End If

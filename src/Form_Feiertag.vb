@@ -208,9 +208,11 @@ Public Class Form_Feiertag
 
     Private Sub but_Loeschen_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles but_loeschen.Click
         ' The delete button goes through the same deletability check and confirmation as opening
-        ' in "l" mode.
+        ' in "l" mode. After No the mode is what it was before.
+        Dim AenderArtAlt As Char = AenderArt
         AenderArt = "l"
         ENDE()
+        If AenderArt = "l" Then AenderArt = AenderArtAlt
     End Sub
     ''' <summary>
     ''' Das Formular mit OK verlassen

@@ -138,13 +138,13 @@ Public Class Form_Jahrestag
     End Sub
 
     Private Sub but_Loeschen_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles but_Loeschen.Click
-        Aenderart = "l"
         Dim ret As DialogResult
 
         ret = MessageBox.Show("Wirklich löschen?", "Löschen", MessageBoxButtons.YesNo, MessageBoxIcon.Exclamation)
         If ret = DialogResult.No Then 'Abbruch gedrückt
             Exit Sub
         End If
+        Aenderart = "l"
         ENDE()
     End Sub
 

@@ -281,16 +281,32 @@ Public Class AdressenTests
     <Fact>
     Public Sub LoeschenImDialogFragtErst()
         NeueDatenbank()
-        Dim ID As Guid = Adresse("Maier", "Anna", "Stuttgart", 0)
+        Dim ID As Guid = MitGeburtstag()
         Dim f As New Form_Adresse
+        ' Nein, dann OK: die Änderung wird gespeichert, nichts gelöscht
         Using d As New Dialoge
             d.Bei(Of Form_Adresse)(Sub(a) a.but_Loeschen.PerformClick()).Meldung(DialogResult.No)
+            d.Bei(Of Form_Adresse)(Sub(a)
+                                       a.txt_Ort.Text = "Ulm"
+                                       a.but_OK.PerformClick()
+                                   End Sub)
+            f.Aufruf(ID, "ä"c, Nothing, "")
+            Assert.Equal(1, d.Meldungen.Count)
+        End Using
+        Assert.Equal("ä"c, f.Result)
+        Assert.Equal("Ulm", Wert("SELECT txt_Ort FROM Adressen"))
+        f.Dispose()
+        f = New Form_Adresse
+        Using d As New Dialoge
             d.Bei(Of Form_Adresse)(Sub(a) a.but_Loeschen.PerformClick()).Meldung(DialogResult.Yes)
             f.Aufruf(ID, "ä"c, Nothing, "")
-            Assert.Equal(2, d.Meldungen.Count)
+            Assert.Equal(1, d.Meldungen.Count)
         End Using
         Assert.Equal("l"c, f.Result)
         Assert.Equal(0, Anzahl("Adressen"))
+        ' mit ihr gehen ihr Geburtstag und seine Kalendereinträge
+        Assert.Equal(0, Anzahl("Jahrestage"))
+        Assert.Equal(0, Anzahl("AufTerm"))
         f.Dispose()
     End Sub
 

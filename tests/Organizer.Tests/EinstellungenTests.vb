@@ -366,15 +366,28 @@ Public Class EinstellungenTests
             Assert.Equal("Stadtfest", Kalender("txt_Feiertag", #7/15/2026#))
             Assert.True(CBool(Kalender("jn__ArbeitsfreierFT", #7/15/2026#)))
 
+            ' Löschen und Nein, dann OK speichert die Änderung
             Ereignis(f.TabPageFeiertage, "Enter")
             ff = f.TabPageFeiertage.Controls.OfType(Of Form_Feiertage).Single
             Waehlen(ff.LiV_Liste, "Stadtfest")
+            d.Bei(Of Form_Feiertag)(Sub(fd) fd.but_loeschen.PerformClick()).Meldung(DialogResult.No)
+            d.Bei(Of Form_Feiertag)(Sub(fd)
+                                        fd.txt_Feiertag.Text = "Sommerfest"
+                                        fd.but_OK.PerformClick()
+                                    End Sub)
+            ff.but_aendern.PerformClick()
+            Ereignis(f.TabPageFeiertage, "Leave")
+            Assert.Equal("Sommerfest", Kalender("txt_Feiertag", #7/15/2026#))
+
+            Ereignis(f.TabPageFeiertage, "Enter")
+            ff = f.TabPageFeiertage.Controls.OfType(Of Form_Feiertage).Single
+            Waehlen(ff.LiV_Liste, "Sommerfest")
             d.Bei(Of Form_Feiertag)(Sub(fd) fd.BeginInvoke(Sub() fd.but_OK.PerformClick())).Meldung(DialogResult.Yes)
             ff.but_loeschen.PerformClick()
             Ereignis(f.TabPageFeiertage, "Leave")
         End Using
         Assert.Equal("", Kalender("txt_Feiertag", #7/15/2026#))
-        Assert.Equal(0, Anzahl("Feiertage WHERE txt_Feiertag='Stadtfest'"))
+        Assert.Equal(0, Anzahl("Feiertage WHERE txt_Feiertag='Sommerfest'"))
     End Sub
 
     <Fact>
@@ -685,6 +698,8 @@ Public Class EinstellungenTests
             j.but_Neu.PerformClick()
 
             j.DGV.Rows(0).Selected = True
+            ' Löschen und Nein, dann OK speichert die Änderung
+            d.Bei(Of Form_Jahrestag)(Sub(fj) fj.but_Loeschen.PerformClick()).Meldung(DialogResult.No)
             d.Bei(Of Form_Jahrestag)(Sub(fj)
                                          fj.txt_Name.Text = "Anna Maier"
                                          fj.but_OK.PerformClick()
