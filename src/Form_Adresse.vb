@@ -106,14 +106,16 @@ Public Class Form_Adresse
         'Adresskategorien bei Bedarf einlesen
         If AdrKats Is Nothing Then
             ' Used only when the caller passes no categories. Row 23 of Daten holds them as one
-            ' "|"-separated string, e.g. "A|B|C" gives three entries in that order.
+            ' "|"-separated string, e.g. "A|B|C" gives A, B and C in that order.
             Dim oADR As Object = DB_Scalar("SELECT txt_Text FROM Daten WHERE int_lfdNr=23", oDB.Conn)
             If Not oADR Is Nothing Then
                 Dim sAdrKats As String = oADR.ToString
                 AdrKats = sAdrKats.Split("|"c)
             End If
         End If
-        comxGruppe.Items.AddRange(AdrKats)
+        ' Five groups, as in the address list: missing or unnamed ones become empty entries.
+        If AdrKats Is Nothing OrElse AdrKats.Length < 5 Then ReDim Preserve AdrKats(4)
+        comxGruppe.Items.AddRange(Array.ConvertAll(AdrKats, Function(s) If(s, "")))
         If comxGruppe.Items.Count > 0 Then comxGruppe.SelectedIndex = 0
 
     End Sub

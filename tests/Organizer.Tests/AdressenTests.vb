@@ -52,9 +52,18 @@ Public Class AdressenTests
         End Using
         ' Mit weniger als fünf Teilen gespeichert: die fehlenden Kategorien bleiben leer
         Ausfuehren("UPDATE Daten SET txt_Text='Privat|Firma' WHERE int_lfdNr=23")
-        Using f As Form_Adressen = Liste()
+        Using f As Form_Adressen = Liste(), d As New Dialoge
             Assert.Equal("Firma", f.rad_3.Text)
             Assert.False(f.rad_4.Visible)
+            ' und eine Adresse der dritten Gruppe öffnet trotzdem
+            Dim Gruppe As Integer = -1
+            f.DGV_AD.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells("Name").Value) = "Acme ").Selected = True
+            d.Bei(Of Form_Adresse)(Sub(a)
+                                       Gruppe = a.comxGruppe.SelectedIndex
+                                       a.but_Abbrechen.PerformClick()
+                                   End Sub)
+            f.but_Aendern.PerformClick()
+            Assert.Equal(2, Gruppe)
         End Using
     End Sub
 

@@ -252,6 +252,8 @@ Public Class ProjekteTests
     <Fact>
     Public Sub PersonAnzeigenUndEntfernen()
         Daten()
+        ' Ohne gespeicherte Adresskategorien öffnet die Adresse trotzdem
+        Ausfuehren("DELETE FROM Daten WHERE int_lfdNr=23")
         Dim Name As String = ""
         Using f As Form_Projekte = Ansicht(), d As New Dialoge
             f.DGV_Personen.Rows(0).Selected = True
