@@ -20,6 +20,7 @@ Module Service
         com1.Parameters.AddWithValue("@Kategorie", Trim(sKategorie))
         Dim reader As OleDb.OleDbDataReader = Nothing
 
+        If com.DataSource IsNot Nothing Then com.DataSource = Nothing
         com.Items.Clear()
 
         Dim bDatenbank As Boolean
@@ -119,6 +120,7 @@ Module Service
         Dim com1 As New OleDb.OleDbCommand(sSQL, oDB.Conn)
         com1.Parameters.AddWithValue("@Kategorie", Trim(sKategorie))
         Dim reader As OleDb.OleDbDataReader = Nothing
+        If com.DataSource IsNot Nothing Then com.DataSource = Nothing
         com.Items.Clear()
 
         Dim bDatenbank As Boolean
@@ -239,6 +241,7 @@ Module Service
         Dim com1 As New OleDb.OleDbCommand(sSQL, oDB.Conn)
         Dim reader As OleDb.OleDbDataReader = Nothing
 
+        If com.DataSource IsNot Nothing Then com.DataSource = Nothing
         com.Items.Clear()
 
         ' This filler works only in bound mode. Any other control is cleared, then left empty
